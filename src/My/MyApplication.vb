@@ -1,0 +1,6 @@
+Namespace My
+	Partial Class MyApplication
+
+	End Class
+
+End Namespace

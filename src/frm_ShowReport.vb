@@ -1,0 +1,48 @@
+''' <summary>
+''' Displays report HTML in the embedded browser and opens the print dialog at once. It keeps the
+''' last HTML passed in, so the Print button can write that text to Backup\Report.html under the
+''' startup folder before printing the page.
+''' </summary>
+Public Class frm_ShowReport
+
+
+    Private Sub frm_ShowReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+
+    End Sub
+    ''' <summary>
+    ''' Holds the HTML from the latest ShowReport call and stays Nothing until then. Writing Nothing
+    ''' leaves the backup file empty.
+    ''' </summary>
+    Dim strHtml As String
+    Public Sub ShowReport(ByVal str As String)
+
+        strHtml = str
+        WebBrowser1.DocumentText = str
+        WebBrowser1.ShowPrintDialog()
+
+
+    End Sub
+
+    Private Sub btn_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Print.Click
+
+        If IO.File.Exists(Application.StartupPath & "\Backup\Report.html") Then
+
+            System.IO.File.Delete(Application.StartupPath & "\Backup\Report.html")
+        End If
+
+        ' Passing False overwrites the file. The Backup folder must already exist, or the
+        ' constructor throws, and nothing here catches it.
+        Dim sw As New System.IO.StreamWriter(Application.StartupPath & "\Backup\Report.html", False)
+        sw.Write(strHtml)
+        sw.Close()
+        sw.Dispose()
+
+        WebBrowser1.Print()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+
+
+    End Sub
+End Class
