@@ -916,7 +916,7 @@ Public Class Frm_Splash
         If Me.InvokeRequired Then
             Me.BeginInvoke(New DoProcess(AddressOf RunAllWork))
         Else
-            Me.Invoke(New DoProcess(AddressOf RunAllWork))
+            Me.BeginInvoke(New DoProcess(AddressOf RunAllWork))
         End If
     End Sub
     'Check the Registration Details from the vendor website
@@ -1062,7 +1062,7 @@ Public Class Frm_Splash
                 End If
 
                 Net.ServicePointManager.Expect100Continue = False
-                client.DownloadFile("http://www.vendor.example/LiveUpdate/CheckNet.xml", System.Windows.Forms.Application.StartupPath + "/Temp/CheckNet.xml")
+                client.DownloadFile(My.Settings.UpdateServer & "/LiveUpdate/CheckNet.xml", System.Windows.Forms.Application.StartupPath + "/Temp/CheckNet.xml")
 
                 client = Nothing
             Catch

@@ -85,6 +85,7 @@ Public Class Frm_TagMapNodes
     ''' </summary>
     Private Sub Frm_TagMapNodes_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Maximized
+        obj_Frm_TagMapNodes = Me
         Try
             Createtable()
             trv_Cal.Columns(0).SortMode = DataGridViewColumnSortMode.Programmatic
@@ -609,8 +610,8 @@ Public Class Frm_TagMapNodes
             xlApp.Quit()
             ' The COM objects are released and set to Nothing so the Excel process can end; the
             ' GC.Collect at the end of the method serves the same purpose.
-            Marshal.ReleaseComObject(xlWorkBook)
-            Marshal.ReleaseComObject(xlApp)
+            If Marshal.IsComObject(xlWorkBook) Then Marshal.ReleaseComObject(xlWorkBook)
+            If Marshal.IsComObject(xlApp) Then Marshal.ReleaseComObject(xlApp)
 
             xlWorkBook = Nothing
             xlApp = Nothing
@@ -635,8 +636,8 @@ Public Class Frm_TagMapNodes
                 Try
                     xlWorkBook.Close()
                     xlApp.Quit()
-                    Marshal.ReleaseComObject(xlWorkBook)
-                    Marshal.ReleaseComObject(xlApp)
+                    If Marshal.IsComObject(xlWorkBook) Then Marshal.ReleaseComObject(xlWorkBook)
+                    If Marshal.IsComObject(xlApp) Then Marshal.ReleaseComObject(xlApp)
                     xlWorkBook = Nothing
                     xlApp = Nothing
                 Catch ex2 As Exception
@@ -692,14 +693,14 @@ Public Class Frm_TagMapNodes
                     ' Each sheet is protected again once its content is pasted.
                     AxSpreadsheet2.Sheets(collNo).Protection.Enabled = True
                     collNo = collNo + 1
-                    Marshal.ReleaseComObject(worksheet)
+                    If Marshal.IsComObject(worksheet) Then Marshal.ReleaseComObject(worksheet)
                 Next
 
                 xlWorkBook.Close(False)
                 xlApp.Quit()
-                Marshal.ReleaseComObject(xlWorkSheets)
-                Marshal.ReleaseComObject(xlWorkBook)
-                Marshal.ReleaseComObject(xlApp)
+                If Marshal.IsComObject(xlWorkSheets) Then Marshal.ReleaseComObject(xlWorkSheets)
+                If Marshal.IsComObject(xlWorkBook) Then Marshal.ReleaseComObject(xlWorkBook)
+                If Marshal.IsComObject(xlApp) Then Marshal.ReleaseComObject(xlApp)
                 xlWorkBook = Nothing
                 xlApp = Nothing
 

@@ -94,7 +94,7 @@ Public Class frm_Main
                 End Try
             End If
             Try
-                wc.DownloadFile("http://www.brasatia.example/LiveUpdate/CheckNet.xml", Application.StartupPath & "/Temp/CheckNet.xml")
+                wc.DownloadFile(My.Settings.UpdateServer & "/LiveUpdate/CheckNet.xml", Application.StartupPath & "/Temp/CheckNet.xml")
                 wc = Nothing
             Catch ex As Exception
 
@@ -119,7 +119,7 @@ Public Class frm_Main
                     Directory.CreateDirectory(Application.StartupPath & "\Temp")
                 End If
                 Try
-                    wc.DownloadFile("http://www.brasatia.example/CDBLOCK/XBRL.zip", Application.StartupPath & "\Temp\XBRL.enc")
+                    wc.DownloadFile(My.Settings.UpdateServer & "/CDBLOCK/XBRL.zip", Application.StartupPath & "\Temp\XBRL.enc")
                     wc = Nothing
                 Catch ex As Exception
 
@@ -769,12 +769,12 @@ Public Class frm_Main
 
     Private Sub ImportNewExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportNewExcelToolStripMenuItem.Click
         If obj_frm_Note Is Nothing Then
-            obj_frm_Note = New frm_Note
+            obj_frm_Note = New Frm_TagMapNodes
             ActiveSheetCountRowHT = New Hashtable
             obj_frm_Note.MdiParent = obj_frm_main
             obj_frm_Note.Show()
         ElseIf obj_frm_Note.IsDisposed Then
-            obj_frm_Note = New frm_Note
+            obj_frm_Note = New Frm_TagMapNodes
             ActiveSheetCountRowHT = New Hashtable
             obj_frm_Note.MdiParent = obj_frm_main
             obj_frm_Note.Show()
@@ -846,7 +846,7 @@ Public Class frm_Main
         Dim proxyServ As String = ""
         Dim proxyPort As Integer = 0
         Try
-            Dim Url As String = "http://www.brasatia.example/LiveUpdate/QUATANO/liveupdate.xml"
+            Dim Url As String = My.Settings.UpdateServer & "/LiveUpdate/QUATANO/liveupdate.xml"
             Dim path As String = Application.StartupPath & "\QUATANOLiveXML\liveupdate.xml"
             Dim wc As New System.Net.WebClient()
             Dim proxyUser As String = ""

@@ -89,8 +89,8 @@ Partial Public Class frm_NewTagging1
                         Try
                             ' Releasing the COM references after Quit lets the Word instance end.
                             ' Failures are ignored, since the content has already been taken.
-                            System.Runtime.InteropServices.Marshal.ReleaseComObject(oWordDoc)
-                            System.Runtime.InteropServices.Marshal.ReleaseComObject(wordApp)
+                            If System.Runtime.InteropServices.Marshal.IsComObject(oWordDoc) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oWordDoc)
+                            If System.Runtime.InteropServices.Marshal.IsComObject(wordApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(wordApp)
                         Catch ex As Exception
 
                         End Try
@@ -107,8 +107,8 @@ Partial Public Class frm_NewTagging1
                             oWordDoc.Close(Word.WdSaveOptions.wdDoNotSaveChanges)
                             wordApp.Quit()
                             Try
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(oWordDoc)
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(wordApp)
+                                If System.Runtime.InteropServices.Marshal.IsComObject(oWordDoc) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oWordDoc)
+                                If System.Runtime.InteropServices.Marshal.IsComObject(wordApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(wordApp)
                             Catch ex1 As Exception
 
                             End Try
@@ -128,8 +128,8 @@ Partial Public Class frm_NewTagging1
                         oWordDoc.Close(Word.WdSaveOptions.wdDoNotSaveChanges)
                         wordApp.Quit()
                         Try
-                            System.Runtime.InteropServices.Marshal.ReleaseComObject(oWordDoc)
-                            System.Runtime.InteropServices.Marshal.ReleaseComObject(wordApp)
+                            If System.Runtime.InteropServices.Marshal.IsComObject(oWordDoc) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oWordDoc)
+                            If System.Runtime.InteropServices.Marshal.IsComObject(wordApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(wordApp)
                         Catch ex As Exception
 
                         End Try

@@ -401,7 +401,7 @@ Partial Public Class frm_NewTagging1
             trv_Cal.CurrentNode.Cells(2).ReadOnly = False
             trv_Cal.CurrentCell = trv_Cal.CurrentNode.Cells(2)
         Else
-            SelectedRowIndex = trv_Cal.CurrentRow.RowIndex
+            SelectedRowIndex = trv_Cal.CurrentRow.Index
             btn_Save.Visible = True
             HtmlEditorControl1.ReadOnly = False
             HtmlEditorControl1.Focus()
@@ -419,7 +419,7 @@ Partial Public Class frm_NewTagging1
                 trv_Cal.CurrentRow.ReadOnly = True
                 trv_Cal_MouseClick(Nothing, Nothing)
             Else
-                SelectedRowIndex = trv_Cal.CurrentRow.RowIndex
+                SelectedRowIndex = trv_Cal.CurrentRow.Index
                 btn_Save.Visible = True
                 HtmlEditorControl1.ReadOnly = False
                 HtmlEditorControl1.Focus()

@@ -295,6 +295,19 @@ ExitHere:
         End If
     End Function
     ''' <summary>
+    ''' True when the element named ScheduleName (any case) is an ancestor of the node, followed
+    ''' through PatentID in ds.Tables(0).
+    ''' </summary>
+    Private Function CheckIfUnderSchedule(ByVal node As AdvancedDataGridView.TreeGridNode, ByVal ScheduleName As String) As Boolean
+        Dim rows() As DataRow = ds.Tables(0).Select("Id = " & Val(node.Tag(0)).ToString)
+        For depth As Integer = 1 To 100
+            If rows.Length = 0 Then Exit For
+            rows = ds.Tables(0).Select("Id = " & Val(NullCheckString(rows(0)("PatentID"))).ToString)
+            If rows.Length > 0 AndAlso NullCheckString(rows(0)("Name")).Trim.ToLower = ScheduleName.Trim.ToLower Then Return True
+        Next
+        Return False
+    End Function
+    ''' <summary>
     ''' The rest of the form treats Type 1 as a row with a linked schedule: CheckIfAmountMatched
     ''' follows its ScheduleOf, and the menus offer to rename or remove that schedule.
     ''' </summary>

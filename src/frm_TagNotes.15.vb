@@ -48,10 +48,10 @@ Partial Public Class frm_TagNotes
                         ' The schedule row is looked up by the item's original name first, and
                         ' CheckIfScheduleCanAdd is the fallback; if no row matches, indexing (0)
                         ' throws and the Catch ends the step before any update runs.
-                        If ScheduleAvailable(GetOriginalName(Val(nd.Tag(0))), "") = "" Then
+                        If ScheduleAvailable(GetOriginalName(Val(nd.Tag(0)))) = "" Then
                             dr = ds.Tables("MasterTreeCalNew").Select("Name = '" & CheckIfScheduleCanAdd(nd) & "'")(0)
                         Else
-                            dr = ds.Tables("MasterTreeCalNew").Select("Name = '" & ScheduleAvailable(GetOriginalName(Val(nd.Tag(0))), "") & "'")(0)
+                            dr = ds.Tables("MasterTreeCalNew").Select("Name = '" & ScheduleAvailable(GetOriginalName(Val(nd.Tag(0)))) & "'")(0)
                         End If
 
 
@@ -109,7 +109,7 @@ Partial Public Class frm_TagNotes
                         ' With no schedule found by either lookup, only a NetBlockAbstract item
                         ' may still take one, and it gets ScheduleOf 0 because there is no
                         ' schedule row to link.
-                        If ScheduleAvailable(GetOriginalName(Val(nd.Tag(0))), "") = "" Then
+                        If ScheduleAvailable(GetOriginalName(Val(nd.Tag(0)))) = "" Then
 
                             If CheckIfScheduleCanAdd(nd) = "" Then
                                 If nd.Cells(5).Value.ToString.ToLower.Trim = "NetBlockAbstract".ToLower.Trim Then
@@ -157,7 +157,7 @@ Partial Public Class frm_TagNotes
                             End If
                         Else
                             ' The schedule found by original name is linked the same way as above.
-                            dr = ds.Tables("MasterTreeCalNew").Select("Name = '" & ScheduleAvailable(GetOriginalName(Val(nd.Tag(0))), "") & "'")(0)
+                            dr = ds.Tables("MasterTreeCalNew").Select("Name = '" & ScheduleAvailable(GetOriginalName(Val(nd.Tag(0)))) & "'")(0)
                             cmd.CommandText = "Update MasterTreeCalNew set Type = '1' , Extra2 = '" & AssignDatabasepChar(SchNo) & "' , ScheduleOf = '" & dr.Item("Id").ToString & "' where Id = " & nd.Tag(0).ToString
                             cmd.CommandType = CommandType.Text
                             cmd.ExecuteScalar()

@@ -58,8 +58,8 @@ Partial Public Class frm_TagNotes
             oExcel.Quit()
             ' Releasing both COM references after Quit lets the Excel instance end before its XML
             ' output is read back.
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(oBooks)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcel)
+            If System.Runtime.InteropServices.Marshal.IsComObject(oBooks) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oBooks)
+            If System.Runtime.InteropServices.Marshal.IsComObject(oExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcel)
             oBooks = Nothing
             oExcel = Nothing
             Dim ChkStr As String 'Load data to Spreadsheet
@@ -79,8 +79,8 @@ Partial Public Class frm_TagNotes
                 Try
                     oBooks.Close()
                     oExcel.Quit()
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(oBooks)
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcel)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(oBooks) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oBooks)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(oExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcel)
                     oBooks = Nothing
                     oExcel = Nothing
                 Catch ex1 As Exception
@@ -143,13 +143,13 @@ Partial Public Class frm_TagNotes
                     ' sheet ends up protected and st still advances.
                     AxSpreadsheet1.Sheets(st).Protection.Enabled = True
                     st = st + 1
-                    Runtime.InteropServices.Marshal.ReleaseComObject(wsheet)
+                    If Runtime.InteropServices.Marshal.IsComObject(wsheet) Then Runtime.InteropServices.Marshal.ReleaseComObject(wsheet)
                 Next
                 oBooks.Close(False)
                 oExcel.Quit()
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(oSheets)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(oBooks)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcel)
+                If System.Runtime.InteropServices.Marshal.IsComObject(oSheets) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oSheets)
+                If System.Runtime.InteropServices.Marshal.IsComObject(oBooks) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oBooks)
+                If System.Runtime.InteropServices.Marshal.IsComObject(oExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcel)
                 oBooks = Nothing
                 oExcel = Nothing
             Catch ex2 As Exception

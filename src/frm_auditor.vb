@@ -58,7 +58,7 @@ Public Class frm_auditor
     End Function
     Private Sub LoadSite()
         Try
-            Me.AxWebBrowser1.Navigate("http://203.0.113.10/locm.asp")
+            Me.AxWebBrowser1.Navigate(My.Settings.ICAIMemberPage)
         Catch ex As Exception
             MsgBox(ex.Message)
             Me.Close()
@@ -164,7 +164,7 @@ Public Class frm_auditor
         connectionAvailable = True
         Dim myPing As New System.Net.NetworkInformation.Ping
         Try
-            Dim pingReply = myPing.Send("203.0.113.20")
+            Dim pingReply = myPing.Send(New Uri(My.Settings.ICAIMemberPage).Host)
             If pingReply.Status = Net.NetworkInformation.IPStatus.Success Then
                 connectionAvailable = True
             Else

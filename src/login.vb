@@ -206,7 +206,7 @@ Public Class login
     End Sub
     Private Sub checkpiracy()
         If IsDemo = False Then
-            If MaxYearAllowed = 2011 Then
+            If XBRL.MaxYearAllowed = 2011 Then
                 If XBRL.Type <> XBRL.XBRLType.MultiUser Then
                     TH_Block.Start()
                 End If
@@ -250,7 +250,7 @@ Public Class login
             sout.Close()
             sout.Dispose()
             If line.Length >= 17 Then
-                CDKey = Mid$(line, 1, 20)
+                XBRL.CDKey = Mid$(line, 1, 20)
             End If
         End If
         Try
@@ -262,7 +262,7 @@ Public Class login
         End Try
         nodeList = xdoc.SelectNodes("root/cdkey")
         For Each node In nodeList
-            If CDKey = node.InnerText.Trim() Then
+            If XBRL.CDKey = node.InnerText.Trim() Then
                 Success = True
                 GoTo last
             End If
@@ -293,7 +293,7 @@ last:
 
             End If
             Try
-                MyClient.DownloadFile("http://www.updates.example/LiveUpdate/CheckNet.xml", Application.StartupPath + "/Temp/CheckNet.xml")
+                MyClient.DownloadFile(My.Settings.UpdateServer & "/LiveUpdate/CheckNet.xml", Application.StartupPath + "/Temp/CheckNet.xml")
                 MyClient = Nothing
             Catch ex As Exception
 
@@ -319,7 +319,7 @@ last:
                     Directory.CreateDirectory(Application.StartupPath + "\Temp")
                 End If
                 Try
-                    WebClient.DownloadFile("http://www.updates.example/CDBLOCK/XBRL.zip", Application.StartupPath + "\Temp\XBRL.enc")
+                    WebClient.DownloadFile(My.Settings.UpdateServer & "/CDBLOCK/XBRL.zip", Application.StartupPath + "\Temp\XBRL.enc")
                     WebClient = Nothing
 
                 Catch ex As Exception

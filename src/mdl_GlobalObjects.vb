@@ -33,7 +33,7 @@ Module mdl_GlobalObjects
     Public obj_frm_delcomp As Frm_DelCompany
     Public obj_frm_confirmpwd As Frm_ConfirmPWD
     Public obj_Frm_TagMapNodes As Frm_TagMapNodes
-    Public obj_frm_Note As frm_Note
+    Public obj_frm_Note As Frm_TagMapNodes
     Public obj_frm_ShowCt As frm_ShowCtlr
     Public obj_Login As login
     Public obj_CompBackup As frm_CompBackup
