@@ -482,11 +482,11 @@ Partial Public Class Frm_CompanyMas
                 txt_Name.Text = Obj.strCompanyName.ToString
                 cmb_state.Text = Obj.strState.ToString
                 ' Only the code "PRIV" maps to Private Limited; any other code, including an empty
-                ' one, maps to Public Company.
+                ' one, maps to Public.
                 If (Obj.strPublicOrPrivate = "PRIV") Then
                     cmb_comptype.Text = "Private Limited"
                 Else
-                    cmb_comptype.Text = "Public Company"
+                    cmb_comptype.Text = "Public"
                 End If
                 Dim sarr() As String = Obj.strCompanyAddressDetails.Split(System.Convert.ToChar(&HA))
 

@@ -4,6 +4,7 @@
 
 -- One row per company; the company's own data is in Database\Comp<CompanyID>.mdb.
 CREATE TABLE Organisation (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
     CompanyID INT DEFAULT 0,
     CompanyName TEXT COLLATE NOCASE,
     Flag_N1 INT DEFAULT 0,
