@@ -18,7 +18,15 @@ Public Class XBRL
     Public Shared Property CDKey() As String = ""
     Public Shared Property RegistrationID() As String = ""
     Public Shared Property ActivationKey() As String = ""
-    Public Shared Property IsDemo() As Boolean = False
+    ' One demo flag: RemoteClass.XBRL's, which Frm_Splash sets.
+    Public Shared Property IsDemo() As Boolean
+        Get
+            Return RemoteClass.XBRL.IsDemo
+        End Get
+        Set(ByVal value As Boolean)
+            RemoteClass.XBRL.IsDemo = value
+        End Set
+    End Property
     Public Shared Property ServerName() As String = ""
     ''' <summary>
     ''' The three Int16 limits all start at -1, not zero.

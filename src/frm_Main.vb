@@ -906,7 +906,7 @@ Public Class frm_Main
             str = "Are You Sure To LogOff ?"
             If MsgBox(str, MsgBoxStyle.Question Or MsgBoxStyle.YesNoCancel Or MsgBoxStyle.SystemModal, "QUATANO !") = MsgBoxResult.Yes Then
                 Dim prc As New Process
-                prc.StartInfo.FileName = Application.StartupPath() & "\QUATANO.exe"
+                prc.StartInfo.FileName = Path.Combine(Application.StartupPath(), "QUATANO.exe")
                 obj_frm_wait = New frm_wait()
                 obj_frm_wait.Show()
                 Application.DoEvents()

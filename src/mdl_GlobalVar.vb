@@ -56,7 +56,14 @@ Module mdl_GlobalVar
 
 
     Public loginType As Boolean = False
-    Public IsDemo As Boolean = False
+    Public Property IsDemo As Boolean
+        Get
+            Return XBRL.IsDemo
+        End Get
+        Set(ByVal value As Boolean)
+            XBRL.IsDemo = value
+        End Set
+    End Property
     Public errorMessage As String = ""
     Public isParticularsFetched As Boolean = False
 
