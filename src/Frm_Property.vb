@@ -16,7 +16,7 @@ Public Class Frm_Property
     ''' </summary>
     Private mdl_Id As Integer = 0
     ''' <summary>
-    ''' Chooses the source table: "NewTagging" or "TagNotes".
+    ''' Chooses the source table: "NewTagging1" (the notes tagging form's name for itself) or "TagNotes".
     ''' </summary>
     Private FormType As String
 
@@ -38,7 +38,7 @@ Public Class Frm_Property
     Private Sub FillDetails()
         Try
             Dim dw_TagDetails As DataRow
-            If FormType = "NewTagging" Then
+            If FormType = "NewTagging1" Then
                 ' Select filters with a string such as "Id = 42" and takes the first match. If no
                 ' row matches, indexing (0) throws, and the Catch leaves the designer text in
                 ' place.

@@ -20,6 +20,10 @@ Partial Class frm_FixedAssetsExcel
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.grd_FixedAssets = New System.Windows.Forms.DataGridView()
+        Me.col_Id = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.col_Element = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.col_Current = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.col_Previous = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.btn_Save = New System.Windows.Forms.Button()
         Me.btn_Close = New System.Windows.Forms.Button()
@@ -29,12 +33,40 @@ Partial Class frm_FixedAssetsExcel
         '
         'grd_FixedAssets
         '
+        Me.grd_FixedAssets.AllowUserToAddRows = False
+        Me.grd_FixedAssets.AllowUserToDeleteRows = False
         Me.grd_FixedAssets.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.grd_FixedAssets.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.col_Id, Me.col_Element, Me.col_Current, Me.col_Previous})
         Me.grd_FixedAssets.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grd_FixedAssets.Location = New System.Drawing.Point(0, 0)
         Me.grd_FixedAssets.Name = "grd_FixedAssets"
         Me.grd_FixedAssets.Size = New System.Drawing.Size(792, 533)
         Me.grd_FixedAssets.TabIndex = 0
+        '
+        'col_Id
+        '
+        Me.col_Id.HeaderText = "Id"
+        Me.col_Id.Name = "col_Id"
+        Me.col_Id.Visible = False
+        '
+        'col_Element
+        '
+        Me.col_Element.HeaderText = "Element"
+        Me.col_Element.Name = "col_Element"
+        Me.col_Element.ReadOnly = True
+        Me.col_Element.Width = 400
+        '
+        'col_Current
+        '
+        Me.col_Current.HeaderText = "Current Year"
+        Me.col_Current.Name = "col_Current"
+        Me.col_Current.Width = 150
+        '
+        'col_Previous
+        '
+        Me.col_Previous.HeaderText = "Previous Year"
+        Me.col_Previous.Name = "col_Previous"
+        Me.col_Previous.Width = 150
         '
         'Panel1
         '
@@ -79,6 +111,10 @@ Partial Class frm_FixedAssetsExcel
 
     End Sub
     Friend WithEvents grd_FixedAssets As System.Windows.Forms.DataGridView
+    Friend WithEvents col_Id As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col_Element As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col_Current As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col_Previous As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents btn_Save As System.Windows.Forms.Button
     Friend WithEvents btn_Close As System.Windows.Forms.Button

@@ -19,7 +19,11 @@ Public Class frm_ShowReport
 
         strHtml = str
         WebBrowser1.DocumentText = str
-        WebBrowser1.ShowPrintDialog()
+        Try
+            WebBrowser1.ShowPrintDialog()
+        Catch ex As NotImplementedException
+            ' Mono's WebBrowser has no print dialog; the form still keeps the report for its Print button.
+        End Try
 
 
     End Sub
