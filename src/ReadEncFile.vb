@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Reads and writes the company's encrypted backup files (Backup\&lt;company&gt;\Ntat.dll, the
-''' notes document; Ft.dll when it is not plain XML) with the DES pair of CODEC, so EncRead
+''' notes document; FT.dll when it is not plain XML) with the DES pair of CODEC, so EncRead
 ''' returns exactly the text that EncWrite was given.
 ''' </summary>
 Public Class ReadEncFile

@@ -40,23 +40,23 @@ Partial Public Class frm_TagNotes
         ' column 3 of sheet 1 is stored as 1250 with location "5,3^1". Val turns blank or
         ' non-numeric text into 0.
         With CType(node.Tag, ArrayList)(4).Rows
-            .Add(0, Val(node.Tag.item(0).ToString), 0, Val(NullCheckString(AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Row.ToString + "," + AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Column.ToString + "^" + AxSpreadsheet1.ActiveSheet.Index.ToString, ReasonList(0), ReasonList(1))
+            .Add(0, Val(node.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Row.ToString + "," + AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Column.ToString + "^" + AxSpreadsheet1.ActiveSheet.Index.ToString, ReasonList(0), ReasonList(1))
         End With
 
         With Prevdt.Rows
-            .Add(0, Val(node.Tag.item(0).ToString), 0, Val(NullCheckString(AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Row.ToString + "," + AxSpreadsheet1.ActiveCell.Column.ToString + "^" + AxSpreadsheet1.ActiveSheet.Index.ToString, ReasonList(0), ReasonList(1))
+            .Add(0, Val(node.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Row.ToString + "," + (AxSpreadsheet1.ActiveCell.Column + AfCl).ToString + "^" + AxSpreadsheet1.ActiveSheet.Index.ToString, ReasonList(0), ReasonList(1))
         End With
 
         ' Tag item 1 holds the node's current-year rows, taken from the active cell itself.
         With CType(node.Tag, ArrayList)(1).Rows
-            .Add(0, Val(node.Tag.item(0).ToString), 0, Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row.ToString + "," + AxSpreadsheet1.ActiveCell.Column.ToString + "^" + AxSpreadsheet1.ActiveSheet.Index.ToString, ReasonList(0), ReasonList(1))
+            .Add(0, Val(node.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row.ToString + "," + AxSpreadsheet1.ActiveCell.Column.ToString + "^" + AxSpreadsheet1.ActiveSheet.Index.ToString, ReasonList(0), ReasonList(1))
         End With
 
 
         ' dt gathers the current-year rows from every node edited on this form, in the same column
         ' order as the node's own table.
         With dt.Rows
-            .Add(0, Val(node.Tag.item(0).ToString), 0, Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row.ToString + "," + AxSpreadsheet1.ActiveCell.Column.ToString + "^" + AxSpreadsheet1.ActiveSheet.Index.ToString, ReasonList(0), ReasonList(1))
+            .Add(0, Val(node.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row.ToString + "," + AxSpreadsheet1.ActiveCell.Column.ToString + "^" + AxSpreadsheet1.ActiveSheet.Index.ToString, ReasonList(0), ReasonList(1))
         End With
 
 

@@ -178,11 +178,11 @@ Partial Public Class frm_TagNotes
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Load.Click
         'To load the excel file to spreadsheet
-        'Load spreadsheet file from encrypted Ft.dll file
+        'Load spreadsheet file from encrypted FT.dll file
         Try
-            If System.IO.File.Exists(Application.StartupPath + "\Backup\" + Global_Comp + "\Ft.dll") Then
+            If System.IO.File.Exists(Application.StartupPath + "\Backup\" + Global_Comp + "\FT.dll") Then
                 '================================================================
-                'If document already saved then load file from saved Ft.dll file 
+                'If document already saved then load file from saved FT.dll file 
                 '================================================================
                 obj_frm_wait = New frm_wait
                 obj_frm_wait.Show()
@@ -193,7 +193,7 @@ Partial Public Class frm_TagNotes
                 ' plain XMLData; anything else is passed to ReadEncFile.EncRead for decryption.
                 Dim ddd As Boolean = True
                 Dim sstr_exist As String
-                sstr_exist = System.IO.File.ReadAllText(Application.StartupPath + "\Backup\" + Global_Comp + "\Ft.dll")
+                sstr_exist = System.IO.File.ReadAllText(Application.StartupPath + "\Backup\" + Global_Comp + "\FT.dll")
                 Try
                     Dim xexist As New System.Xml.XmlDocument()
                     xexist.LoadXml(sstr_exist)
@@ -204,7 +204,7 @@ Partial Public Class frm_TagNotes
                 If ddd = True Then
                     AxSpreadsheet1.XMLData = sstr_exist
                 Else
-                    AxSpreadsheet1.XMLData = objfncrd_enc.EncRead(Application.StartupPath + "\Backup\" + Global_Comp + "\Ft.dll")
+                    AxSpreadsheet1.XMLData = objfncrd_enc.EncRead(Application.StartupPath + "\Backup\" + Global_Comp + "\FT.dll")
                 End If
                 AxSpreadsheet1.DisplayToolbar = False
                 LoadTree = True

@@ -111,9 +111,9 @@ Partial Public Class frm_TagNotes
         If Directory.Exists(System.Windows.Forms.Application.StartupPath & "\Backup\" & Global_Comp) = False Then
             Directory.CreateDirectory(System.Windows.Forms.Application.StartupPath & "\Backup\" & Global_Comp)
         End If
-        ' The folder was created just above. When Ft.dll is present there, Button1_Click runs once
+        ' The folder was created just above. When FT.dll is present there, Button1_Click runs once
         ' as if clicked.
-        If File.Exists(System.Windows.Forms.Application.StartupPath & "\Backup\" & Global_Comp & "\Ft.dll") = True Then
+        If File.Exists(System.Windows.Forms.Application.StartupPath & "\Backup\" & Global_Comp & "\FT.dll") = True Then
             e1 = New System.EventArgs
             Button1_Click(sender, e1)
         End If

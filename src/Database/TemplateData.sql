@@ -725,3 +725,21 @@ UPDATE MasterTreeCalNew SET Mandatory = '0',
 INSERT INTO MasterTree SELECT * FROM MasterTreeCalNew;
 INSERT INTO MasterTreeTemplate SELECT * FROM MasterTreeCalNew;
 INSERT INTO CalculationTree SELECT * FROM MasterTreeCalNew;
+
+-- The calculation tree holds each total over the lines it adds up (with their TagWeitht): a total
+-- that comes last under its "...Abstract" heading takes the heading's place, and the last line of a
+-- schedule holds the schedule's other lines; then the totals that add up other totals.
+CREATE TEMP TABLE Tot AS SELECT h.Id AS H, t.Id AS T, h.Name LIKE '%Abstract' AS Abs
+FROM CalculationTree h JOIN CalculationTree t ON t.PatentID = h.Id
+WHERE t.DataType = 'monetary' AND t.TagOrder = (SELECT MAX(TagOrder) FROM CalculationTree WHERE PatentID = h.Id)
+    AND (t.Name = replace(h.Name, 'Abstract', '') OR (h.PatentID = 1 AND h.Name LIKE 'Schedule%'));
+UPDATE CalculationTree SET PatentID = (SELECT T FROM Tot WHERE H = CalculationTree.PatentID)
+WHERE Id NOT IN (SELECT T FROM Tot) AND PatentID IN (SELECT H FROM Tot);
+UPDATE CalculationTree SET PatentID = (SELECT h.PatentID FROM CalculationTree h JOIN Tot ON h.Id = Tot.H WHERE Tot.T = CalculationTree.Id)
+WHERE Id IN (SELECT T FROM Tot WHERE Abs);
+DELETE FROM CalculationTree WHERE Id IN (SELECT H FROM Tot WHERE Abs);
+UPDATE CalculationTree SET PatentID = 45 WHERE Id IN (1242, 44);
+UPDATE CalculationTree SET PatentID = 63 WHERE Id IN (58, 62);
+UPDATE CalculationTree SET PatentID = 612 WHERE Id IN (604, 611);
+UPDATE CalculationTree SET PatentID = 614 WHERE Id IN (612, 613);
+UPDATE CalculationTree SET PatentID = 904 WHERE Id IN (901, 902, 903);
