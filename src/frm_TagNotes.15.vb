@@ -267,10 +267,10 @@ Partial Public Class frm_TagNotes
     ''' schedule.
     ''' </summary>
     Private Sub AddScheduleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddScheduleToolStripMenuItem.Click
-        If NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "GrossBlock" Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "NetBlockAbstract" _
-        Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "AccumulatedDepreciationAmortisationImpairment" Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "NetBlock" _
-           Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "CapitalWorkinProgressNet" Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "ExpenditurePendingAllocationNet" _
-           Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "ShareFixedAssetsJointVenturesNet" Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "FixedAssets" Then
+        If NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "grossblock" Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "netblockabstract" _
+        Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "accumulateddepreciationamortisationimpairment" Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "netblock" _
+           Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "capitalworkinprogressnet" Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "expenditurependingallocationnet" _
+           Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "sharefixedassetsjointventuresnet" Or NullCheckString(Me.trv_Cal.CurrentNode.Cells(5).Value).Trim.ToLower = "fixedassets" Then
             MessageBox.Show("Please Add Schedule On Fixed Assets [Abstract]")
         Else
             AddSchedule(trv_Cal.CurrentNode)

@@ -1,0 +1,136 @@
+Imports QUATANO
+Imports System.Reflection
+
+Public Class TagDialogTests
+
+    ''' <summary>Financial Tagging opened from the main window (as in TaggingTests) with a workbook of
+    ''' these rows chosen through Select File; the AutoFill dialog is answered with the first rounding.</summary>
+    Private Shared Function Loaded(ByVal ParamArray rows() As String) As frm_TagNotes
+        Dim t As Type = GetType(TaggingTests)
+        Return t.GetMethod("Loaded", BindingFlags.NonPublic Or BindingFlags.Static, Nothing, {GetType(String())}, Nothing).Invoke(Nothing, {rows})
+    End Function
+
+    Private Shared Sub Tag(ByVal f As frm_TagNotes, ByVal id As Integer, ByVal address As String)
+        GetType(TaggingTests).GetMethod("Tag", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {f, id, address})
+    End Sub
+
+    Private Shared Sub AnswerFile(ByVal d As Form, ByVal name As String)
+        GetType(TaggingTests).GetMethod("AnswerFile", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {d, name})
+    End Sub
+
+    Private Shared Function Flag(ByVal table As String, ByVal id As Integer) As String
+        Dim t As New DataTable, a As Assembly = GetType(frm_TagNotes).Assembly
+        Dim cn As Object = Activator.CreateInstance(a.GetType("System.Data.OleDb.OleDbConnection"), ConnSTR & Global_Comp & ".mdb")
+        Activator.CreateInstance(a.GetType("System.Data.OleDb.OleDbDataAdapter"), "select * from " & table & " where " & IIf(table = "MasterTreeCalNew", "Id", "LinkId") & " = " & id, cn).Fill(t)
+        Return String.Join(",", t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(IIf(table = "MasterTreeCalNew", "Extra2", "FlagN1")).ToString)))
+    End Function
+
+    <Fact>
+    Public Sub AddScheduleNumbersALineRefusesATakenNumberAndFixedAssetLines()
+        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
+        Dim no As String = "5"
+        Const Taken As String = "Schedule No. Already Assigned , Please enter a Different Schedule No. "
+        Dim seen As New HashSet(Of Form)
+        OnDialog = Sub(d)
+                       Dim s As frm_ScheduleNo = TryCast(d, frm_ScheduleNo)
+                       If s Is Nothing Then Return
+                       If seen.Add(s) Then
+                           s.txt_Schedule.Text = no
+                           s.BeginInvoke(New MethodInvoker(AddressOf s.btn_Save.PerformClick))
+                       ElseIf Messages.Contains(Taken) Then
+                           s.btn_Close.PerformClick()
+                       End If
+                   End Sub
+        Dim nd = f.GetNodeByName("ReservesSurplus")
+        f.FocusNode(nd.Tag(0))
+        f.AddScheduleToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal("5", CStr(nd.Cells(1).Value))
+        Assert.Equal("5", Flag("MasterTreeCalNew", nd.Tag(0)))
+        Dim other = f.GetNodeByName("PaidupShareCapital")
+        f.FocusNode(other.Tag(0))
+        f.AddScheduleToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Contains(Taken, Messages)
+        Assert.Equal("", Flag("MasterTreeCalNew", other.Tag(0)))
+        Dim fa = f.GetNodeByName("FixedAssets")
+        f.FocusNode(fa.Tag(0))
+        f.AddScheduleToolStripMenuItem.PerformClick()
+        Assert.Contains("Please Add Schedule On Fixed Assets [Abstract]", Messages)
+    End Sub
+
+    <Fact>
+    Public Sub AFootNoteIsAddedThroughTheOverlayAndRemoved()
+        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
+        Tag(f, 33, "B1")
+        OnDialog = Sub(d)
+                       Dim n As frm_AddFootNote = TryCast(d, frm_AddFootNote)
+                       If n Is Nothing Then Return
+                       n.TextBox1.Text = "Issued at par"
+                       n.btn_Save.PerformClick()
+                   End Sub
+        f.FocusNode(33)
+        f.CurrentYearToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal("Issued at par", CStr(CType(f.GetNode(33).Tag(1), DataTable).Rows(0)("FootNote")))
+        f.RemoveFootNoteToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal("", Flag("LinkedAmount", 33))
+    End Sub
+
+    <Fact>
+    Public Sub HelpPrintAndExportOpenTheirWindowsAndWriteTheSheet()
+        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
+        Tag(f, 33, "B1")
+        Dim seen As New List(Of String)
+        Dim file As String = Path.Combine(Application.StartupPath, "export.xml")
+        IO.File.Delete(file)
+        OnDialog = Sub(d)
+                       seen.Add(d.GetType.Name)
+                       If TypeOf d Is frm_help Then CType(d, frm_help).btn_Close.PerformClick()
+                       If d.GetType.Name = "DialogForm" Then AnswerFile(d, file)
+                   End Sub
+        Ctl(f, "btn_help").PerformClick()
+        Pump()
+        Assert.Contains("frm_help", seen)
+        Ctl(f, "btn_Print").PerformClick()
+        Pump()
+        Assert.True(obj_frm_Report.Visible)
+        Dim grid As DataGridView = obj_frm_Report.TabControl1.TabPages(0).Controls(0)
+        Assert.True(grid.Rows.Count > 0)
+        obj_frm_Report.Close()
+        Ctl(f, "btn_Export").PerformClick()
+        Pump()
+        Dim xml As String = IO.File.ReadAllText(file)
+        Assert.Contains("Share capital", xml)
+        Assert.Contains("<Comment>" & vbLf & "            <Data>" & CStr(f.ds.Tables(0).Select("Id = 33")(0)("ActualName")) & "</Data>", xml)
+    End Sub
+    <Fact>
+    Public Sub SearchFocusesTheFoundLineAndThePlusKeyAddsTheCalculatorOperand()
+        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
+        Tag(f, 33, "B1")
+        Dim ticks As Integer
+        OnDialog = Sub(d)
+                       Dim s As Frm_NewSelectNode = TryCast(d, Frm_NewSelectNode)
+                       If s IsNot Nothing Then ticks += 1
+                       If ticks <> 3 OrElse s Is Nothing Then Return
+                       CType(Ctl(s, "txt_Search"), Control).Text = CStr(f.GetNode(34).Cells(0).Value)
+                       s.ListView1.Items(0).Selected = True
+                       s.BeginInvoke(New MethodInvoker(Sub() s.GetType.GetMethod("ListView1_DoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s, {s.ListView1, EventArgs.Empty})))
+                   End Sub
+        Ctl(f, "btn_Search").PerformClick()
+        Pump()
+        Assert.Equal(34, CInt(f.trv_Cal.CurrentNode.Tag(0)))
+        OnDialog = Sub(d)
+                       Dim c As frmCalculator1 = TryCast(d, frmCalculator1)
+                       If c Is Nothing Then Return
+                       c.txt_Operand.Text = "25"
+                       c.btn_Equal.PerformClick()
+                   End Sub
+        f.FocusNode(33)
+        f.trv_Cal.CurrentCell = f.trv_Cal.CurrentRow.Cells(2)
+        GetType(frm_TagNotes).GetMethod("trv_Cal_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.trv_Cal, New KeyEventArgs(Keys.Add)})
+        Pump()
+        Assert.Equal("525", CStr(f.GetNode(33).Cells(2).Value))
+    End Sub
+End Class
