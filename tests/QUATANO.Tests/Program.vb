@@ -15,6 +15,13 @@ Public Module Program
 
     ''' <summary>As Frm_Splash before its Start(): edition, setLocale's culture, the databases as built.</summary>
     Public Sub Begin()
+        ' Windows of an earlier test go, without their closing prompts. A dialog that closes while Mono still shows
+        ' it leaves its modal loop's context behind, whose disposed form breaks every later window: cleared too.
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+        Dim mwf As Type = GetType(Application).GetNestedType("MWFThread", BindingFlags.NonPublic)
+        mwf.GetProperty("Context").SetValue(mwf.GetProperty("Current").GetValue(Nothing, Nothing), Nothing, Nothing)
         Messages.Clear()
         Answer = DialogResult.Yes
         OnDialog = Nothing
@@ -28,6 +35,7 @@ Public Module Program
             File.Delete(f)
         Next
         File.Copy(Path.Combine(Built, "Database", "WCORG.mdb"), Path.Combine(db, "WCORG.mdb"), True)
+        File.Copy(Path.Combine(Built, "Config", "liveupdate.xml"), Path.Combine(Application.StartupPath, "Config", "liveupdate.xml"), True)
         File.Delete(Path.Combine(Application.StartupPath, "LastComp.txt"))
         If Directory.Exists(Path.Combine(Application.StartupPath, "Backup")) Then Directory.Delete(Path.Combine(Application.StartupPath, "Backup"), True)
         If Watch Is Nothing Then
