@@ -743,3 +743,7 @@ UPDATE CalculationTree SET PatentID = 63 WHERE Id IN (58, 62);
 UPDATE CalculationTree SET PatentID = 612 WHERE Id IN (604, 611);
 UPDATE CalculationTree SET PatentID = 614 WHERE Id IN (612, 613);
 UPDATE CalculationTree SET PatentID = 904 WHERE Id IN (901, 902, 903);
+-- Only numbers are amounts: the calculation tree keeps the numeric lines and the headings above them.
+WITH RECURSIVE k(Id) AS (SELECT Id FROM CalculationTree WHERE DataType IN ('monetary', 'shares', 'pure', 'decimal')
+    UNION SELECT c.PatentID FROM CalculationTree c JOIN k ON c.Id = k.Id)
+DELETE FROM CalculationTree WHERE Id NOT IN (SELECT Id FROM k);

@@ -361,6 +361,8 @@ Public Class GenerateTests
         Assert.Equal(6000.0, amount("PreviousLinkedAmount", 65))
         Assert.Equal(6000.0, amount("PreviousLinkedAmount", 229))
         Assert.Equal(0.4, amount("LinkedAmount", 73))
+        Assert.Equal(0, Sql("select * from LinkedAmount where LinkId = 4211").Rows.Count)
+        Assert.Equal("20100401", Sql("select Data from NotesToAccount where LinkId = 4211 and Flag1 = 2011").Rows(0)(0))
         Dim notes As DataTable = Sql("select ParentTupleID, GroupId, Data, Flag1 from NotesToAccount where TagName = 'ValueOfPaidUpShares'")
         Assert.Equal({174.0, 1.0, 2011.0}, {CDbl(notes.Rows(0)(0)), CDbl(notes.Rows(0)(1)), CDbl(notes.Rows(0)(3))})
         Assert.Equal("7500", notes.Rows(0)(2))
