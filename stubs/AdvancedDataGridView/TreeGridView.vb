@@ -97,6 +97,40 @@ Namespace Global.AdvancedDataGridView
             MyBase.OnColumnAdded(e)
         End Sub
 
+        ' As in .NET, moving to another cell of the current row neither leaves nor enters the row
+        ' (Mono raises RowLeave and RowEnter for it).
+        Private _sameRow As Boolean
+
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            _sameRow = rowIndex = CurrentCellAddress.Y
+            Try
+                Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+            Finally
+                _sameRow = False
+            End Try
+        End Function
+
+        Protected Overrides Sub OnRowEnter(ByVal e As DataGridViewCellEventArgs)
+            If Not _sameRow Then MyBase.OnRowEnter(e)
+        End Sub
+
+        Protected Overrides Sub OnRowLeave(ByVal e As DataGridViewCellEventArgs)
+            If Not _sameRow Then MyBase.OnRowLeave(e)
+        End Sub
+
+        ' As in .NET, a cell made editable in a read-only column leaves the column editable and its
+        ' other cells read-only one by one (Mono keeps the whole column read-only).
+        Protected Overrides Sub OnCellStateChanged(ByVal e As DataGridViewCellStateChangedEventArgs)
+            MyBase.OnCellStateChanged(e)
+            Dim column As DataGridViewColumn = Columns(e.Cell.ColumnIndex)
+            If column.ReadOnly AndAlso Not e.Cell.ReadOnly Then
+                For Each r As DataGridViewRow In Rows
+                    If r.Index <> e.Cell.RowIndex Then r.Cells(column.Index).ReadOnly = True
+                Next
+                column.ReadOnly = False
+            End If
+        End Sub
+
         ' A click on the +/- box left of a node's text expands or collapses it.
         Protected Overrides Sub OnCellMouseDown(ByVal e As DataGridViewCellMouseEventArgs)
             If e.RowIndex >= 0 AndAlso e.ColumnIndex = TreeColumnIndex AndAlso e.Button = MouseButtons.Left Then

@@ -60,7 +60,7 @@ Public Class TagDialogTests
     End Sub
 
     <Fact>
-    Public Sub AFootNoteIsAddedThroughTheOverlayAndRemoved()
+    Public Sub AFootNoteIsAddedThroughTheOverlayEditedAndRemoved()
         Dim f As frm_TagNotes = Loaded("Share capital|500|450")
         Tag(f, 33, "B1")
         OnDialog = Sub(d)
@@ -73,6 +73,18 @@ Public Class TagDialogTests
         f.CurrentYearToolStripMenuItem.PerformClick()
         Pump()
         Assert.Equal("Issued at par", CStr(CType(f.GetNode(33).Tag(1), DataTable).Rows(0)("FootNote")))
+        Dim shown As String = ""
+        OnDialog = Sub(d)
+                       Dim n As frm_AddFootNote = TryCast(d, frm_AddFootNote)
+                       If n Is Nothing Then Return
+                       shown = n.TextBox1.Text
+                       n.TextBox1.Text = "Issued at a premium"
+                       n.btn_Save.PerformClick()
+                   End Sub
+        f.ToolStripMenuItem2.PerformClick()
+        Pump()
+        Assert.Equal("Issued at par", shown)
+        Assert.Equal("Issued at a premium", Flag("LinkedAmount", 33))
         f.RemoveFootNoteToolStripMenuItem.PerformClick()
         Pump()
         Assert.Equal("", Flag("LinkedAmount", 33))
@@ -132,5 +144,108 @@ Public Class TagDialogTests
         GetType(frm_TagNotes).GetMethod("trv_Cal_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.trv_Cal, New KeyEventArgs(Keys.Add)})
         Pump()
         Assert.Equal("525", CStr(f.GetNode(33).Cells(2).Value))
+    End Sub
+    Private Shared Function Saved(ByVal id As Integer) As String
+        Return GetType(TaggingTests).GetMethod("Saved", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {id})
+    End Function
+
+    Private Shared Function Cell(ByVal f As frm_TagNotes, ByVal address As String) As OWC11._Range
+        Return f.AxSpreadsheet1.ActiveSheet.Range(address)
+    End Function
+
+    Private Shared Function Shown(ByVal f As frm_TagNotes, ByVal id As Integer) As String
+        Return GetType(TaggingTests).GetMethod("Shown", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {f, id})
+    End Function
+
+    <Fact>
+    Public Sub GoToScheduleFollowsTheLinkAndRemoveScheduleUnlinksBothSides()
+        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
+        Dim nd = f.GetNodeByName("ReservesSurplus")
+        f.FocusNode(nd.Tag(0))
+        f.GoToScheduleToolStripMenuItem.PerformClick()
+        Assert.Contains("Please Add Schedule First.", Messages)
+        OnDialog = Sub(d)
+                       Dim s As frm_ScheduleNo = TryCast(d, frm_ScheduleNo)
+                       If s Is Nothing OrElse s.txt_Schedule.Text = "7" Then Return
+                       s.txt_Schedule.Text = "7"
+                       s.BeginInvoke(New MethodInvoker(AddressOf s.btn_Save.PerformClick))
+                   End Sub
+        f.AddScheduleToolStripMenuItem.PerformClick()
+        Pump()
+        Dim schedule As Integer = CInt(f.ds.Tables(0).Select("Id = " & nd.Tag(0))(0)("ScheduleOf"))
+        f.FocusNode(nd.Tag(0))
+        f.GoToScheduleToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal(schedule, CInt(f.trv_Cal.CurrentNode.Tag(0)))
+        Assert.StartsWith("Schedule - 7 [", CStr(f.trv_Cal.CurrentNode.Cells(0).Value))
+        f.FocusNode(nd.Tag(0))
+        Answer = DialogResult.No
+        f.RemoveLinkedScheduleToolStripMenuItem.PerformClick()
+        Assert.Equal("7", Flag("MasterTreeCalNew", nd.Tag(0)))
+        Answer = DialogResult.Yes
+        f.RemoveLinkedScheduleToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal(" ", Flag("MasterTreeCalNew", nd.Tag(0)))
+        Assert.Equal(" ", Flag("MasterTreeCalNew", schedule))
+        Assert.Equal("", CStr(f.GetNode(nd.Tag(0)).Cells(1).Value))
+        Assert.DoesNotContain("Schedule - 7", CStr(f.GetNode(schedule).Cells(0).Value))
+    End Sub
+
+    <Fact>
+    Public Sub PropertiesShowTheElementThroughTheOverlay()
+        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
+        Dim shown As New List(Of String)
+        OnDialog = Sub(d)
+                       Dim p As Frm_Property = TryCast(d, Frm_Property)
+                       If p Is Nothing Then Return
+                       shown.AddRange({p.lbl_Name.Text, p.lbl_DataType.Text, p.Lbl_PeriodType.Text, p.lbl_BalanceType.Text})
+                       p.Close()
+                   End Sub
+        f.FocusNode(33)
+        f.PropertiesToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal({"PaidupShareCapital", "monetary", "instant", "credit"}, shown)
+        Assert.False(obj_Frm_Opacity.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ViewDetailsShowsTheLinksAndItsEditsComeBackToTheLineAndItsTotals()
+        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
+        Tag(f, 33, "B1")
+        Dim rows As New List(Of String)
+        OnDialog = Sub(d)
+                       Dim s As Frm_ShowDetails = TryCast(d, Frm_ShowDetails)
+                       If s Is Nothing Then Return
+                       rows.Add(String.Join("|", {0, 1, 2}.Select(Function(c) CStr(s.dgv_Detail.Rows(0).Cells(c).Value))))
+                       s.dgv_Detail.Rows(0).Cells(1).Value = "600"
+                       s.btn_Save.PerformClick()
+                   End Sub
+        f.FocusNode(33)
+        f.ViewDetailsToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal({"Share capital|500|450"}, rows)
+        Assert.Equal("600|450|Share capital", Shown(f, 33))
+        Assert.Equal("600|450|", Shown(f, 41))
+        Assert.Equal("600||Share capital|1,1^1 ; 450|1,3^1|Share capital|1,1^1", Saved(33))
+        Assert.Equal(0, CInt(Cell(f, "B1").Interior.ColorIndex))
+    End Sub
+
+    <Fact>
+    Public Sub F2OpensTheAmountsOfALeafAndTheEditIsSavedAndRolledUp()
+        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
+        Tag(f, 33, "B1")
+        f.FocusNode(35)
+        GetType(frm_TagNotes).GetMethod("frm_TagNotes_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, New KeyEventArgs(Keys.F2)})
+        Assert.True(f.GetNode(35).Cells(2).ReadOnly)
+        f.FocusNode(33)
+        GetType(frm_TagNotes).GetMethod("frm_TagNotes_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, New KeyEventArgs(Keys.F2)})
+        Assert.False(f.GetNode(33).Cells(2).ReadOnly)
+        Assert.Same(f.GetNode(33).Cells(2), f.trv_Cal.CurrentCell)
+        f.trv_Cal.Focus()
+        f.trv_Cal.EditingControl.Text = "900"
+        f.trv_Cal.EndEdit()
+        Pump()
+        Assert.Equal("900||Share capital| ; 450|1,3^1|Share capital|1,1^1", Saved(33))
+        Assert.Equal("900|", Shown(f, 41).Substring(0, 4))
     End Sub
 End Class

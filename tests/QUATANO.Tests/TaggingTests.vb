@@ -142,7 +142,7 @@ Public Class TaggingTests
             Dim t As New DataTable
             Dim cn As Object = Activator.CreateInstance(a.GetType("System.Data.OleDb.OleDbConnection"), ConnSTR & Global_Comp & ".mdb")
             Activator.CreateInstance(a.GetType("System.Data.OleDb.OleDbDataAdapter"), "select * from " & table & " where LinkId = " & id & " order by Id", cn).Fill(t)
-            rows.AddRange(t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Amount1")) & "|" & CStr(r("Relation1")) & "|" & CStr(r("LabelName")) & "|" & CStr(r("LabelRelation"))))
+            rows.AddRange(t.Rows.Cast(Of DataRow).Select(Function(r) r("Amount1").ToString & "|" & r("Relation1").ToString & "|" & r("LabelName").ToString & "|" & r("LabelRelation").ToString))
         Next
         Return String.Join(" ; ", rows)
     End Function
