@@ -68,6 +68,18 @@ Friend Module SsUtil
     Const NsSs As String = "urn:schemas-microsoft-com:office:spreadsheet"
     Const NsX As String = "urn:schemas-microsoft-com:office:excel"
     ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
+    ''' <summary>The cells of a block {r1, c1, r2, c2} counted by rows ("r"), by columns ("k") or one by one.</summary>
+    Function BlockCount(b() As Integer, mode As Char) As Integer
+        Dim rows As Integer = b(2) - b(0) + 1, cols As Integer = b(3) - b(1) + 1
+        Return If(mode = "r"c, rows, If(mode = "k"c, cols, rows * cols))
+    End Function
+
+    ''' <summary>The index-th column (from 1) of a block.</summary>
+    Function BlockColumn(b() As Integer, index As Object) As Integer()
+        Dim c As Integer = b(1) + CInt(index) - 1
+        Return {b(0), c, b(2), c}
+    End Function
+
     ' Excel's default palette, ColorIndex 1 to 56.
     ReadOnly Palette() As String = ("000000 FFFFFF FF0000 00FF00 0000FF FFFF00 FF00FF 00FFFF 800000 008000 000080 808000 800080 008080 C0C0C0 808080 " &
         "9999FF 993366 FFFFCC CCFFFF 660066 FF8080 0066CC CCCCFF 000080 FF00FF FFFF00 00FFFF 800080 800000 008080 0000FF " &

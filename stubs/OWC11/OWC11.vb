@@ -206,16 +206,13 @@ Namespace OWC11
 
         Public ReadOnly Property Columns(Optional Index As Object = Nothing) As _Range
             Get
-                If Index Is Nothing Then Return New _Range(Ws, B, "k"c)
-                Dim c As Integer = B(1) + CInt(Index) - 1
-                Return New _Range(Ws, {B(0), c, B(2), c}, "k"c)
+                Return New _Range(Ws, If(Index Is Nothing, B, BlockColumn(B, Index)), "k"c)
             End Get
         End Property
 
         Public ReadOnly Property Count As Integer
             Get
-                Dim rows As Integer = B(2) - B(0) + 1, cols As Integer = B(3) - B(1) + 1
-                Return If(Mode = "r"c, rows, If(Mode = "k"c, cols, rows * cols))
+                Return BlockCount(B, Mode)
             End Get
         End Property
 
