@@ -158,37 +158,43 @@ Public Class TagDialogTests
     End Function
 
     <Fact>
-    Public Sub GoToScheduleFollowsTheLinkAndRemoveScheduleUnlinksBothSides()
+    Public Sub ScheduleIsRenamedGoneToAndRemovedFromBothSides()
         Dim f As frm_TagNotes = Loaded("Share capital|500|450")
         Dim nd = f.GetNodeByName("ReservesSurplus")
         f.FocusNode(nd.Tag(0))
         f.GoToScheduleToolStripMenuItem.PerformClick()
         Assert.Contains("Please Add Schedule First.", Messages)
+        Dim no As String = "7"
         OnDialog = Sub(d)
                        Dim s As frm_ScheduleNo = TryCast(d, frm_ScheduleNo)
-                       If s Is Nothing OrElse s.txt_Schedule.Text = "7" Then Return
-                       s.txt_Schedule.Text = "7"
+                       If s Is Nothing OrElse s.txt_Schedule.Text = no Then Return
+                       s.txt_Schedule.Text = no
                        s.BeginInvoke(New MethodInvoker(AddressOf s.btn_Save.PerformClick))
                    End Sub
         f.AddScheduleToolStripMenuItem.PerformClick()
         Pump()
         Dim schedule As Integer = CInt(f.ds.Tables(0).Select("Id = " & nd.Tag(0))(0)("ScheduleOf"))
+        no = "8"
+        f.FocusNode(nd.Tag(0))
+        f.AddScheduleToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal("8", Flag("MasterTreeCalNew", nd.Tag(0)))
         f.FocusNode(nd.Tag(0))
         f.GoToScheduleToolStripMenuItem.PerformClick()
         Pump()
         Assert.Equal(schedule, CInt(f.trv_Cal.CurrentNode.Tag(0)))
-        Assert.StartsWith("Schedule - 7 [", CStr(f.trv_Cal.CurrentNode.Cells(0).Value))
+        Assert.StartsWith("Schedule - 8 [", CStr(f.trv_Cal.CurrentNode.Cells(0).Value))
         f.FocusNode(nd.Tag(0))
         Answer = DialogResult.No
         f.RemoveLinkedScheduleToolStripMenuItem.PerformClick()
-        Assert.Equal("7", Flag("MasterTreeCalNew", nd.Tag(0)))
+        Assert.Equal("8", Flag("MasterTreeCalNew", nd.Tag(0)))
         Answer = DialogResult.Yes
         f.RemoveLinkedScheduleToolStripMenuItem.PerformClick()
         Pump()
         Assert.Equal(" ", Flag("MasterTreeCalNew", nd.Tag(0)))
         Assert.Equal(" ", Flag("MasterTreeCalNew", schedule))
         Assert.Equal("", CStr(f.GetNode(nd.Tag(0)).Cells(1).Value))
-        Assert.DoesNotContain("Schedule - 7", CStr(f.GetNode(schedule).Cells(0).Value))
+        Assert.DoesNotContain("Schedule - 8", CStr(f.GetNode(schedule).Cells(0).Value))
     End Sub
 
     <Fact>
