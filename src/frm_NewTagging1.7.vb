@@ -400,8 +400,6 @@ Partial Public Class frm_NewTagging1
         If trv_Cal.CurrentNode.Cells(1).Value.ToString.ToLower.Trim <> "nonnum:textBlock".ToLower.Trim And trv_Cal.CurrentNode.Cells(1).Value.ToString.ToLower.Trim <> "string".ToLower.Trim Then
             trv_Cal.CurrentNode.Cells(2).ReadOnly = False
             trv_Cal.CurrentCell = trv_Cal.CurrentNode.Cells(2)
-            ' Mono keeps every cell of a read-only row (RowEnter makes it so) read-only.
-            trv_Cal.CurrentRow.ReadOnly = False
         Else
             SelectedRowIndex = trv_Cal.CurrentRow.Index
             btn_Save.Visible = True

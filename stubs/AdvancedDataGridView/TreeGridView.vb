@@ -118,14 +118,21 @@ Namespace Global.AdvancedDataGridView
             If Not _sameRow Then MyBase.OnRowLeave(e)
         End Sub
 
-        ' As in .NET, a cell made editable in a read-only column leaves the column editable and its
-        ' other cells read-only one by one (Mono keeps the whole column read-only).
+        ' As in .NET, a cell made editable in a read-only row or column leaves that row or column
+        ' editable and its other cells read-only one by one (Mono keeps them read-only as a whole).
         Protected Overrides Sub OnCellStateChanged(ByVal e As DataGridViewCellStateChangedEventArgs)
             MyBase.OnCellStateChanged(e)
-            Dim column As DataGridViewColumn = Columns(e.Cell.ColumnIndex)
-            If column.ReadOnly AndAlso Not e.Cell.ReadOnly Then
+            If e.Cell.ReadOnly Then Return
+            Dim row As DataGridViewRow = e.Cell.OwningRow, column As DataGridViewColumn = e.Cell.OwningColumn
+            If row.ReadOnly Then
+                For Each c As DataGridViewCell In row.Cells
+                    If c IsNot e.Cell Then c.ReadOnly = True
+                Next
+                row.ReadOnly = False
+            End If
+            If column.ReadOnly Then
                 For Each r As DataGridViewRow In Rows
-                    If r.Index <> e.Cell.RowIndex Then r.Cells(column.Index).ReadOnly = True
+                    If r IsNot row Then r.Cells(column.Index).ReadOnly = True
                 Next
                 column.ReadOnly = False
             End If
