@@ -3,21 +3,6 @@ Imports System.Reflection
 
 Public Class TagDialogTests
 
-    ''' <summary>Financial Tagging opened from the main window (as in TaggingTests) with a workbook of
-    ''' these rows chosen through Select File; the AutoFill dialog is answered with the first rounding.</summary>
-    Private Shared Function Loaded(ByVal ParamArray rows() As String) As frm_TagNotes
-        Dim t As Type = GetType(TaggingTests)
-        Return t.GetMethod("Loaded", BindingFlags.NonPublic Or BindingFlags.Static, Nothing, {GetType(String())}, Nothing).Invoke(Nothing, {rows})
-    End Function
-
-    Private Shared Sub Tag(ByVal f As frm_TagNotes, ByVal id As Integer, ByVal address As String)
-        GetType(TaggingTests).GetMethod("Tag", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {f, id, address})
-    End Sub
-
-    Private Shared Sub AnswerFile(ByVal d As Form, ByVal name As String)
-        GetType(TaggingTests).GetMethod("AnswerFile", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {d, name})
-    End Sub
-
     Private Shared Function Flag(ByVal table As String, ByVal id As Integer) As String
         Dim t As New DataTable, a As Assembly = GetType(frm_TagNotes).Assembly
         Dim cn As Object = Activator.CreateInstance(a.GetType("System.Data.OleDb.OleDbConnection"), ConnSTR & Global_Comp & ".mdb")
@@ -27,7 +12,7 @@ Public Class TagDialogTests
 
     <Fact>
     Public Sub AddScheduleNumbersALineRefusesATakenNumberAndFixedAssetLines()
-        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
+        Dim f As frm_TagNotes = TaggingTests.Loaded("Share capital|500|450")
         Dim no As String = "5"
         Const Taken As String = "Schedule No. Already Assigned , Please enter a Different Schedule No. "
         Dim seen As New HashSet(Of Form)
@@ -61,8 +46,8 @@ Public Class TagDialogTests
 
     <Fact>
     Public Sub AFootNoteIsAddedThroughTheOverlayEditedAndRemoved()
-        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
-        Tag(f, 33, "B1")
+        Dim f As frm_TagNotes = TaggingTests.Loaded("Share capital|500|450")
+        TaggingTests.Tag(f, 33, "B1")
         OnDialog = Sub(d)
                        Dim n As frm_AddFootNote = TryCast(d, frm_AddFootNote)
                        If n Is Nothing Then Return
@@ -92,15 +77,15 @@ Public Class TagDialogTests
 
     <Fact>
     Public Sub HelpPrintAndExportOpenTheirWindowsAndWriteTheSheet()
-        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
-        Tag(f, 33, "B1")
+        Dim f As frm_TagNotes = TaggingTests.Loaded("Share capital|500|450")
+        TaggingTests.Tag(f, 33, "B1")
         Dim seen As New List(Of String)
         Dim file As String = Path.Combine(Application.StartupPath, "export.xml")
         IO.File.Delete(file)
         OnDialog = Sub(d)
                        seen.Add(d.GetType.Name)
                        If TypeOf d Is frm_help Then CType(d, frm_help).btn_Close.PerformClick()
-                       If d.GetType.Name = "DialogForm" Then AnswerFile(d, file)
+                       If d.GetType.Name = "DialogForm" Then TaggingTests.AnswerFile(d, file)
                    End Sub
         Ctl(f, "btn_help").PerformClick()
         Pump()
@@ -119,8 +104,8 @@ Public Class TagDialogTests
     End Sub
     <Fact>
     Public Sub SearchFocusesTheFoundLineAndThePlusKeyAddsTheCalculatorOperand()
-        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
-        Tag(f, 33, "B1")
+        Dim f As frm_TagNotes = TaggingTests.Loaded("Share capital|500|450")
+        TaggingTests.Tag(f, 33, "B1")
         Dim ticks As Integer
         OnDialog = Sub(d)
                        Dim s As Frm_NewSelectNode = TryCast(d, Frm_NewSelectNode)
@@ -145,21 +130,9 @@ Public Class TagDialogTests
         Pump()
         Assert.Equal("525", CStr(f.GetNode(33).Cells(2).Value))
     End Sub
-    Private Shared Function Saved(ByVal id As Integer) As String
-        Return GetType(TaggingTests).GetMethod("Saved", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {id})
-    End Function
-
-    Private Shared Function Cell(ByVal f As frm_TagNotes, ByVal address As String) As OWC11._Range
-        Return f.AxSpreadsheet1.ActiveSheet.Range(address)
-    End Function
-
-    Private Shared Function Shown(ByVal f As frm_TagNotes, ByVal id As Integer) As String
-        Return GetType(TaggingTests).GetMethod("Shown", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {f, id})
-    End Function
-
     <Fact>
     Public Sub ScheduleIsRenamedGoneToAndRemovedFromBothSides()
-        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
+        Dim f As frm_TagNotes = TaggingTests.Loaded("Share capital|500|450")
         Dim nd = f.GetNodeByName("ReservesSurplus")
         f.FocusNode(nd.Tag(0))
         f.GoToScheduleToolStripMenuItem.PerformClick()
@@ -199,7 +172,7 @@ Public Class TagDialogTests
 
     <Fact>
     Public Sub PropertiesShowTheElementThroughTheOverlay()
-        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
+        Dim f As frm_TagNotes = TaggingTests.Loaded("Share capital|500|450")
         Dim shown As New List(Of String)
         OnDialog = Sub(d)
                        Dim p As Frm_Property = TryCast(d, Frm_Property)
@@ -216,8 +189,8 @@ Public Class TagDialogTests
 
     <Fact>
     Public Sub ViewDetailsShowsTheLinksAndItsEditsComeBackToTheLineAndItsTotals()
-        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
-        Tag(f, 33, "B1")
+        Dim f As frm_TagNotes = TaggingTests.Loaded("Share capital|500|450")
+        TaggingTests.Tag(f, 33, "B1")
         Dim rows As New List(Of String)
         OnDialog = Sub(d)
                        Dim s As Frm_ShowDetails = TryCast(d, Frm_ShowDetails)
@@ -230,16 +203,16 @@ Public Class TagDialogTests
         f.ViewDetailsToolStripMenuItem.PerformClick()
         Pump()
         Assert.Equal({"Share capital|500|450"}, rows)
-        Assert.Equal("600|450|Share capital", Shown(f, 33))
-        Assert.Equal("600|450|", Shown(f, 41))
-        Assert.Equal("600||Share capital|1,1^1 ; 450|1,3^1|Share capital|1,1^1", Saved(33))
-        Assert.Equal(0, CInt(Cell(f, "B1").Interior.ColorIndex))
+        Assert.Equal("600|450|Share capital", TaggingTests.Shown(f, 33))
+        Assert.Equal("600|450|", TaggingTests.Shown(f, 41))
+        Assert.Equal("600||Share capital|1,1^1 ; 450|1,3^1|Share capital|1,1^1", TaggingTests.Saved(33))
+        Assert.Equal(0, CInt(TaggingTests.Cell(f, "B1").Interior.ColorIndex))
     End Sub
 
     <Fact>
     Public Sub F2OpensTheAmountsOfALeafAndTheEditIsSavedAndRolledUp()
-        Dim f As frm_TagNotes = Loaded("Share capital|500|450")
-        Tag(f, 33, "B1")
+        Dim f As frm_TagNotes = TaggingTests.Loaded("Share capital|500|450")
+        TaggingTests.Tag(f, 33, "B1")
         f.FocusNode(35)
         GetType(frm_TagNotes).GetMethod("frm_TagNotes_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, New KeyEventArgs(Keys.F2)})
         Assert.True(f.GetNode(35).Cells(2).ReadOnly)
@@ -251,7 +224,7 @@ Public Class TagDialogTests
         f.trv_Cal.EditingControl.Text = "900"
         f.trv_Cal.EndEdit()
         Pump()
-        Assert.Equal("900||Share capital| ; 450|1,3^1|Share capital|1,1^1", Saved(33))
-        Assert.Equal("900|", Shown(f, 41).Substring(0, 4))
+        Assert.Equal("900||Share capital| ; 450|1,3^1|Share capital|1,1^1", TaggingTests.Saved(33))
+        Assert.Equal("900|", TaggingTests.Shown(f, 41).Substring(0, 4))
     End Sub
 End Class

@@ -36,7 +36,7 @@ Public Class TaggingTests
     End Function
 
     ''' <summary>Answers the open/save file dialog that is showing with a file name (Nothing cancels it).</summary>
-    Private Shared Sub AnswerFile(ByVal f As Form, ByVal name As String)
+    Friend Shared Sub AnswerFile(ByVal f As Form, ByVal name As String)
         Dim owner As FileDialog = TryCast(f.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), FileDialog)
         Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
         If name Is Nothing Then
@@ -96,7 +96,7 @@ Public Class TaggingTests
         Return f
     End Function
 
-    Private Shared Function Loaded(ByVal ParamArray rows() As String) As frm_TagNotes
+    Friend Shared Function Loaded(ByVal ParamArray rows() As String) As frm_TagNotes
         Return Loaded(0, rows)
     End Function
 
@@ -113,18 +113,18 @@ Public Class TaggingTests
     End Sub
 
     ''' <summary>Selects a cell of the sheet and double-clicks the element with that Id in the tree.</summary>
-    Private Shared Sub Tag(ByVal f As frm_TagNotes, ByVal id As Integer, ByVal address As String)
+    Friend Shared Sub Tag(ByVal f As frm_TagNotes, ByVal id As Integer, ByVal address As String)
         f.FocusNode(id)
         Cell(f, address).Select()
         Run(f, "trv_Cal_CellDoubleClick", f.trv_Cal, New DataGridViewCellEventArgs(0, f.trv_Cal.CurrentRow.Index))
     End Sub
 
-    Private Shared Function Cell(ByVal f As frm_TagNotes, ByVal address As String) As OWC11._Range
+    Friend Shared Function Cell(ByVal f As frm_TagNotes, ByVal address As String) As OWC11._Range
         Return f.AxSpreadsheet1.ActiveSheet.Range(address)
     End Function
 
     ''' <summary>A node's current-year, previous-year and label cells.</summary>
-    Private Shared Function Shown(ByVal f As frm_TagNotes, ByVal id As Integer) As String
+    Friend Shared Function Shown(ByVal f As frm_TagNotes, ByVal id As Integer) As String
         Dim n As AdvancedDataGridView.TreeGridNode = f.GetNode(id)
         Return CStr(n.Cells(2).Value) & "|" & CStr(n.Cells(3).Value) & "|" & CStr(n.Cells(4).Value)
     End Function
@@ -136,7 +136,7 @@ Public Class TaggingTests
 
     ''' <summary>The saved links of an element: "amount|cell|label|label cell" per row, current year then
     ''' previous year, read from the company database through the program's OleDb stand-in.</summary>
-    Private Shared Function Saved(ByVal id As Integer) As String
+    Friend Shared Function Saved(ByVal id As Integer) As String
         Dim rows As New List(Of String), a As Reflection.Assembly = GetType(frm_TagNotes).Assembly
         For Each table As String In {"LinkedAmount", "PreviousLinkedAmount"}
             Dim t As New DataTable
