@@ -137,11 +137,7 @@ Module mdl_GlobalFunctions
     ''' The name trimmed, with blanks as underscores and without characters a file name cannot hold.
     ''' </summary>
     Private Function FileNamePart(ByVal Name As String) As String
-        Dim s As String = NullCheckString(Name).Trim.Replace(" ", "_")
-        For Each ch As Char In Path.GetInvalidFileNameChars
-            s = s.Replace(ch, "")
-        Next
-        Return Regex.Replace(s, "[\\/:*?""<>|]", "")
+        Return Regex.Replace(NullCheckString(Name).Trim.Replace(" ", "_"), "[\\/:*?""<>|\x00-\x1F]", "")
     End Function
 
 End Module
