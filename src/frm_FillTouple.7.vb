@@ -322,6 +322,7 @@ Partial Public Class frm_FillTouple
         ' Index 0, or no selection, just clears the sheet.
         If cmb_year.SelectedIndex <= 0 Then
             ClearSheet()
+            obj_frm_wait.Close()
             Exit Sub
         End If
         ClearSheet()

@@ -257,6 +257,7 @@ Public Class GenerateTests
         Dim f As frm_FillTouple = obj_Filltouple
         ShareRow(f.ExcelObj, 5, "Equity", "10", "1000", "10", "1200", "10", "800", "10", "750")
         f.cmb_year.SelectedIndex = 0
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(w) TypeOf w Is frm_wait AndAlso w.Visible)
         f.btn_Save.PerformClick()
         f.cmb_year.SelectedIndex = 1
         ShareRow(f.ExcelObj, 5, "Equity", "10", "1000", "10", "1200", "10", "800", "10", "750")
