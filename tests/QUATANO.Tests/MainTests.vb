@@ -114,26 +114,33 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub ARefusedRegistrationShowsTheDuplicateNoticeAndTheExitTimer()
-        Begin()
+    Public Sub ARefusedRegistrationShowsTheDuplicateNoticeWhoseOkEndsTheProgram()
         Dim reg As String = Path.Combine(Application.StartupPath, "Settings", "Reg.enc")
-        Dim shown As String = Nothing
+        If Environment.GetEnvironmentVariable("QUATANO_NOTICE") Is Nothing Then
+            ' End stops the whole process: the check runs in a test runner of its own, which then never reaches its summary.
+            File.Delete(reg)
+            Dim i As New ProcessStartInfo("mono", "xunit.console.exe QUATANO.Tests.dll -method QUATANO.Tests.MainTests." & MethodBase.GetCurrentMethod.Name) With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Application.StartupPath}
+            i.EnvironmentVariables("QUATANO_NOTICE") = "1"
+            Dim p As Process = Process.Start(i)
+            Try
+                Assert.True(p.WaitForExit(45000)) ' well before the exit timer's 60 s
+                Assert.Equal(0, p.ExitCode)
+                Assert.DoesNotContain("Total:", p.StandardOutput.ReadToEnd)
+                Assert.True(File.Exists(reg))
+            Finally
+                If Not p.HasExited Then p.Kill()
+                File.Delete(reg)
+            End Try
+            Return
+        End If
+        Begin()
+        Dim s As New Frm_Splash
         OnDialog = Sub(f)
-                       If TypeOf f Is frmDuplicacy AndAlso shown Is Nothing Then
-                           shown = CType(f, frmDuplicacy).Label1.Text
+                       If TypeOf f Is frmDuplicacy AndAlso CType(f, frmDuplicacy).Label1.Text.Contains("already in use on another computer") AndAlso s.tmr_Exit.Enabled Then
                            f.BeginInvoke(New Action(AddressOf CType(f, frmDuplicacy).btn_Ok.PerformClick))
                        End If
                    End Sub
-        Dim s As New Frm_Splash
-        Try
-            GetType(Frm_Splash).GetMethod("ChkLastReg", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s, Nothing)
-            Assert.Contains("already in use on another computer", shown)
-            Assert.True(File.Exists(reg))
-            Assert.True(s.tmr_Exit.Enabled)
-        Finally
-            s.Dispose()
-            File.Delete(reg)
-        End Try
+        GetType(Frm_Splash).GetMethod("ChkLastReg", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s, Nothing)
     End Sub
 
     <Fact>
