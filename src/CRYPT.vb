@@ -16,7 +16,7 @@ Public Class CODEC
 
             Encrypt = Convert.ToBase64String(ms.ToArray())
         Catch ex As Exception
-            Encrypt = ex.Message 'If error occures return that error
+            Throw 'If error occures pass it on to the caller
         End Try
     End Function
     Public Shared Function Decrypt(ByVal strText As String, ByVal sDecrKey As String) As String
@@ -38,7 +38,7 @@ Public Class CODEC
 
             Decrypt = encoding.GetString(ms.ToArray)
         Catch ex As Exception
-            Decrypt = ex.Message 'If error occures return that error
+            Throw 'If error occures pass it on to the caller
         End Try
     End Function
 
@@ -60,7 +60,7 @@ Public Class CODEC
 
             Encrypt2 = Convert.ToBase64String(ms.ToArray())
         Catch ex As Exception
-            Encrypt2 = ex.Message 'If error occures return that error
+            Throw 'If error occures pass it on to the caller
         End Try
     End Function
     Public Shared Function Decrypt2(ByVal strText As String, ByVal sDecrKey As String) As String
@@ -82,7 +82,7 @@ Public Class CODEC
 
             Decrypt2 = encoding.GetString(ms.ToArray)
         Catch ex As Exception
-            Decrypt2 = ex.Message 'If error occures return that error
+            Throw 'If error occures pass it on to the caller
         End Try
     End Function
 
