@@ -172,7 +172,7 @@ Public Class ConClass
     ''' </summary>
     Public Shared Function CreateSQLConnection(ByVal DataSource As String, ByVal UserName As String, ByVal Password As String, ByVal ServerName As String) As Boolean
         Dim c As String = ""
-        c = "Server=" & ServerName & _
+        c = "Provider=SQLOLEDB;Server=" & ServerName & _
             ";Database=" & DataSource & _
             ";User ID=" & UserName & _
             ";Password=" & Password & _
