@@ -13,11 +13,12 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ds = New DataSet
-            Dim conn As New OleDbConnection(ConnSTR & "Template.mdb")
-            conn.Open()
-            Dim da As New OleDbDataAdapter("Select * From MasterTreeCalNew", conn)
-            da.Fill(ds, "MasterTreeCalNew")
-            conn.Close()
+            Using conn As New OleDbConnection(ConnSTR & "Template.mdb")
+                conn.Open()
+                Dim da As New OleDbDataAdapter("Select * From MasterTreeCalNew", conn)
+                da.Fill(ds, "MasterTreeCalNew")
+                conn.Close()
+            End Using
             ' Root rows have PatentId 0. Node text and name are both the Id, because FillTree uses
             ' the text as the parent id.
             For Each dr As DataRow In ds.Tables(0).Select("PatentId = 0")
@@ -29,7 +30,7 @@ Public Class Form1
                 FillTree(tn)
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -114,8 +115,8 @@ Public Class Form1
     ''' For each descendant tagged "1" whose ActualName contains "[abstract]" (a case-sensitive
     ''' match), finds every row whose Name equals this node's Name with "Abstract" removed. For
     ''' example, "RevenueAbstract" becomes "Revenue". Each matching Id is then marked mandatory in
-    ''' four tables. An apostrophe in the name breaks the filter, and the Catch skips the remaining
-    ''' siblings.
+    ''' four tables. Apostrophes in the name are doubled for the filter, and any exception is passed
+    ''' on to the caller.
     ''' </summary>
     Private Sub Updte1(ByVal nde As TreeNode, ByRef cmd As OleDbCommand)
         Try
@@ -123,7 +124,7 @@ Public Class Form1
             For Each tn In nde.Nodes
                 If tn.Tag = "1" And GetActualName(Val(tn.Text)).Contains("[abstract]") Then
                     'Update all the elements having the same name to Mandatory
-                    For Each drAll As DataRow In ds.Tables(0).Select("Name = '" & GetName(Val(tn.Text)).Replace("Abstract", "") & "'")
+                    For Each drAll As DataRow In ds.Tables(0).Select("Name = '" & GetName(Val(tn.Text)).Replace("Abstract", "").Replace("'", "''") & "'")
                         ' The same Id is written to all four tables, so their ids must match
                         ' MasterTreeCalNew.
                         cmd.CommandText = "Update MasterTreeCalNew set Mandatory = '1' where Id = " & Val(drAll("Id").ToString)
@@ -145,21 +146,31 @@ Public Class Form1
                 Updte1(tn, cmd)
             Next
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
     ''' <summary>
     ''' Walks only the children of the first root. The root itself is never checked. The updates go
-    ''' to the database only, so the tree tags and ds stay as loaded. "done" is shown even if Updte1
-    ''' swallowed errors.
+    ''' to the database only, so the tree tags and ds stay as loaded. "done" is shown only when Updte1
+    ''' finished without an error.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim conn As New OleDbConnection(ConnSTR & "Template.mdb")
-        Dim cmd As New OleDbCommand("", conn)
-        conn.Open()
-        Updte1(TreeView1.Nodes(0), cmd)
-        conn.Close()
+        If TreeView1.Nodes.Count = 0 Then
+            MessageBox.Show("Nothing to update")
+            Return
+        End If
+        Using conn As New OleDbConnection(ConnSTR & "Template.mdb")
+            Dim cmd As New OleDbCommand("", conn)
+            Try
+                conn.Open()
+                Updte1(TreeView1.Nodes(0), cmd)
+                conn.Close()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Return
+            End Try
+        End Using
         MessageBox.Show("done")
     End Sub
 End Class
