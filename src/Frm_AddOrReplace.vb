@@ -19,7 +19,7 @@ Public Class Frm_AddOrReplace
     ''' assign it.
     ''' </summary>
     Private Sub Frm_AddOrReplace_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dispose(True)
+        Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Dispose))
     End Sub
 
     Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
