@@ -15,7 +15,7 @@ Public Class Frm_AuditMaster
     ''' <summary>
     ''' Chooses what Save does: False inserts a new AuditMas row, True updates the row whose AuditID
     ''' is in auditId. Only the list double-click sets it True, and btn_save_Click sets it back to
-    ''' False after an update.
+    ''' False after a successful update.
     ''' </summary>
     Public update_status As Boolean = False
     ''' <summary>
@@ -102,6 +102,8 @@ Public Class Frm_AuditMaster
             End If
         Catch ex As Exception
 
+        Finally
+            con.Close()
         End Try
         ' Any exception above is swallowed, so a failed read just leaves the fields blank or
         ' partly filled.
@@ -133,11 +135,14 @@ Public Class Frm_AuditMaster
                 End If
 
             ElseIf update_status = True Then
-                ' Its success message below is shown whatever UpdateAuditData returns, and leaving
+                ' The success message is shown only when UpdateAuditData committed, and leaving
                 ' update mode makes the next Save insert again.
-                UpdateAuditData()
-                MsgBox("Data Updated Successfully")
-                update_status = False
+                If UpdateAuditData() Then
+                    MsgBox("Data Updated Successfully")
+                    update_status = False
+                Else
+                    MsgBox("Data Not Updated")
+                End If
             End If
 
             ' Reloads the list so the new or changed row appears; rows already on screen are
@@ -295,6 +300,7 @@ Public Class Frm_AuditMaster
                 ' Any exception, for instance ItemData(-1) when no state or country is selected,
                 ' rolls back both statements and leaves result False.
                 con.RollBack()
+                MsgBox("Data Not Inserted ")
             End Try
 
         Finally
@@ -326,18 +332,41 @@ Public Class Frm_AuditMaster
                 Dim ds As New DataSet
                 cmd.CommandText = "select count(*) as AuditLinking  from AuditLinking where compid=" & Global_CompId & " "
                 ds = con.GetDataSet(cmd)
-                ' With no link yet, the only change made is a link from this company to the
-                ' double-clicked auditId; the edited field values are not written in this branch.
+                ' With no link yet, the edited field values are written to the double-clicked
+                ' auditId and a link from this company to that row is added.
                 If ds.Tables(0).Rows(0).Item("AuditLinking") = 0 Then
 
                     Dim cmdInsrt As New OleDbCommand
+                    Dim cmdUpd As New OleDbCommand
+                    cmdUpd.CommandText = "update AuditMas set AuditFirm=@AuditFirm,AuditorReportName=@AuditorReportName,AddLine1=@AddLine1,AddLine2=@AddLine2,City=@City,StateCode=@StateCode,StateName=@StateName,CountryCode=@CountryCode,CountryName=@CountryName,PIN=@PIN,Email=@Email,Phone=@Phone,MembershipNum=@MembershipNum,AccountNumber=@AccountNumber where AuditID=@id"
+                    cmdUpd.CommandTimeout = 120
+                    cmdUpd.CommandType = CommandType.Text
+                    con.AddParameter(cmdUpd, "AuditFirm", txt_Name.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "AuditorReportName", txt_report.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "AddLine1", txt_AddLine1.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "AddLine2", txt_AddLine2.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "City", txt_City.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    If cmb_country.Text = "INDIA" Then
+                        con.AddParameter(cmdUpd, "StateCode", cmb_state.ItemData(cmb_state.SelectedIndex), OleDb.OleDbType.Integer, ParameterDirection.Input)
+                    Else
+                        con.AddParameter(cmdUpd, "StateCode", 111, OleDb.OleDbType.Integer, ParameterDirection.Input)
+                    End If
+                    con.AddParameter(cmdUpd, "StateName", cmb_state.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "CountryCode", cmb_country.ItemData(cmb_country.SelectedIndex), OleDb.OleDbType.Integer, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "CountryName", cmb_country.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "PIN", txt_PinCode.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "Email", txt_Email.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "Phone", txt_Phone.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "MembershipNum", txt_membership.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "AccountNumber", txt_account.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                    con.AddParameter(cmdUpd, "AuditID", auditId, OleDb.OleDbType.Integer, ParameterDirection.Input)
 
 
                     Try
                         cmdInsrt.CommandText = "insert into AuditLinking(AuditID,compID)values(@AuditID,@compID)"
                         con.AddParameter(cmdInsrt, "AuditID", auditId, OleDb.OleDbType.Integer, ParameterDirection.Input)
                         con.AddParameter(cmdInsrt, "compID", Global_CompId, OleDb.OleDbType.Integer, ParameterDirection.Input)
-                        If con.ExecuteNonQuery(cmdInsrt) Then
+                        If con.ExecuteNonQuery(cmdUpd) > 0 And con.ExecuteNonQuery(cmdInsrt) Then
                             result = True
                         End If
                         If result = True Then
@@ -402,6 +431,7 @@ Public Class Frm_AuditMaster
         Finally
             con.Close()
         End Try
+        Return result
 
     End Function
     ''close form
@@ -771,12 +801,11 @@ Public Class Frm_AuditMaster
 
     End Sub
     Private Sub Delete_AudtitMas(ByVal Delid As Integer, ByVal DatabaseName As String)
+        ConClass.CreateAccessConnection(DbFullPathName, "admin", "<db-password>", DatabaseName)
+        Dim Con As New ConClass(DatabaseName)
         Try
 
             Dim rowaffected As Integer
-
-            ConClass.CreateAccessConnection(DbFullPathName, "admin", "<db-password>", DatabaseName)
-            Dim Con As New ConClass(DatabaseName)
 
             Con.Open()
             If Not Con.IsConnectionExist Then Exit Sub
@@ -800,7 +829,9 @@ Public Class Frm_AuditMaster
                 MessageBox.Show("Record Deletion Failed", "WEB-E-XBRL", MessageBoxButtons.OK)
             End If
         Catch ex As Exception
-
+            Con.RollBack()
+        Finally
+            Con.Close()
         End Try
 
     End Sub
