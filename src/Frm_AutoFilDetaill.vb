@@ -64,10 +64,11 @@ Public Class Frm_AutoFilDetaill
                 obj_frm_TagNotes.LvlOfRounding = WebCombo1.SelectedIndex + 1
                 obj_frm_TagNotes.AutoFill = True
             End If
-            ' The dialog closes only after both updates succeed; an exception jumps to the empty
-            ' Catch and leaves it open.
+            ' The dialog closes only after both updates succeed; an exception jumps to the
+            ' Catch, which shows the error and leaves it open.
             Me.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             ' Finally closes the connection whether or not an update threw.
             If conn.State = ConnectionState.Open Then
@@ -132,7 +133,7 @@ Public Class Frm_AutoFilDetaill
                 txt_LblCol.Text = CStr(Val(dRow("LabelCol")))
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
