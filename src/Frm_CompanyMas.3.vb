@@ -20,6 +20,7 @@ Partial Public Class Frm_CompanyMas
         Dim cmd9 As New OleDbCommand
         Dim cmd10 As New OleDbCommand
         Try
+            result = False
             Dim HoldingCompany, RelatedParty, SubsidiaryCompany As Integer
             Dim ListedCompany As Integer
             Dim cmd77 As New OleDbCommand
@@ -269,14 +270,16 @@ Partial Public Class Frm_CompanyMas
             Catch ex As Exception
                 oConClsObj.RollBack()
                 oConClsObj1.RollBack()
+                Throw
             Finally
                 oConClsObj1.Close()
                 oConClsObj.Close()
+                If result = False Then System.IO.File.Delete(Application.StartupPath + "\Database\Comp" & CompanyID & ".mdb")
             End Try
         Catch ex As Exception
             MsgBox(ex.ToString())
         End Try
-
+        Return result
     End Function
 
 #End Region
