@@ -34,6 +34,7 @@ Partial Public Class Frm_CompanyMas
         Dim cmdivaruleActivityStatus As New OleDbCommand
         Dim cmdsuruleActiveRight As New OleDbCommand 
         Try
+            result = False
             Dim cmd As New OleDbCommand
             DBName = "WCORG.mdb"
             ConClass.CreateAccessConnection(DbFullPathName, "admin", "<access-db-password>", DBName)
@@ -336,6 +337,7 @@ Partial Public Class Frm_CompanyMas
                     If result = True Then
                         OrgCon.Commit()
                         Con.Commit()
+                        UpdateCompanyData = True
                     Else
                         Con.RollBack()
                         OrgCon.RollBack()
@@ -398,7 +400,7 @@ Partial Public Class Frm_CompanyMas
             Next
             cmb_country.SelectedIndex = 101
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         Finally
             Con.Close()
         End Try
@@ -422,7 +424,7 @@ Partial Public Class Frm_CompanyMas
 
 
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
 
         Finally
             conn.Close()
