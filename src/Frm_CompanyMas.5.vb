@@ -94,7 +94,7 @@ Partial Public Class Frm_CompanyMas
             CMD.CommandType = CommandType.Text
             Dim DTs As New DataSet
             DTs = DBCon.GetDataSet(CMD)
-            ' If the query returns no rows, Rows(0) throws, the empty Catch swallows it, and every
+            ' If the query returns no rows, Rows(0) throws, the Catch reports it, and every
             ' field keeps its previous text.
             txt_Name.Text = DTs.Tables(0).Rows(0).Item("CompanyName").ToString
             txt_CIN.Text = DTs.Tables(0).Rows(0).Item("CIN").ToString
@@ -172,6 +172,7 @@ Partial Public Class Frm_CompanyMas
 
 
         Catch ex As Exception
+            MsgBox(ex.Message.ToString)
         Finally
             DBCon.Close()
         End Try
