@@ -1279,7 +1279,7 @@ Partial Class Frm_CompanyMas
         Me.txt_CIN.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txt_CIN.ForeColor = System.Drawing.Color.Black
         Me.txt_CIN.HelpString = ""
-        Me.txt_CIN.InputType = WebControl.WebTextBox.INPUTTYPES_SETTINGS.Numeric
+        Me.txt_CIN.InputType = WebControl.WebTextBox.INPUTTYPES_SETTINGS.AlphaNumeric
         Me.txt_CIN.IsValidated = True
         Me.txt_CIN.LeaveColor = System.Drawing.Color.White
         Me.txt_CIN.LeaveFocusColor = System.Drawing.Color.White
