@@ -60,6 +60,8 @@ Public Class Frm_ConfirmPWD
             Else
                 dbcon.RollBack()
             End If
+            dbcon.Close()
+            dbcon = Nothing
         Else
             MsgBox("Please Enter Correct UID/Password")
         End If
