@@ -206,6 +206,7 @@ Public Class Frm_DelCompany
                 DBName = "WCORG.mdb"
                 Dim l_ConClass As New ConClass(DBName)
                 Dim cmd As New OleDb.OleDbCommand
+                Try
                 l_ConClass.Open()
 
                 If l_ConClass.IsConnectionExist = False Then Exit Sub
@@ -224,12 +225,16 @@ Public Class Frm_DelCompany
                     l_ConClass.Commit()
                 Else
                     l_ConClass.RollBack()
+                    MsgBox("Company Not Restored")
                 End If
+                Finally
+                    l_ConClass.Close()
+                End Try
             Next
             FillListViewNew()
             FillListViewofDelcomp()
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
