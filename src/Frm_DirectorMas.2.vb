@@ -2,9 +2,12 @@ Partial Public Class Frm_DirectorMas
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Disposing here releases the form and its child controls as soon as the close begins.
+    ''' The form and its child controls are released once the close has finished.
     ''' </summary>
     Private Sub Frm_DirectorMas_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    End Sub
+
+    Private Sub Frm_DirectorMas_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Call Me.Dispose(True)
     End Sub
 
@@ -115,25 +118,25 @@ Partial Public Class Frm_DirectorMas
                     For I As Integer = 0 To ds.Tables(0).Rows.Count - 1
 
                         lstDir = LstDetail.Items.Add(i1)
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("ID"))
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("ID") & "")
                         ' The three name parts are joined with single spaces, so an empty middle
                         ' name leaves a double space between the first and last names.
                         lstDir.SubItems.Add(ds.Tables(0).Rows(I)("FName") & " " & ds.Tables(0).Rows(I)("MName") & " " & ds.Tables(0).Rows(I)("LName"))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("PAN"))
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("PAN") & "")
                         ' DOB is stored as a number and converted to a date for display.
                         lstDir.SubItems.Add(WebControlCS.UtilHelper.NumberToDate(ds.Tables(0).Rows(I)("DOB")))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("Gender"))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("Designation"))
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("Gender") & "")
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("Designation") & "")
                         lstDir.SubItems.Add(ds.Tables(0).Rows(I)("AddLine1") & " " & ds.Tables(0).Rows(I)("AddLine2"))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("City"))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("State"))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("DistrictName"))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("Country"))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("PINCode"))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("Email"))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("Phone"))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("PassPortNo"))
-                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("DIN"))
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("City") & "")
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("State") & "")
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("DistrictName") & "")
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("Country") & "")
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("PINCode") & "")
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("Email") & "")
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("Phone") & "")
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("PassPortNo") & "")
+                        lstDir.SubItems.Add(ds.Tables(0).Rows(I)("DIN") & "")
 
                         i1 += 1
                     Next
