@@ -15,6 +15,7 @@ Partial Public Class Frm_DirectorMas
         ConClass.CreateAccessConnection(DbFullPathName, "admin", "YOUR_DB_PASSWORD", DBName)
         Dim myCon = New ConClass(DBName)
         Try
+            result = False
             ' Before any control value is read, an entered "DL" is swapped for the entry at index
             ' 8 with text "DELHI", so the State text and the StateCode taken from the selected
             ' index below describe the same entry.
@@ -111,6 +112,7 @@ Partial Public Class Frm_DirectorMas
 
                         myCon.Commit()
                         din_exist = False
+                        SaveDirectorData = True
 
                         Exit Function
                     Else
@@ -129,8 +131,9 @@ Partial Public Class Frm_DirectorMas
             Exit Function
         Catch ex As Exception
             ' Any exception, including one from an unselected combo's ItemData lookup, rolls back
-            ' and returns without a message on this path.
+            ' and shows the exception message before returning.
             myCon.RollBack()
+            MsgBox(ex.Message.ToString)
             Exit Function
         Finally
             ' Runs after every Exit Function inside the Try, so the connection is closed on
@@ -150,6 +153,7 @@ Partial Public Class Frm_DirectorMas
         DirID = Me.LstDetail.SelectedItems(0).SubItems(1).Text
 
         Try
+            result = False
 
             ' Same "DL" to "DELHI" swap as in SaveDirectorData, for the same reason: State text
             ' and StateCode must match.
@@ -271,11 +275,11 @@ Partial Public Class Frm_DirectorMas
         Try
 
             ' The 34 columns get 18 parameters for DIN through DOB, then literals: 0 for Flag_N1
-            ' to Flag_N6, '' for Flag_C1 to Flag_C6 and CityCode, @StateCode, '' for DistrictCode,
+            ' to Flag_N6, '' for Flag_C1 to Flag_C6, 90 for CityCode, @StateCode, 11 for DistrictCode,
             ' then @CountryCode.
             sqlqry = " INSERT INTO DirectorMas(DIN, FName, MName, LName, Designation, AddLine1, AddLine2, Gender, City, State, DistrictName, Country, PINCode, Email, Phone, PAN, PassPortNo, DOB, Flag_N1, Flag_N2, Flag_N3, Flag_N4, Flag_N5, Flag_N6, Flag_C1, Flag_C2, Flag_C3, Flag_C4, Flag_C5, Flag_C6, CityCode, StateCode, DistrictCode, CountryCode ) " & _
                     "VALUES(@DIN, @FName, @MName, @LName, @Designation, @AddLine1, @AddLine2, @Gender, @City, @State, @DistrictName, @Country, @PINCode, @Email, @Phone, @PAN, @PassPortNo, @DOB, " & _
-                    "0,0,0,0,0,0,'','','','','','','',@StateCode,'',@CountryCode )"
+                    "0,0,0,0,0,0,'','','','','','',90,@StateCode,11,@CountryCode )"
             ' For example, Global_CompId 3 gives ConnSTR followed by "Comp3.mdb", so each company
             ' has its own database file.
             db_ConStr = ConnSTR & "Comp" & Global_CompId & ".mdb"
