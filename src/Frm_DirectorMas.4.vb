@@ -118,7 +118,7 @@ Partial Public Class Frm_DirectorMas
 
             Dtp_Dob.Value = Obj.dob
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -352,11 +352,12 @@ Partial Public Class Frm_DirectorMas
 
 
             End If
-        Catch ex As Exception
-        Finally
-            con.Close()
             Status = True
             btnSave.Text = "Update"
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            con.Close()
         End Try
     End Sub
 
@@ -440,9 +441,10 @@ Partial Public Class Frm_DirectorMas
         Is_connectionOpen = False
         Is_TranStart = False
 
+        Dim con As ConClass = Nothing
         Try
             ConClass.CreateAccessConnection(DbFullPathName, "admin", "DB_PASSWORD", DatabaseName)
-            Dim con As New ConClass(DatabaseName)
+            con = New ConClass(DatabaseName)
 
             con.Open()
 
@@ -476,7 +478,9 @@ Partial Public Class Frm_DirectorMas
                 MessageBox.Show("Record Deletion Failed", "WEB-E-XBRL", MessageBoxButtons.OK)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "WEB-E-XBRL", MessageBoxButtons.OK)
+        Finally
+            If con IsNot Nothing Then con.Close()
         End Try
     End Sub
 End Class
