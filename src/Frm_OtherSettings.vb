@@ -149,6 +149,8 @@ Public Class Frm_OtherSettings
             MessageBox.Show("Settings Saved Successfully.")
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+        Finally
+            ocn.Dispose()
         End Try
         ' This runs after either the success or the error message, so a nonzero opentyp closes the
         ' form even when saving failed.
