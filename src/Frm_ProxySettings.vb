@@ -45,7 +45,8 @@ Public Class Frm_ProxySettings
                 Exit Sub
             End If
 
-            If WebTextBox2.Text.Trim = "" Then
+            Dim portNo As Integer
+            If WebTextBox2.Text.Trim = "" OrElse Not Integer.TryParse(WebTextBox2.Text.Trim, portNo) OrElse portNo < 1 OrElse portNo > 65535 Then
                 MessageBox.Show("Please enter a valid Port Number")
                 WebTextBox2.Focus()
                 Exit Sub
@@ -53,11 +54,19 @@ Public Class Frm_ProxySettings
         End If
 
         If System.IO.File.Exists(Application.StartupPath & "\Settings\proxySetting.xml") Then
+            Dim oldSettings() As Byte = Nothing
             Try
+                oldSettings = System.IO.File.ReadAllBytes(Application.StartupPath & "\Settings\proxySetting.xml")
                 System.IO.File.Delete(Application.StartupPath & "\Settings\proxySetting.xml")
                 createProxyXml()
                 MessageBox.Show("Settings saved successfully")
             Catch ex As Exception
+                If oldSettings IsNot Nothing Then
+                    Try
+                        System.IO.File.WriteAllBytes(Application.StartupPath & "\Settings\proxySetting.xml", oldSettings)
+                    Catch
+                    End Try
+                End If
                 MessageBox.Show("Settings not saved. please restart the application and try again.")
             End Try
         Else
@@ -85,6 +94,7 @@ Public Class Frm_ProxySettings
             objWrite.Dispose()
         Catch ex As Exception
             MessageBox.Show("Error in saving settings")
+            Throw
         End Try
     End Sub
 
