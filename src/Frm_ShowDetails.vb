@@ -92,7 +92,8 @@ Public Class Frm_ShowDetails
     ''' <summary>
     ''' Fills one grid row per label and year pair. Current-year labels come first, then
     ''' previous-year labels that have no current match, so a label found in both tables appears
-    ''' only once. Any exception ends the fill silently, leaving the rows added so far.
+    ''' only once. Any exception ends the fill, leaving the rows added so far and turning off both
+    ''' save buttons so the partial grid cannot replace the tables.
     ''' </summary>
     Private Sub FillGridView()
         Try
@@ -122,9 +123,10 @@ Public Class Frm_ShowDetails
                 dgv_Detail.Rows(Cnt).Cells(6).Value = GetPrvRelation(row.Item("LabelName").ToString, row.Item("LabelRelation").ToString)
                 dgv_Detail.Rows(Cnt).Cells(7).Value = row.Item("LabelName")
                 dgv_Detail.Rows(Cnt).Cells(8).Value = row.Item("LabelRelation")
-                ' Only cell 9 is filled for current-year rows. Cell 10 is filled only for
-                ' previous-only rows further down.
+                ' Cell 9 holds the current-year FootNote and cell 10 the matching previous-year
+                ' FootNote, if any. Previous-only rows fill cell 10 further down.
                 dgv_Detail.Rows(Cnt).Cells(9).Value = row.Item("FootNote")
+                dgv_Detail.Rows(Cnt).Cells(10).Value = GetPrvFootNote(row.Item("LabelName").ToString, row.Item("LabelRelation").ToString)
                 Cnt += 1
             Next
             ' Previous-year rows run second, and their missing current-year side is looked up the
@@ -149,9 +151,19 @@ Public Class Frm_ShowDetails
             Next
 
         Catch ex As Exception
-
+            btn_Save.Enabled = False
+            Button1.Enabled = False
         End Try
     End Sub
+
+    Private Function GetPrvFootNote(ByVal Name As String, ByVal Relation As String) As String
+        Dim rows() As DataRow = mdl_PrvDt.Select("LabelName = '" & AssignDatabasepChar(Name) & "' and LabelRelation = '" & AssignDatabasepChar(Relation) & "'")
+        If rows.Length > 0 Then
+            Return rows(0).Item("FootNote").ToString
+        Else
+            Return ""
+        End If
+    End Function
 
     ''' <summary>
     ''' Matches on the LabelName and LabelRelation pair. Each value passes through
