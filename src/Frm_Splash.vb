@@ -223,6 +223,7 @@ Public Class Frm_Splash
         Dim inputStream As ICSharpCode.SharpZipLib.Zip.ZipInputStream
         Dim entry As ICSharpCode.SharpZipLib.Zip.ZipEntry
         inputStream = New ICSharpCode.SharpZipLib.Zip.ZipInputStream(New IO.FileStream(zipFilename, FileMode.Open, FileAccess.Read))
+        Try
 
 
         entry = inputStream.GetNextEntry
@@ -271,6 +272,15 @@ Public Class Frm_Splash
         If Not outputFile Is Nothing Then
             outputFile.Close()
         End If
+        Catch
+            If Not inputStream Is Nothing Then
+                inputStream.Close()
+            End If
+            If Not outputFile Is Nothing Then
+                outputFile.Close()
+            End If
+            Throw
+        End Try
     End Sub
 
     'Check that a path resolves inside the given folder
@@ -495,9 +505,10 @@ Public Class Frm_Splash
     Public Function ReciveMessage() As String
         ReciveMessage = ""
         Dim iStart As Integer = 0
+        Dim receivingSocket As System.Net.Sockets.Socket = Nothing
 
         Try
-            Dim receivingSocket As New System.Net.Sockets.Socket _
+            receivingSocket = New System.Net.Sockets.Socket _
              (System.Net.Sockets.AddressFamily.InterNetwork, System.Net.Sockets.SocketType.Dgram, _
              System.Net.Sockets.ProtocolType.Udp)
 
@@ -525,6 +536,7 @@ Public Class Frm_Splash
             receivingSocket.Close()
             receivingSocket = Nothing
         Catch ex As Exception
+            If receivingSocket IsNot Nothing Then receivingSocket.Close()
 
         End Try
 
@@ -665,7 +677,7 @@ Public Class Frm_Splash
                 hash.Add("proxyPort", proxyport)
             End If
 
-            hash.Add("port", portVal)
+            hash.Add("port", 0)
             newChannelMedia = New System.Runtime.Remoting.Channels.Http.HttpChannel(hash, Nothing, Nothing)
             System.Runtime.Remoting.Channels.ChannelServices.RegisterChannel(newChannelMedia, False)
             System.Runtime.Remoting.RemotingConfiguration.RegisterActivatedClientType(GetType(RemoteClass.RemoteServer), ChannelHttpUrl)
@@ -1158,6 +1170,7 @@ Public Class Frm_Splash
                 System.IO.Directory.Delete(Application.StartupPath + "\Temp", True)
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString)
+                Exit Sub
             End Try
 
 
@@ -1210,7 +1223,7 @@ Public Class Frm_Splash
 
                 Dim ans As MsgBoxResult = MsgBox(res_CompName & " already Exist! Do you want to overwrite it", MsgBoxStyle.YesNoCancel, "Restore Web-XBRL")
                 If ans = MsgBoxResult.Yes Then
-                    Dim cmdmaxOrgid As New OleDbDataAdapter("select CompanyId From Organisation where CompanyName = ?", Res_conn)
+                    Dim cmdmaxOrgid As New OleDbDataAdapter("select CompanyId From Organisation where CompanyName = ? and Del_Flag = 0", Res_conn)
                     cmdmaxOrgid.SelectCommand.Parameters.AddWithValue("@CompanyName", OrgName)
                     Dim DT_maxOrgid As New DataTable
                     cmdmaxOrgid.Fill(DT_maxOrgid)
@@ -1220,29 +1233,29 @@ Public Class Frm_Splash
 
                 ElseIf ans = MsgBoxResult.No Then
                     Dim intOrgID As Integer = GetMaxID()
+                    If Not CopyMdb(org_code, intOrgID) Then Throw New IOException("Company database could not be copied")
                     Res_cmd = New OleDbCommand
                     Res_cmd.CommandText = "Insert into Organisation (CompanyID,CompanyName,Del_Flag) values(" & intOrgID & ",?,0)"
                     Res_cmd.Parameters.AddWithValue("@CompanyName", OrgName & " [" & intOrgID & "]")
                     Res_cmd.Connection = Res_conn
                     Res_cmd.ExecuteNonQuery()
-                    CopyMdb(org_code, intOrgID)
                     copyBackupFile(org_code, intOrgID)
 
                 End If
 
             Else
                 Dim intOrgID As Integer = GetMaxID()
+                If Not CopyMdb(org_code, intOrgID) Then Throw New IOException("Company database could not be copied")
                 Res_cmd = New OleDbCommand
                 Res_cmd.CommandText = "Insert into Organisation (CompanyID,CompanyName,Del_Flag) values(" & intOrgID & ",'" & AssignDatabasepChar(OrgName) & "',0)"
                 Res_cmd.Connection = Res_conn
                 Res_cmd.ExecuteNonQuery()
-                CopyMdb(org_code, intOrgID)
                 copyBackupFile(org_code, intOrgID)
 
             End If
 
         Catch ex As Exception
-
+            Throw
         Finally
             Res_conn.Close()
         End Try
