@@ -148,6 +148,7 @@ Public Class Frm_TagMapNodes
             conn.Open()
             da = New OleDbDataAdapter(cmd.CommandText, conn)
             da.Fill(DT, "LinkedAmountDataMap")
+            conn.Close()
             ' DataComparePCYear returns False only when an exception stopped it part way; the
             ' partial list is then thrown away.
             Flag = DataComparePCYear(DT.Tables(0))
@@ -160,10 +161,11 @@ Public Class Frm_TagMapNodes
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
-            If conn.State = ConnectionState.Open Then conn.Close()
+            If conn IsNot Nothing AndAlso conn.State = ConnectionState.Open Then conn.Close()
             conn = Nothing
             cmd = Nothing
             da = Nothing
+            Exit Sub
         End Try
         ' Any entry means at least one mismatch, so the error form opens and no backup is taken.
         If ErrorList.Count > 0 Then
@@ -561,6 +563,9 @@ Public Class Frm_TagMapNodes
                 LoadTree = True
             Else
                 LoadTree = False
+                xlApp.Quit()
+                If Marshal.IsComObject(xlApp) Then Marshal.ReleaseComObject(xlApp)
+                xlApp = Nothing
                 Exit Sub
             End If
 
@@ -648,6 +653,13 @@ Public Class Frm_TagMapNodes
                     xlWorkBook = xlApp.Workbooks.Open(FileName)
                 Catch ex1 As Exception
                     MessageBox.Show("Problem in Opening Excel File")
+                    xlApp.Quit()
+                    If Marshal.IsComObject(xlApp) Then Marshal.ReleaseComObject(xlApp)
+                    xlApp = Nothing
+                    LoadTree = False
+                    obj_frm_wait.Close()
+                    AxSpreadsheet2.ActiveSheet.Protection.Enabled = True
+                    Exit Sub
                 End Try
                 xlWorkSheets = xlWorkBook.Worksheets
                 SheetName = ""
@@ -662,7 +674,7 @@ Public Class Frm_TagMapNodes
                         xlApp.Visible = False
                         xlApp.Parent.Windows(1).Visible = False
                     Catch ex1 As Exception
-                        MessageBox.Show(ex.Message)
+                        MessageBox.Show(ex1.Message)
                     End Try
                     xlRange = worksheet.UsedRange
                     ' The copy goes through the system clipboard and replaces whatever it held.
@@ -719,7 +731,8 @@ Public Class Frm_TagMapNodes
 
         End Try
 
-        ' Runs on every path except cancel and leaves the active sheet protected again.
+        ' Runs on every path except cancel and a failed reopen, and leaves the active sheet
+        ' protected again.
         AxSpreadsheet2.ActiveSheet.Protection.Enabled = True
         GC.Collect()
 
@@ -797,25 +810,27 @@ Public Class Frm_TagMapNodes
             cmd = Nothing
             da = Nothing
         Catch ex As Exception
-            ' On a read failure the message is kept in errorMessage, and the method still goes on
-            ' with whatever ds holds.
+            ' On a read failure the message is kept in errorMessage, the wait form is closed and
+            ' no tree is built.
             Success = 0
-            If conn.State = ConnectionState.Open Then conn.Close()
+            If conn IsNot Nothing AndAlso conn.State = ConnectionState.Open Then conn.Close()
             conn = Nothing
             cmd = Nothing
             da = Nothing
             errorMessage = ex.Message.ToString()
+            obj_frm_wait.Close()
+            Exit Sub
         End Try
 
         ' Root rows have PatentID 0. Each one adds an empty top-level node, and trn is taken as
-        ' Nodes(0), the first top-level node.
+        ' the node just added, the last top-level node.
         For Each dr As System.Data.DataRow In ds.Tables(0).Select("PatentID = 0")
             Try
 
 
                 Dim trn As AdvancedDataGridView.TreeGridNode
                 trv_Cal.Nodes.Add("")
-                trn = trv_Cal.Nodes(0)
+                trn = trv_Cal.Nodes(trv_Cal.Nodes.Count - 1)
                 Dim tn As New TreeNode
                 tn.Text = GetActualName1(dr.Item("ActualName").ToString)
                 tn.ToolTipText = tn.Text
@@ -871,7 +886,7 @@ Public Class Frm_TagMapNodes
 
                 Dim trn As AdvancedDataGridView.TreeGridNode
                 trv_Calculation.Nodes.Add("")
-                trn = trv_Calculation.Nodes(0)
+                trn = trv_Calculation.Nodes(trv_Calculation.Nodes.Count - 1)
                 Dim tn As New TreeNode
                 tn.Text = GetActualName1(dr.Item("ActualName").ToString)
                 tn.ToolTipText = tn.Text
@@ -1001,7 +1016,12 @@ Public Class Frm_TagMapNodes
         ' The values come from the current fields: for example, LabelCol 2, AfRw 5 and AfCl 3
         ' write LabelCol = 2, AfterRow = 5, AfterCol = 3. Any error is swallowed.
         Try
-            Dim conn As New OleDb.OleDbConnection(ConnSTR & Global_Comp & ".mdb")
+            If IsDemo = False Then
+                constr1 = ConnSTR
+            Else
+                constr1 = ConnSTRDemo
+            End If
+            Dim conn As New OleDb.OleDbConnection(constr1 & Global_Comp & ".mdb")
             Dim dtAdapt As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter
             Dim cmdStd As OleDbCommand = New OleDbCommand("", conn)
             conn.Open()
