@@ -42,6 +42,7 @@ Partial Public Class frm_TagNotes
                 SetModifiedFont(trv_Cal.CurrentNode, 2)
             End If
         Catch ex As Exception
+            If footnte IsNot Nothing Then MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -69,6 +70,7 @@ Partial Public Class frm_TagNotes
                 SetModifiedFont(trv_Cal.CurrentNode, 3)
             End If
         Catch ex As Exception
+            If footnte IsNot Nothing Then MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -81,6 +83,7 @@ Partial Public Class frm_TagNotes
             Dim cmd As OleDbCommand
             Dim conn As New OleDbConnection(ConnSTR & Global_Comp & ".mdb")
             conn.Open()
+            Try
             ' The id is concatenated from Val's result, so only a number reaches the SQL text.
             cmd = New OleDb.OleDbCommand("Update LinkedAmount set FlagN1 = '' where LinkId = " & Val(CType(trv_Cal.CurrentNode, DataGridViewBand).Tag(0)), conn)
             cmd.CommandType = CommandType.Text
@@ -99,7 +102,9 @@ Partial Public Class frm_TagNotes
             da.SelectCommand.CommandText = "Select * from PreviousLinkedAmount"
             da.Fill(ds, "PreviousLinkedAmount")
 
-            conn.Close()
+            Finally
+                conn.Close()
+            End Try
             Try
                 ' Each period has its own Try, so a missing or non-DataTable entry at Tag index 4
                 ' does not stop index 1 from being cleared.
