@@ -36,7 +36,7 @@ Partial Module mdl_MainNew
         Dim ParentName As String
         Dim curr_Code As String
         Dim i As Integer
-        ' Any exception outside the per-row handlers ends the method at once, and sb keeps
+        ' Any exception ends the method at once and is passed on to the caller; sb keeps
         ' everything appended before it.
         Try
             TupId = 0
@@ -69,8 +69,8 @@ Partial Module mdl_MainNew
                 If mdl_GlobalFunctions.NullCheckString(obj_frm_GenerateXML.CheckDt(Val(drow("ParentTupleID")))).Trim = "" Then
                     Continue For
                 ElseIf mdl_GlobalFunctions.NullCheckString(drow("SubTupleID")).Trim = "" Then
-                    ' An exception here abandons only the rest of the current row. Text already
-                    ' appended for it stays in sb, and the loop goes on with the next row.
+                    ' An exception here is passed on to the caller, since text already appended
+                    ' for the current row may leave sb with an unclosed element.
                     Try
 
                         ' Only rows whose parent classifies as DefFleType or as "BSPL" are
@@ -264,11 +264,9 @@ Partial Module mdl_MainNew
                                 sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 sb.Append(vbNewLine)
 
-                            ElseIf mdl_GlobalFunctions.NullCheckString(GetType111(TupId)).Trim = "date".ToLower Then
+                            ElseIf mdl_GlobalFunctions.NullCheckString(GetType111(TupId)).Trim.ToLower = "date".ToLower Then
 
-                                ' Unlike the tests above, this one does not lowercase the type, so
-                                ' only a type of exactly "date" after trimming gets here. The
-                                ' stored number is converted by NumberToDate and written
+                                ' The stored number is converted by NumberToDate and written
                                 ' zero-padded, so year 2011, month 4, day 1 becomes 2011-04-01,
                                 ' with no unit or decimals.
                                 Dim dtDate As Date = WebControlCS.UtilHelper.NumberToDate(AssignXmlSpChar(mdl_GlobalFunctions.NullCheckString(drow("Data")).Trim))
@@ -301,7 +299,7 @@ Partial Module mdl_MainNew
 
                         End If
                     Catch ex As Exception
-
+                        Throw
                     End Try
                 End If
             Next
@@ -495,10 +493,9 @@ Partial Module mdl_MainNew
                                 sb.Append(AssignXmlSpChar(mdl_GlobalFunctions.NullCheckString(drow1("Data")).Trim))
                                 sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 sb.Append(vbNewLine)
-                            ElseIf mdl_GlobalFunctions.NullCheckString(GetType111(TupId)).Trim = "date".ToLower Then
+                            ElseIf mdl_GlobalFunctions.NullCheckString(GetType111(TupId)).Trim.ToLower = "date".ToLower Then
 
-                                ' The date is written in the same zero-padded year-month-day form,
-                                ' and the branch is reached only for a type of exactly "date".
+                                ' The date is written in the same zero-padded year-month-day form.
                                 Dim dtDate As Date = WebControlCS.UtilHelper.NumberToDate(AssignXmlSpChar(mdl_GlobalFunctions.NullCheckString(drow1("Data")).Trim))
                                 sb.Append("<" & PrevNameSpace & ":" & PrevName & " id=""TAB" & TabNo.ToString & """ contextRef=""" & GetIorD(TupId) & PYId & """>")
                                 sb.Append(Val(dtDate.Year()).ToString("#0000"))
@@ -526,7 +523,7 @@ Partial Module mdl_MainNew
 
                         End If
                     Catch ex As Exception
-
+                        Throw
                     End Try
 
                 End If
@@ -542,7 +539,7 @@ Partial Module mdl_MainNew
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
