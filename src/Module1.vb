@@ -223,7 +223,10 @@ Friend Module mdl_NewMap
 
 
         Catch ex As Exception
-
+            Try
+                AxSpreadsheet1.Sheets(SheetNo).Protection.Enabled = True
+            Catch ex2 As Exception
+            End Try
         End Try
     End Sub
     Sub RemoveColor_New(ByVal Relat As String, ByRef AxSpreadsheet1 As AxOWC11.AxSpreadsheet)
@@ -240,7 +243,10 @@ Friend Module mdl_NewMap
             AxSpreadsheet1.Sheets(SheetNo).Cells(RowNo, ColumnNo).Interior.ColorIndex = 0
             AxSpreadsheet1.Sheets(SheetNo).Protection.Enabled = True
         Catch ex As Exception
-
+            Try
+                AxSpreadsheet1.Sheets(SheetNo).Protection.Enabled = True
+            Catch ex2 As Exception
+            End Try
         End Try
     End Sub
 
