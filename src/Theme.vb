@@ -37,6 +37,8 @@ Public Class Theme
         Dim lgb As New LinearGradientBrush(r, Color1, Color2, Mode)
 
         g.FillRectangle(lgb, r)
+        lgb.Dispose()
+        g.Dispose()
         ControlName.BackgroundImage = b
     End Function
     ''' <summary>
@@ -84,6 +86,8 @@ Public Class Theme
         Dim lgb As New LinearGradientBrush(r, Color1, Color2, Mode)
 
         g.FillRectangle(lgb, r)
+        lgb.Dispose()
+        g.Dispose()
         ControlName.BackgroundImage = b
     End Sub
     ''' <summary>
@@ -183,8 +187,8 @@ Public Class Theme
         Dim DarkestColor As Color, DarkColor As Color
         Dim MediumColor As Color, LightestColor As Color
         Dim LightColor As Color, HL As Color
+        BreakTheme(ThemeName, DarkColor, DarkestColor, MediumColor, LightColor, LightestColor, HL)
         If GroupName.Tag <> "NoTheme" Then
-            BreakTheme(ThemeName, DarkColor, DarkestColor, MediumColor, LightColor, LightestColor, HL)
             GroupName.BackColor = LightestColor
         End If
         ' BreakTheme above filled the locals in swapped order (DarkColor takes darkest), and this
@@ -449,6 +453,9 @@ Public Class Theme
         f.Dispose()
         hBrush.Dispose()
         tBrush.Dispose()
+        br.Dispose()
+        p.Dispose()
+        p2.Dispose()
     End Function
 
     ''' <summary>
@@ -467,6 +474,7 @@ Public Class Theme
         Dim p7 As Point = New Point(50 + X, 2 + Y)
         Dim arrPoint() As Point = New Point(6) {p1, p2, p3, p4, p5, p6, p7}
         G.DrawPolygon(p, arrPoint)
+        p.Dispose()
 
     End Function
     ''' <summary>
@@ -521,6 +529,11 @@ Public Class Theme
             Next
         Next
 
+        g.Dispose()
+        lgbGradient.Dispose()
+        br.Dispose()
+        lgbText.Dispose()
+        font.Dispose()
         frm.BackgroundImage = imageGradient
     End Sub
     ''' <summary>
