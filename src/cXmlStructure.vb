@@ -117,7 +117,7 @@ Public Class cXmlStructure
     ''' Works in two steps on the caller's connection: find the parent's ID by name, then insert
     ''' this row with that ID. Both commands go through con, so if con has a transaction started
     ''' they join it, and the caller decides whether to commit or roll back. Exceptions are shown in
-    ''' a message box and not propagated.
+    ''' a message box and not propagated; SaveData then returns 0.
     ''' </summary>
     Public Function SaveData(ByVal con As ConClass) As Integer
         Dim ParentID As Double = 0
@@ -151,12 +151,13 @@ Public Class cXmlStructure
             AddParameter(Command, "Extra1", Extra1_C, OleDbType.VarChar, ParameterDirection.Input)
             AddParameter(Command, "Extra2", Extra2_C, OleDbType.VarChar, ParameterDirection.Input)
             AddParameter(Command, "Extra3", Extra3_C, OleDbType.VarChar, ParameterDirection.Input)
-            ' The affected-row count is discarded. ConClass.ExecuteNonQuery returns 0 instead of
-            ' raising on failure, so a failed insert is not reported here.
-            con.ExecuteNonQuery(Command)
+            ' The affected-row count is returned to the caller. ConClass.ExecuteNonQuery returns 0
+            ' instead of raising on failure, so a failed insert returns 0 here.
+            Return CInt(con.ExecuteNonQuery(Command))
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return 0
         End Try
     End Function
 
