@@ -122,8 +122,10 @@ Public Class frm_CompBackup
         Dim ZipPath As String
         If var = True Then
             MessageBox.Show("Please Select Atleast One Company", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Lst_Comp.Items(0).Focused = True
-            Lst_Comp.Items(0).Selected = True
+            If Lst_Comp.Items.Count > 0 Then
+                Lst_Comp.Items(0).Focused = True
+                Lst_Comp.Items(0).Selected = True
+            End If
             Exit Sub
         End If
         Try
@@ -210,7 +212,7 @@ Public Class frm_CompBackup
     ''' <summary>
     ''' For each checked item, looks up its Organisation row and appends one line
     ''' "ID^CompanyID^CompanyName^" plus CRLF to Org.txt; for ID 7, CompanyID 3 and name Name the
-    ''' line is "7^3^Name^". Errors are swallowed, in which case Org.txt is not written.
+    ''' line is "7^3^Name^". Errors are passed on to the caller.
     ''' </summary>
     Private Sub WriteTextFileButton(ByVal ttPath As String)
         Dim ds As New DataSet
@@ -251,7 +253,7 @@ Public Class frm_CompBackup
                 End If
             Next
         Catch ex As Exception
-
+            Throw
         Finally
             conn.Close()
         End Try
@@ -297,6 +299,7 @@ Public Class frm_CompBackup
                 Directory.Delete((Application.StartupPath & "\Temp"), True)
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString)
+                Exit Sub
             End Try
             ' Reloads the list so a newly inserted company appears.
             GetComp()
@@ -320,6 +323,7 @@ Public Class frm_CompBackup
         Dim fs As FileStream = Nothing
         Dim buffer() As Byte
         Dim count As Integer
+        Try
 
         zEnt = zStream.GetNextEntry()
 
@@ -372,8 +376,11 @@ Public Class frm_CompBackup
 
         Loop
 
+        Finally
         If Not zStream Is Nothing Then zStream.Close()
         If Not fs Is Nothing Then fs.Close()
+        fStream.Close()
+        End Try
 
     End Sub
     ''' <summary>
@@ -388,7 +395,7 @@ Public Class frm_CompBackup
     End Function
     ''' <summary>
     ''' Reads the company record from Org.txt and registers the restored company, then copies its
-    ''' files; every error is swallowed and the connection is closed in Finally.
+    ''' files; every error is passed to the caller and the connection is closed in Finally.
     ''' </summary>
     Private Sub ReadTextFile()
         Dim stream As StreamReader
@@ -429,7 +436,7 @@ Public Class frm_CompBackup
                 ' Yes overwrites the files of the first company with that name, keeping its
                 ' CompanyId; no Organisation row is added.
                 If Rslt = vbYes Then
-                    Dim MyDataAdapter As New System.Data.OleDb.OleDbDataAdapter("select CompanyId From Organisation where CompanyName = ?", conn)
+                    Dim MyDataAdapter As New System.Data.OleDb.OleDbDataAdapter("select CompanyId From Organisation where CompanyName = ? and Del_Flag = 0", conn)
                     MyDataAdapter.SelectCommand.Parameters.AddWithValue("@CompanyName", OrgName)
                     Dim ds As New DataTable
                     MyDataAdapter.Fill(ds)
@@ -442,12 +449,12 @@ Public Class frm_CompBackup
 
                 ElseIf Rslt = vbNo Then
                     OrgCode = GetMaxID()
+                    If Not CopyMdb(OrgID, OrgCode) Then Throw New IOException("Company database could not be copied")
                     cmd = New OleDb.OleDbCommand
                     cmd.CommandText = "Insert into Organisation (CompanyID,CompanyName,Del_Flag) values(" & OrgCode & ",?,0)"
                     cmd.Parameters.AddWithValue("@CompanyName", OrgName & " [" & OrgCode & "]")
                     cmd.Connection = conn
                     cmd.ExecuteNonQuery()
-                    CopyMdb(OrgID, OrgCode)
                     copyBackupFile(OrgID, OrgCode)
                     Exit Sub
                 Else
@@ -459,16 +466,16 @@ Public Class frm_CompBackup
             ' New name: the next free ID is used, so an archive from ID 3 with a current maximum
             ' of 11 becomes Comp12.mdb.
             OrgCode = GetMaxID()
+            If Not CopyMdb(OrgID, OrgCode) Then Throw New IOException("Company database could not be copied")
             cmd = New OleDb.OleDbCommand
             cmd.CommandText = "Insert into Organisation (CompanyID,CompanyName,Del_Flag) values(" & OrgCode & ",?,0)"
             cmd.Parameters.AddWithValue("@CompanyName", OrgName)
             cmd.Connection = conn
             cmd.ExecuteNonQuery()
-            CopyMdb(OrgID, OrgCode)
             copyBackupFile(OrgID, OrgCode)
 
         Catch ex As Exception
-
+            Throw
         Finally
             conn.Close()
         End Try
