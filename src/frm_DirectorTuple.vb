@@ -27,6 +27,10 @@ Public Class frm_DirectorTuple
     ''' later refills work after that connection is closed.
     ''' </summary>
     Dim adp As OleDbDataAdapter
+    ''' <summary>
+    ''' Transaction for the save in progress; every save command runs inside it.
+    ''' </summary>
+    Dim tran As OleDbTransaction
 
     ''' <summary>
     ''' Holds the unnamed director table at index 0, plus the tables "TuplesID", "MasterTreeCalNew"
@@ -181,7 +185,7 @@ Public Class frm_DirectorTuple
             GetDataNotesToAcc()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "QUATANO Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             conn.Close()
 
@@ -272,18 +276,17 @@ Public Class frm_DirectorTuple
                     S = ""
                     lstItems = LstDetail.Items.Add(count)
                     lstItems.SubItems.Add(DS_Director.Tables(0).Rows(row).Item("FName"))
-                    lstItems.SubItems.Add(DS_Director.Tables(0).Rows(row).Item("MName"))
+                    lstItems.SubItems.Add(DS_Director.Tables(0).Rows(row).Item("MName").ToString())
                     lstItems.SubItems.Add(DS_Director.Tables(0).Rows(row).Item("LName"))
-                    lstItems.SubItems.Add(DS_Director.Tables(0).Rows(row).Item("Designation"))
+                    lstItems.SubItems.Add(DS_Director.Tables(0).Rows(row).Item("Designation").ToString())
                     lstItems.SubItems.Add(DS_Director.Tables(0).Rows(row).Item("DIN"))
                     lstItems.SubItems.Add(DS_Director.Tables(0).Rows(row).Item("PAN"))
                     lstItems.SubItems.Add("")
                     lstItems.SubItems.Add("")
 
-                    ' Designation is compared as an object; a DBNull designation makes the
-                    ' comparison throw into the outer Catch, and the rest of the list is not
-                    ' filled.
-                    If DS_Director.Tables(0).Rows(row).Item("Designation") = "Manager" Then
+                    ' Designation is compared as text; a DBNull designation reads as empty and
+                    ' the row is treated as a director.
+                    If DS_Director.Tables(0).Rows(row).Item("Designation").ToString() = "Manager" Then
                         Try
                             If DS_Director.Tables("NotestoAccount").Rows.Count > 0 Then
 
@@ -315,7 +318,7 @@ Public Class frm_DirectorTuple
                         Catch ex As Exception
                         End Try
 
-                    ElseIf DS_Director.Tables(0).Rows(row).Item("Designation") = "Company Secretary" Then
+                    ElseIf DS_Director.Tables(0).Rows(row).Item("Designation").ToString() = "Company Secretary" Then
                         Try
                             ' The company secretary has no GroupId; the first stored PAN and date
                             ' rows are used, matching the three ungrouped rows that btn_save_Click
@@ -422,6 +425,7 @@ Public Class frm_DirectorTuple
         Try
             conn = New OleDbConnection(ConnSTR & Global_Comp & ".mdb")
             conn.Open()
+            tran = conn.BeginTransaction()
             Dim lstItems As New ListViewItem
             ' Runs on the connection opened just above.
             DeleteData()
@@ -464,10 +468,13 @@ Public Class frm_DirectorTuple
                                     cmd = New OleDbCommand
                                     cmd.CommandText = obj_string
                                     cmd.Connection = conn
+                                    cmd.Transaction = tran
                                     cmd.Parameters.AddWithValue("@TagName", val.Current.ToString)
                                     cmd.Parameters.AddWithValue("@Data", st1)
                                     cmd.ExecuteNonQuery()
                                 End If
+                            Catch ex As OleDbException
+                                Throw
                             Catch ex As Exception
 
                             End Try
@@ -482,6 +489,7 @@ Public Class frm_DirectorTuple
                             cmd = New OleDbCommand
                             cmd.CommandText = obj_string
                             cmd.Connection = conn
+                            cmd.Transaction = tran
                             ' Joins the first, middle and last name columns with single spaces;
                             ' empty parts leave double spaces.
                             cmd.Parameters.AddWithValue("@Data", (lstItems.SubItems(1).Text.Trim & " " & lstItems.SubItems(2).Text.Trim & " " & lstItems.SubItems(3).Text.Trim))
@@ -491,6 +499,7 @@ Public Class frm_DirectorTuple
                             cmd = New OleDbCommand
                             cmd.CommandText = obj_string
                             cmd.Connection = conn
+                            cmd.Transaction = tran
                             cmd.Parameters.AddWithValue("@Data", (lstItems.SubItems(6).Text.Trim))
                             cmd.ExecuteNonQuery()
 
@@ -498,6 +507,7 @@ Public Class frm_DirectorTuple
                             cmd = New OleDbCommand
                             cmd.CommandText = obj_string
                             cmd.Connection = conn
+                            cmd.Transaction = tran
                             cmd.Parameters.AddWithValue("@Data", CStr(WebControlCS.UtilHelper.DateToNumber(CDate(lstItems.SubItems(7).Text))))
                             cmd.ExecuteNonQuery()
 
@@ -533,12 +543,15 @@ Public Class frm_DirectorTuple
                                     cmd = New OleDbCommand
                                     cmd.CommandText = obj_string
                                     cmd.Connection = conn
+                                    cmd.Transaction = tran
                                     cmd.Parameters.AddWithValue("@TagName", val.Current.ToString)
                                     cmd.Parameters.AddWithValue("@Data", st1)
                                     cmd.ExecuteNonQuery()
 
 
                                 End If
+                            Catch ex As OleDbException
+                                Throw
                             Catch ex As Exception
                             End Try
                         Next
@@ -572,11 +585,14 @@ Public Class frm_DirectorTuple
                                 cmd = New OleDbCommand
                                 cmd.CommandText = obj_string
                                 cmd.Connection = conn
+                                cmd.Transaction = tran
                                 cmd.Parameters.AddWithValue("@TagName", val.Current.ToString)
                                 cmd.Parameters.AddWithValue("@Data", st1)
                                 cmd.ExecuteNonQuery()
 
 
+                            Catch ex As OleDbException
+                                Throw
                             Catch ex As Exception
                             End Try
 
@@ -585,11 +601,17 @@ Public Class frm_DirectorTuple
                     End If
                 End If
             Next
+            tran.Commit()
+            tran = Nothing
             ' Refreshes the in-memory notes from the database; the list itself is not rebuilt.
             GetDataNotesToAcc()
             MessageBox.Show("Record Saved")
         Catch ex As Exception
-
+            If tran IsNot Nothing Then
+                tran.Rollback()
+                tran = Nothing
+            End If
+            MessageBox.Show(ex.Message, "QUATANO Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             conn.Close()
         End Try
@@ -613,6 +635,7 @@ Public Class frm_DirectorTuple
                 cmd = New OleDbCommand
                 cmd.CommandText = obj_string
                 cmd.Connection = conn
+                cmd.Transaction = tran
                 cmd.ExecuteNonQuery()
             End While
             hs = New SortedList
@@ -623,6 +646,7 @@ Public Class frm_DirectorTuple
                 cmd = New OleDbCommand
                 cmd.CommandText = obj_string
                 cmd.Connection = conn
+                cmd.Transaction = tran
                 cmd.ExecuteNonQuery()
             End While
             hs = New SortedList
@@ -633,16 +657,18 @@ Public Class frm_DirectorTuple
                 cmd = New OleDbCommand
                 cmd.CommandText = obj_string
                 cmd.Connection = conn
+                cmd.Transaction = tran
                 cmd.ExecuteNonQuery()
             End While
             obj_string = "Delete From NotesToAccount where LinkId in (4181,4183,4182)"
             cmd = New OleDbCommand
             cmd.CommandText = obj_string
             cmd.Connection = conn
+            cmd.Transaction = tran
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
