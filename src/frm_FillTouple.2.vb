@@ -43,8 +43,8 @@ Partial Public Class frm_FillTouple
                         ExcelObj.ActiveSheet.Protection.Enabled = False
                     End If
                 ElseIf SetExcelForDirector Then
-                    ' In the director layout only column 12 and the header row are locked.
-                    If (ExcelObj.ActiveCell.Column = 12 Or ExcelObj.ActiveCell.Row = 1) Then
+                    ' In the director layout only column 17 (Q, the computed total) and the header row are locked.
+                    If (ExcelObj.ActiveCell.Column = 17 Or ExcelObj.ActiveCell.Row = 1) Then
                         ExcelObj.ActiveSheet.Protection.Enabled = True
                         System.Threading.Thread.Sleep(100)
                         System.Windows.Forms.SendKeys.Send("{Enter}")
@@ -140,6 +140,7 @@ Partial Public Class frm_FillTouple
             End If
             Exit Sub
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
