@@ -61,10 +61,10 @@ Partial Public Class frm_FillTouple
                 If Check_ILO() = False Then Exit Sub
             End If
             ' Validation pass. Data starts at row 5 because rows 1–4 hold column metadata, and it
-            ' stops at the first row where A or B is blank. Blank cells never reach IsValid. Any
+            ' skips every row where B is blank, as the save pass does. Blank cells never reach IsValid. Any
             ' failure exits before the database is opened, so nothing is deleted.
             For i = 5 To mdl_NoOfRows
-                If ExcelObj.ActiveSheet.Range("A" & i).Text.ToString.Trim.Length > 0 And ExcelObj.ActiveSheet.Range("B" & i).Text.ToString.Trim.Length > 0 Then
+                If ExcelObj.ActiveSheet.Range("B" & i).Text.ToString.Trim.Length > 0 Then
                     For X = 2 To TotalCols + 1
                         ' Turns a column index into a letter: 2 gives "B", 26 gives "Z", 27 gives
                         ' "AA" and 28 gives "AB", which reaches as far as "AZ" at 52.
@@ -83,7 +83,7 @@ Partial Public Class frm_FillTouple
                         End If
                     Next
                 Else
-                    Exit For
+                    Continue For
                 End If
             Next
             ' A new connection is opened for each save, on the file ConnSTR & Global_Comp &
@@ -93,7 +93,7 @@ Partial Public Class frm_FillTouple
             ' Delete-then-insert: every stored row for this note and year is removed first, so
             ' after the save the table holds exactly what the grid holds.
             DeleteAllData()
-            ' Unlike the validation pass, only column B is tested here, and blank rows are skipped
+            ' As in the validation pass, only column B is tested here, and blank rows are skipped
             ' rather than ending the loop. p numbers the saved rows 1, 2, 3… with no gaps.
             For i = 5 To mdl_NoOfRows
                 If ExcelObj.ActiveSheet.Range("B" & i).Text.ToString.Trim.Length > 0 Then
@@ -126,7 +126,7 @@ Partial Public Class frm_FillTouple
                             ' along with the row number p. The row 2 text is converted to Double.
                             r = ExcelObj.ActiveSheet.Range(colName & "2").Text
                             q = ExcelObj.ActiveSheet.Range(colName & "3").Text
-                            SaveTupleData(p, r, q, str_InWord)
+                            If SaveTupleData(p, r, q, str_InWord) = -1 Then Exit Sub
                             ' Only after column B is inserted does the row's child data get
                             ' re-pointed. Index i − 4 maps sheet row 5 to entry 1 of
                             ' AL_OldTupleIds.
@@ -196,8 +196,8 @@ Partial Public Class frm_FillTouple
 
 #Region "Save"
     ''' <summary>
-    ''' Runs on the already-open conn1. Errors are shown but not raised, so btn_Save_Click goes on
-    ''' inserting afterwards.
+    ''' Runs on the already-open conn1. Errors are raised, so btn_Save_Click stops before
+    ''' inserting.
     ''' </summary>
     Private Function DeleteAllData()
         Try
@@ -219,7 +219,7 @@ Partial Public Class frm_FillTouple
             cmd.Connection = conn1
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-            MessageBox.Show(ex.Message)
+            Throw
         End Try
     End Function
 
@@ -256,7 +256,7 @@ Partial Public Class frm_FillTouple
     ''' second alternative accepts a leading point, as in ".5" or "-.25".
     ''' </summary>
     Private Function IsDecimal(ByVal inputString As String) As Boolean
-        Dim rx As Text.RegularExpressions.Regex = New Text.RegularExpressions.Regex("(^[-+]?\d+(,?\d*)*\.?\d*([Ee][+]\d*)?$)|(^[-+]?\d?(,?\d*)*\.\d+([Ee][+]\d*)?$)")
+        Dim rx As Text.RegularExpressions.Regex = New Text.RegularExpressions.Regex("(^[-+]?\d+(,\d*)*\.?\d*([Ee][+]\d*)?$)|(^[-+]?\d*(,\d*)*\.\d+([Ee][+]\d*)?$)")
         Return rx.Match(inputString).Success
     End Function
 
@@ -301,10 +301,10 @@ Partial Public Class frm_FillTouple
         Total = 0.0
         Dim tb As String = ""
         Try
-            ' Only the values 2010 and 2011 select a table; tb stays empty for any other year.
-            If yyyy = 2010 Then
+            ' The previous year selects PreviousLinkedAmount and the current year LinkedAmount.
+            If yyyy = Val(Gbl_PreviousYear) Then
                 tb = "PreviousLinkedAmount"
-            ElseIf yyyy = 2011 Then
+            ElseIf yyyy = Val(Gbl_CurrentYear) Then
                 tb = "LinkedAmount"
             End If
             str = "Delete From " & tb & " Where " & " LinkId in(153,154,155,157,158,159,161,162,163)"
@@ -386,8 +386,10 @@ Partial Public Class frm_FillTouple
                 cmd.Connection = con
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Throw
             End Try
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 #End Region
