@@ -36,8 +36,9 @@ Partial Public Class frm_FillTouple
             cmd.Connection = conn1
             cmd.ExecuteNonQuery()
         Catch objError As Exception
-            ' Insert errors are shown in a message box and not passed back to the caller.
+            ' Insert errors are shown in a message box and the function returns -1 to the caller.
             MsgBox(objError.Message)
+            SaveTupleData = -1
         End Try
 updateEnd:
     End Function
@@ -89,7 +90,7 @@ updateEnd:
                     End If
                 ElseIf SetExcelForDirector Then
                     SetFormula()
-                    If ExcelObj.ActiveCell.Column = 12 Or ExcelObj.ActiveCell.Row = 1 Then
+                    If ExcelObj.ActiveCell.Column = 17 Or ExcelObj.ActiveCell.Row = 1 Then
                         ExcelObj.ActiveSheet.Protection.Enabled = True
                         System.Threading.Thread.Sleep(100)
                         SendKeys.Send("{Enter}")
