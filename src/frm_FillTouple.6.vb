@@ -418,7 +418,7 @@ Partial Public Class frm_FillTouple
                 Dim i As Integer
                 For i = 1 To TotalCols
 
-                    If ExcelObj.ActiveSheet.Range(Chr(A) & "4").Value = "monetary" And A <= 91 Then
+                    If A <= 90 AndAlso ExcelObj.ActiveSheet.Range(Chr(A) & "4").Value = "monetary" Then
                         ' The unit text comes from GetMonetoryType for the company's rounding
                         ' level. It is shown together with the mandatory-field note.
                         lbl_Monetory.Text = "Note :- All Monotary Values are in '" & GetMonetoryType(LvlOfRounding) & "'." & Chr(13) & Chr(10) & _
