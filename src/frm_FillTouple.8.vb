@@ -112,7 +112,7 @@ Partial Public Class frm_FillTouple
                 Btn_FillDir.Enabled = False
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "QUATANO")
         End Try
     End Sub
     ''' <summary>
