@@ -126,7 +126,7 @@ Partial Public Class frm_GenerateXML
         Catch ex As Exception
             Success = 0
             ' Closes the connection only if Open had already succeeded before the failure.
-            If conn.State = ConnectionState.Open Then conn.Close()
+            If conn IsNot Nothing AndAlso conn.State = ConnectionState.Open Then conn.Close()
             conn = Nothing
             cmd = Nothing
             da = Nothing
@@ -327,7 +327,7 @@ Partial Public Class frm_GenerateXML
                 Dim tnode As Windows.Forms.TreeNode
                 Dim Parent As AdvancedDataGridView.TreeGridNode
 
-                Parent = Trv_cal.Nodes(0)
+                Parent = Trv_cal.Nodes(Trv_cal.Nodes.Count - 1)
                 ' The TreeNode is never added to any tree; it only holds the display text and the
                 ' Id name for this step.
                 tnode = New Windows.Forms.TreeNode
