@@ -75,8 +75,8 @@ Partial Public Class frm_GenerateXML
                     nd.Tag.Add(dRow("PatentId").ToString)
 
                     Dim count As Integer = 0
-                    ' Errors while filling or styling are swallowed, so the node stays in the tree
-                    ' and recursion still runs.
+                    ' Errors while filling or styling are shown to the user; the node stays in the
+                    ' tree and recursion still runs.
                     Try
 
 
@@ -184,7 +184,7 @@ Partial Public Class frm_GenerateXML
                             End If
                         End If
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message)
                     End Try
 
                     ' The call passes no Typ, so the child level uses "SubItem" filtering. It runs
