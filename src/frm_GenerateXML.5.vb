@@ -140,7 +140,7 @@ Partial Public Class frm_GenerateXML
                         ElseIf ctrl.Name.ToLower.Contains("txt".ToLower) Then
                             comm.CommandText = "Insert into NotesToAccount (LinkId , Data , Flag1) values (" & CType(ctrl, WebTextBox).Tag & " , ? , " & Gbl_CurrentYear.ToString() & ")"
                             comm.Parameters.Clear()
-                            comm.Parameters.AddWithValue("@Data", txt_Srn1.Text)
+                            comm.Parameters.AddWithValue("@Data", NullCheckString(CType(ctrl, WebTextBox).Text.Trim))
                             comm.CommandType = CommandType.Text
                             comm.ExecuteNonQuery()
                             comm.Parameters.Clear()
@@ -173,7 +173,7 @@ Partial Public Class frm_GenerateXML
                         ElseIf ctrl.Name.ToLower.Contains("txt".ToLower) Then
                             comm.CommandText = "Insert into NotesToAccount (LinkId , Data , Flag1) values (" & CType(ctrl, WebTextBox).Tag & " , ? , " & Gbl_CurrentYear.ToString() & ")"
                             comm.Parameters.Clear()
-                            comm.Parameters.AddWithValue("@Data", txt_Srn1.Text)
+                            comm.Parameters.AddWithValue("@Data", NullCheckString(CType(ctrl, WebTextBox).Text.Trim))
                             comm.CommandType = CommandType.Text
                             comm.ExecuteNonQuery()
                             comm.Parameters.Clear()
@@ -202,6 +202,7 @@ Partial Public Class frm_GenerateXML
             ' Any failure in the save, LoadData or FillTree shows the message and ends the click,
             ' so SetVariablesNew3 never runs after a failed save.
             MessageBox.Show(ex.Message)
+            Conn.Close()
             Exit Sub
         End Try
 
@@ -220,9 +221,10 @@ Partial Public Class frm_GenerateXML
     End Sub
 
     Private Sub WebCombo1_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebCombo1.SelectionChangeCommitted
-        ' If the worker is still busy from an earlier selection, RunWorkerAsync throws
-        ' InvalidOperationException.
-        bgw_FillTree.RunWorkerAsync()
+        ' If the worker is still busy from an earlier selection, no new fill is started.
+        If Not bgw_FillTree.IsBusy Then
+            bgw_FillTree.RunWorkerAsync()
+        End If
     End Sub
 
     Private Sub WebTextBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebTextBox1.Enter
@@ -243,9 +245,13 @@ Partial Public Class frm_GenerateXML
             obj_pop1.SendOption(ds, Trv_cal.Nodes.Item(0), "GenerateXML", Trv_cal)
             ' X is the left panel's width plus the box's X, and Y is the box's Y.
             obj_pop1.Location = New Point(SplitContainer1.Panel1.Width + WebTextBox1.Location.X, WebTextBox1.Location.Y)
-            ' Converts the key code itself, so Keys.A (65) gives "A" whatever the shift state, and
-            ' keys that are not characters give other characters.
-            obj_pop1.txt_Search.Text = Convert.ToChar(e.KeyCode).ToString()
+            ' Converts the key code itself, so Keys.A (65) gives "A" whatever the shift state;
+            ' number-pad keys give their digit, and other keys leave the search text empty.
+            If e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
+                obj_pop1.txt_Search.Text = ChrW(AscW("0"c) + CInt(e.KeyCode) - CInt(Keys.NumPad0))
+            ElseIf (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Then
+                obj_pop1.txt_Search.Text = Convert.ToChar(e.KeyCode).ToString()
+            End If
             obj_pop1.ShowDialog()
             ' ShowDialog is modal, so focus returns to the tree only after the popup closes.
             Trv_cal.Focus()
