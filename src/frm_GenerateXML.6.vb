@@ -22,11 +22,11 @@ Partial Public Class frm_GenerateXML
                 If strTempNodeDetl <> "" Then
                     'In case of Share Capital and other which does not have Abstract the following code is taken else below code is used
                     Dim TempNodeA As AdvancedDataGridView.TreeGridNode = GetNodeByName(strTempNodeDetl, Nothing, "")
-                    If CheckIfValidNode(TempNodeA) = False Then
+                    If TempNodeA IsNot Nothing AndAlso CheckIfValidNode(TempNodeA) = False Then
                         ' The row holds the message built from the item's label in cell 0, the
                         ' notes form name, the schedule's element name, the schedule node's Tag(0)
                         ' passed through Val so that non-numeric text becomes 0, and the period.
-                        dtmessage.Rows.Add("Detail tagging of " & nd.Cells(0).Value.ToString & " is required.", "frm_TagNotes", TempNodeA.Cells(4).Value, Val(TempNodeA.Tag(0)), WebCombo1.Text)
+                        dtmessage.Rows.Add("Detail tagging of " & Convert.ToString(nd.Cells(0).Value) & " is required.", "frm_TagNotes", TempNodeA.Cells(4).Value, Val(TempNodeA.Tag(0)), WebCombo1.Text)
                     End If
                 Else
                     ' This is reached only when the item is not in the fixed list, so a listed
@@ -34,8 +34,8 @@ Partial Public Class frm_GenerateXML
                     Dim strTempNode As String = CheckIfScheduleCanAdd(nd)
                     If strTempNode <> "" Then
                         Dim TempNode As AdvancedDataGridView.TreeGridNode = GetNodeByName(strTempNode, Nothing, "")
-                        If CheckIfValidNode(TempNode) = False Then
-                            dtmessage.Rows.Add("Detail tagging of " & nd.Cells(0).Value.ToString & " is required.", "frm_TagNotes", TempNode.Cells(4).Value, Val(TempNode.Tag(0)), WebCombo1.Text)
+                        If TempNode IsNot Nothing AndAlso CheckIfValidNode(TempNode) = False Then
+                            dtmessage.Rows.Add("Detail tagging of " & Convert.ToString(nd.Cells(0).Value) & " is required.", "frm_TagNotes", TempNode.Cells(4).Value, Val(TempNode.Tag(0)), WebCombo1.Text)
                         End If
                     End If
                 End If
@@ -48,15 +48,15 @@ Partial Public Class frm_GenerateXML
                         If strTempNodeDetl <> "" Then
                             'In case of Share Capital and other which does not have Abstract the following code is taken else below code is used
                             Dim TempNodeA As AdvancedDataGridView.TreeGridNode = GetNodeByName(strTempNodeDetl, Nothing, "")
-                            If CheckIfValidNode(TempNodeA) = False Then
-                                dtmessage.Rows.Add("Detail tagging of " & nds.Cells(0).Value.ToString & " is required.", "frm_TagNotes", TempNodeA.Cells(4).Value, Val(TempNodeA.Tag(0)), WebCombo1.Text)
+                            If TempNodeA IsNot Nothing AndAlso CheckIfValidNode(TempNodeA) = False Then
+                                dtmessage.Rows.Add("Detail tagging of " & Convert.ToString(nds.Cells(0).Value) & " is required.", "frm_TagNotes", TempNodeA.Cells(4).Value, Val(TempNodeA.Tag(0)), WebCombo1.Text)
                             End If
                         Else
                             Dim strTempNode As String = CheckIfScheduleCanAdd(nds)
                             If strTempNode <> "" Then
                                 Dim TempNode As AdvancedDataGridView.TreeGridNode = GetNodeByName(strTempNode, Nothing, "")
-                                If CheckIfValidNode(TempNode) = False Then
-                                    dtmessage.Rows.Add("Detail tagging of " & nds.Cells(0).Value.ToString & " is required.", "frm_TagNotes", TempNode.Cells(4).Value, Val(TempNode.Tag(0)), WebCombo1.Text)
+                                If TempNode IsNot Nothing AndAlso CheckIfValidNode(TempNode) = False Then
+                                    dtmessage.Rows.Add("Detail tagging of " & Convert.ToString(nds.Cells(0).Value) & " is required.", "frm_TagNotes", TempNode.Cells(4).Value, Val(TempNode.Tag(0)), WebCombo1.Text)
                                 End If
                             End If
                         End If
@@ -78,7 +78,7 @@ Partial Public Class frm_GenerateXML
     ''' back in lower case.
     ''' </summary>
     Private Function ScheduleAvailable(ByVal Name As String) As String
-        Select Case Name.ToLower
+        Select Case Convert.ToString(Name).ToLower
             Case "PaidupShareCapital".ToLower
                 Return "PaidupShareCapitalAbstract".ToLower
             Case "ReservesSurplus".ToLower
@@ -122,7 +122,7 @@ Partial Public Class frm_GenerateXML
     ''' otherwise an empty string.
     ''' </summary>
     Private Function CheckIfScheduleCanAdd(ByVal nd As AdvancedDataGridView.TreeGridNode) As String
-        Dim AbstractCheck As String = nd.Cells(4).Value.ToString + "abstract"
+        Dim AbstractCheck As String = Convert.ToString(nd.Cells(4).Value) + "abstract"
         ' Single quotes are doubled so that a name containing one stays a valid filter literal;
         ' unless the table's CaseSensitive is set, Select matches without regard to case.
         If ds.Tables(3).Select("Name = '" + AbstractCheck.Replace("'", "''") + "'").Length > 0 Then
