@@ -189,8 +189,9 @@ Partial Public Class frm_GenerateXML
                             sum2 = sum2 + Val(NullCheckString(cnode.Cells(3).Value))
                         Next
                         ' The sums are rounded to four decimals and compared as text, so a sum of
-                        ' 0.99996 formats as "1.0000" and is treated as 1.
-                        If Val(sum1).ToString("#0.0000") <> "1.0000" And Val(sum2).ToString("#0.0000") <> "1.0000" Then
+                        ' 0.99996 formats as "1.0000" and is treated as 1. A year whose sum is 0 passes
+                        ' when the other year sums to 1.
+                        If (Val(sum1).ToString("#0.0000") <> "1.0000" And sum1 <> 0) Or (Val(sum2).ToString("#0.0000") <> "1.0000" And sum2 <> 0) Or (Val(sum1).ToString("#0.0000") <> "1.0000" And Val(sum2).ToString("#0.0000") <> "1.0000") Then
                             dtmessage.Rows.Add("Sum of elements of Breakup Of Equity Capital Abstract should be equal to 1.", "frm_TagNotes", _
                                                                         "BreakupOfEquityCapitalAbstract", Val(tagnode.Tag(0)), "Balance Sheet")
                         End If
@@ -330,7 +331,7 @@ Partial Public Class frm_GenerateXML
                         ' The basis of presentation text is looked up by LinkId as well. Its
                         ' message is sent to frm_NewTagging1 on the "Notes To Account" sheet.
                         If ds.Tables(5).Select("LinkId = " & Val(tagnode.Tag(0)).ToString).Length = 0 Then
-                            dtmessage.Rows.Add("Disclosure Of Basis Of Presentation Explanatory not Provided", "frm_NewTagging1", "NotesAccountingPoliciesAndBasisOfPresentation", Val(tagnode.Tag(0)), "Notes To Account")
+                            dtmessage.Rows.Add("Disclosure Of Basis Of Presentation Explanatory not Provided", "frm_NewTagging1", "DisclosureOfBasisOfPresentationExplanatory", Val(tagnode.Tag(0)), "Notes To Account")
                         End If
                     End If
 
