@@ -161,9 +161,9 @@ Partial Public Class frm_GenerateXML
                 MessageBox.Show("End Period Date of prior to previous year should be smaller than Start Date of Previous Year", "Web-Xbrl", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 dte_OEnd.Focus()
                 Return False
-            ElseIf UtilHelper.DateToNumber(dte_CStart.Value) <= UtilHelper.DateToNumber(dte_PEnd.Value) And dte_PMeetng.Checked = True Then
+            ElseIf UtilHelper.DateToNumber(dte_CStart.Value) <= UtilHelper.DateToNumber(dte_PEnd.Value) Then
                 MessageBox.Show("End Period Date of previous year should be smaller than Start Date of Current Year", "Web-Xbrl", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                dte_PMeetng.Focus()
+                dte_PEnd.Focus()
                 Return False
             Else
                 Return True
@@ -204,11 +204,10 @@ Partial Public Class frm_GenerateXML
 
     End Sub
     Private Sub txt_Srn1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Srn1.KeyPress
-        ' While the box is empty, only key codes 66 to 121 are let through. That covers B to Z,
-        ' the six symbols between Z and a, and a to y, and it leaves out A (65) and z (122). Once
-        ' there is text, only digits 0 to 9 (48 to 57) are accepted.
+        ' While the box is empty, only letters A to Z (65 to 90) and a to z (97 to 122) are let
+        ' through. Once there is text, only digits 0 to 9 (48 to 57) are accepted.
         If txt_Srn1.Text.Length = 0 Then
-            If Asc(e.KeyChar) > 65 And Asc(e.KeyChar) < 122 Then
+            If (Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90) Or (Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122) Then
                 e.Handled = False
             Else
                 e.Handled = True
