@@ -64,6 +64,7 @@ Public Class frm_ImportXML
                 TraverseNodeNew(xn)
             Next
         Catch ex As Exception
+            MessageBox.Show("Import did not complete: " & ex.Message, "Import XML", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' The Exit Sub on Cancel still runs this Finally. conn then still holds the connection
             ' that Load closed, and closing it again has no effect.
@@ -71,15 +72,15 @@ Public Class frm_ImportXML
         End Try
     End Sub
     ''' <summary>
-    ''' An element with more than one child node is a container: only its prefixed children are
-    ''' visited, which skips text nodes. An element with zero or one child is a fact, and it is
-    ''' matched by local name against the master tree.
+    ''' An element with more than one child node, or whose single child is an element, is a
+    ''' container: only its prefixed children are visited, which skips text nodes. Any other
+    ''' element is a fact, and it is matched by local name against the master tree.
     ''' </summary>
     Private Sub TraverseNodeNew(ByVal node As System.Xml.XmlNode)
         Try
 
             If node.HasChildNodes Then
-                If node.ChildNodes.Count > 1 Then
+                If node.ChildNodes.Count > 1 OrElse node.FirstChild.NodeType = XmlNodeType.Element Then
                     For Each xn As XmlNode In node.ChildNodes
                         If xn.Prefix.Trim <> "" Then
                             TraverseNodeNew(xn)
