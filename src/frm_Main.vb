@@ -239,6 +239,7 @@ Public Class frm_Main
                 ChkComp = 1
             End If
         Catch ex2
+            errorMessage = ex2.Message
             MessageBox.Show(errorMessage, "Web-XBRL", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
@@ -284,7 +285,7 @@ Public Class frm_Main
         ht_Country.Add("BELARUS".ToLower(), "BYR".ToLower())
         ht_Country.Add("BELIZE".ToLower(), "BZD".ToLower())
         ht_Country.Add("CANADA".ToLower(), "CAD".ToLower())
-        ht_Country.Add("Congo".ToLower(), "CDF".ToLower())
+        ht_Country.Add("Congo".ToLower(), "XAF".ToLower())
         ht_Country.Add("SWITZERLAND".ToLower(), "CHF".ToLower())
         ht_Country.Add("CHILE".ToLower(), "CLP".ToLower())
         ht_Country.Add("CHINA".ToLower(), "CNY".ToLower())
@@ -292,7 +293,7 @@ Public Class frm_Main
         ht_Country.Add("COSTA RICA".ToLower(), "CRC".ToLower())
         ht_Country.Add("CUBA".ToLower(), "CUC".ToLower())
         ht_Country.Add("CAPE VERDE".ToLower(), "CVE".ToLower())
-        ht_Country.Add("CZECH REPUBLIC, ".ToLower(), "CZK".ToLower())
+        ht_Country.Add("CZECH REPUBLIC".ToLower(), "CZK".ToLower())
         ht_Country.Add("DJIBOUTI".ToLower(), "DJF".ToLower())
         ht_Country.Add("DENMARK".ToLower(), "DKK".ToLower())
         ht_Country.Add("DOMINICAN REPUBLIC".ToLower(), "DOP".ToLower())
@@ -434,7 +435,7 @@ Public Class frm_Main
         ht_Country.Add("SAMOA".ToLower(), "WST".ToLower())
         ht_Country.Add("CAMEROON".ToLower(), "XAF".ToLower())
         ht_Country.Add("CENTRAL AFRICAN REPUBLIC".ToLower(), "XAF".ToLower())
-        ht_Country.Add("CONGO, THE DEMOCRATIC REPUBLIC OF THE".ToLower(), "XAF".ToLower())
+        ht_Country.Add("CONGO, THE DEMOCRATIC REPUBLIC OF THE".ToLower(), "CDF".ToLower())
         ht_Country.Add("CHAD".ToLower(), "XAF".ToLower())
         ht_Country.Add("EQUATORIAL GUINEA".ToLower(), "XAF".ToLower())
         ht_Country.Add("GABON".ToLower(), "XAF".ToLower())
@@ -762,6 +763,7 @@ Public Class frm_Main
             Liveadapter2.SelectCommand.CommandText = "Select * from MastertreecalNew Where ItemType='tuple' and PatentID  in (Select ID From MastertreecalNew Where ItemType='tuple')"
             Liveadapter2.Fill(Ds_Tuple, "MastertreecalNew")
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             liveCon2.Close()
         End Try
@@ -887,7 +889,9 @@ Public Class frm_Main
             Application.DoEvents()
             result = MessageBox.Show("New Version is Available. Click OK to Continue", "QUATANO Update", MessageBoxButtons.OKCancel)
             If result = Windows.Forms.DialogResult.OK Then
-                bkw_RunUpdate.RunWorkerAsync()
+                If bkw_RunUpdate.IsBusy = False Then
+                    bkw_RunUpdate.RunWorkerAsync()
+                End If
             Else
                 tmr_update.Interval = (15 * 60) * 1000 * 2
                 tmr_update.Enabled = True
