@@ -39,7 +39,6 @@ Partial Public Class frm_NewTagging1
                 GC.Collect()
                 LoadTree = True
             Else
-                wordApp = New Word.ApplicationClass
                 Dim opdlg As New OpenFileDialog
                 opdlg.Title = "Select doc File To Import Notes"
                 opdlg.Filter = "Word Files|*.doc*;.docx"
@@ -64,6 +63,7 @@ Partial Public Class frm_NewTagging1
                 Application.DoEvents()
                 ' The document opens read-only, hidden and without revert, so Word shows no window
                 ' and the source file is not changed by this import.
+                wordApp = New Word.ApplicationClass
                 oWordDoc = wordApp.Documents.Open(file, ConfirmConversions:=True, [ReadOnly]:=True, Revert:=False, [Visible]:=False)
 
                 With oWordDoc
@@ -155,6 +155,14 @@ Partial Public Class frm_NewTagging1
             ' Any unexpected failure clears LoadTree, so WebCombo1 stays in its previous state and
             ' only the message is shown.
             LoadTree = False
+            Try
+                If wordApp IsNot Nothing Then
+                    wordApp.Quit()
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(wordApp)
+                End If
+            Catch ex1 As Exception
+
+            End Try
             MessageBox.Show(ex.Message)
         End Try
         If LoadTree Then
@@ -350,6 +358,8 @@ Partial Public Class frm_NewTagging1
             cmd = Nothing
             da = Nothing
             errorMessage = ex.Message.ToString()
+            obj_frm_wait.Close()
+            Return
         End Try
 
         Dim Dr As DataRow
@@ -359,7 +369,7 @@ Partial Public Class frm_NewTagging1
 
         For Each Dr In ds.Tables("MasterTreeCalNew").Select("PatentID = 0")
             trv_Cal.Nodes.Add("")
-            n = trv_Cal.Nodes.Item(0)
+            n = trv_Cal.Nodes.Item(trv_Cal.Nodes.Count - 1)
             Dim t As New TreeNode
             t.Text = GetActualName1(Dr("ActualName").ToString)
             t.ToolTipText = t.Text
@@ -458,10 +468,10 @@ Partial Public Class frm_NewTagging1
             End If
         Else
             ' For two decimals, the value is scaled by 100 and stored back into the string, and
-            ' the same whole-unit rule is then applied. For example, "2.125" becomes "212.5",
+            ' the same whole-unit rule is then applied. For example, "2.125" becomes "212.500",
             ' which rounds to 213 and returns 2.13, and "-2.125" gives -213 / 100 = -2.13. A value
             ' with no fraction after scaling is simply divided back by 100.
-            amnt1 = Val(amnt1) * 100
+            amnt1 = (CDec(Val(amnt1)) * 100).ToString(System.Globalization.CultureInfo.InvariantCulture)
             If amnt1.Contains(".") = True Then
                 If Val(amnt1) >= 0 Then
                     intg = amnt1.Substring(amnt1.LastIndexOf("."))
