@@ -58,6 +58,7 @@ Partial Public Class frm_NewTagging1
             If Not (Val(NullCheckString(CType(trv_Cal.CurrentNode, System.Windows.Forms.DataGridViewBand).Tag(1))) = Val(NullCheckString(Value_frmCtrl)) And Val(NullCheckString(CType(trv_Cal.CurrentNode, System.Windows.Forms.DataGridViewBand).Tag(4))) = Val(NullCheckString(Value_frmCtrlPrv))) Then
 
                 Conn = New OleDbConnection(ConnSTR & Global_Comp & ".mdb")
+                Try
                 Conn.Open()
                 ' Every row for this link id is removed first, so the two inserts below replace
                 ' the old current- and previous-year rows rather than adding to them.
@@ -95,6 +96,9 @@ Partial Public Class frm_NewTagging1
                 ' comparison at the dialog uses the saved amounts.
                 CType(trv_Cal.CurrentNode, System.Windows.Forms.DataGridViewBand).Tag(1) = Value_frmCtrl
                 CType(trv_Cal.CurrentNode, System.Windows.Forms.DataGridViewBand).Tag(4) = Value_frmCtrlPrv
+                Finally
+                    Conn.Close()
+                End Try
             End If
 
             ' The display text is rebuilt from the Tags whether or not anything was saved.
@@ -143,13 +147,14 @@ Partial Public Class frm_NewTagging1
 
                         writer.FilterOutput = True ' false to filter only from html specs, true to filter from ASP.NET specs
 
-                        ' A failure while writing nodes is swallowed, so the builder keeps
-                        ' whatever was written before the failure.
+                        ' A failure while writing nodes leaves the node and the database
+                        ' untouched.
                         Try
                             Do Until reader.EOF
                                 writer.WriteNode(reader, False)
                             Loop
                         Catch ex As Exception
+                            Exit Sub
                         End Try
 
 
@@ -272,10 +277,10 @@ Partial Public Class frm_NewTagging1
             Refreshdata(Conn)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
-            ' The connection is closed whether or not the write failed; the empty Catch means a
-            ' failed save gives the user no message.
+            ' The connection is closed whether or not the write failed; the Catch tells the user
+            ' when a save fails.
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
 
@@ -397,11 +402,11 @@ Partial Public Class frm_NewTagging1
             Cmd.ExecuteNonQuery()
 
             ' As in SaveNodeData, this runs before the connection is closed, and any error is
-            ' swallowed.
+            ' passed to the caller.
             Refreshdata(Conn)
 
         Catch ex As Exception
-
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then Conn.Close()
         End Try
