@@ -228,7 +228,7 @@ Partial Public Class frm_NewTagging1
             Next
             If found = 0 Then
                 MessageBox.Show("Invalid Country Name.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Return True
+                Return False
             Else
                 Return True
             End If
@@ -258,7 +258,7 @@ Partial Public Class frm_NewTagging1
         End Try
     End Function
     Private Function IsDecimal(ByVal inputString As String) As Boolean
-        Dim numericRegex As Regex = New Regex("(^[+]?\d+(,?\d*)*\.?\d*([Ee][+]\d*)?$)|(^[-+]?\d?(,?\d*)*\.\d+([Ee][+]\d*)?$)")
+        Dim numericRegex As Regex = New Regex("(^[+]?\d[\d,]*(\.\d*)?([Ee][+]\d*)?$)|(^[+]?[\d,]*\.\d+([Ee][+]\d*)?$)")
         Return numericRegex.Match(inputString).Success
     End Function
 
@@ -267,7 +267,7 @@ Partial Public Class frm_NewTagging1
             Dim st As String = DateTimePicker1.Text.Substring(0, 2)
             Dim rd As String = DateTimePicker1.Text.Substring(3, 2)
             Dim nd As String = DateTimePicker1.Text.Substring(6, 4)
-            HtmlEditorControl1.InnerHtml = nd & "-" & rd & "-" & st
+            HtmlEditorControl1.InnerHtml = st & "/" & rd & "/" & nd
         Catch ex As Exception
         Finally
         End Try
@@ -275,7 +275,6 @@ Partial Public Class frm_NewTagging1
 
     Private Sub HtmlEditorControl1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles HtmlEditorControl1.KeyDown
         If e.KeyCode = Keys.Enter Then
-            MessageBox.Show("aaaa")
         End If
     End Sub
 
@@ -301,6 +300,7 @@ Partial Public Class frm_NewTagging1
                                     writer.WriteNode(reader, False)
                                 End While
                             Catch ex As Exception
+                                Throw
                             End Try
                             If sb Is Nothing = False Then
                                 trv_Cal.CurrentNode.Cells(2).Value = sb.ToString
@@ -310,6 +310,7 @@ Partial Public Class frm_NewTagging1
                         Catch exp As Exception
                             reader = Nothing
                             writer = Nothing
+                            Throw
                         End Try
                         HtmlEditorControl1.BodyHtml = ""
                         HtmlEditorControl1.InnerHtml = ""
