@@ -42,8 +42,9 @@ Partial Public Class frm_NewTagging1
 
     ''' <summary>
     ''' Any key pressed in the search box opens the node picker, seeded with that key as its search
-    ''' text and placed beside the box, offset by the left panel's width. The key code is cast
-    ''' straight to a character, so Keys.A (65) gives "A" and Keys.D5 (53) gives "5".
+    ''' text and placed beside the box, offset by the left panel's width. Letter and digit-row key
+    ''' codes are cast straight to a character, so Keys.A (65) gives "A" and Keys.D5 (53) gives "5";
+    ''' number-pad keys give their digit, and other keys leave the search text empty.
     ''' </summary>
     Private Sub WebTextBox1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles WebTextBox1.KeyDown
         Try
@@ -51,7 +52,11 @@ Partial Public Class frm_NewTagging1
                 Dim obj_Frm_SelectNode As New Frm_NewSelectNode
                 obj_Frm_SelectNode.SendOption(ds, trv_Cal.Nodes.Item(0), "NewTagging", trv_Cal)
                 obj_Frm_SelectNode.Location = New Point(SplitContainer1.Panel1.Width + WebTextBox1.Location.X, WebTextBox1.Location.Y)
-                obj_Frm_SelectNode.txt_Search.Text = Convert.ToChar(e.KeyCode)
+                If e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
+                    obj_Frm_SelectNode.txt_Search.Text = ChrW(AscW("0"c) + CInt(e.KeyCode) - CInt(Keys.NumPad0))
+                ElseIf (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Then
+                    obj_Frm_SelectNode.txt_Search.Text = Convert.ToChar(e.KeyCode)
+                End If
                 obj_Frm_SelectNode.ShowDialog()
                 trv_Cal.Focus()
             End If
