@@ -14,7 +14,7 @@ Public Class frm_ScheduleNo
             ' ChkFlag set to True tells the tagging form that a number was chosen, and SchNo
             ' carries it back.
             obj_frm_TagNotes.ChkFlag = True
-            obj_frm_TagNotes.SchNo = txt_Schedule.Text
+            obj_frm_TagNotes.SchNo = txt_Schedule.Text.Trim
             Me.Close()
         End If
     End Sub
