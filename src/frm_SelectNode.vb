@@ -67,9 +67,9 @@ Public Class Frm_SelectNode
         Dim Dr() As DataRow = dt.Select("Name like '" & EscapeLike(txt_Search.Text) & "%'")
         For i = 0 To Dr.Length - 1
             Dim l As New ListViewItem(Dr(i).Item("Name").ToString)
-            ' Keeps the path after the last occurrence of the root's text; with root Reports and
+            ' Keeps the path after the root's own full path; with root Reports and
             ' path Reports\Sales\Monthly this gives \Sales\Monthly.
-            l.SubItems.Add(Dr(i).Item("Path").ToString.Substring(Dr(i).Item("Path").ToString.LastIndexOf(mdlRootNode.Text) + mdlRootNode.Text.Length))
+            l.SubItems.Add(Dr(i).Item("Path").ToString.Substring(mdlRootNode.FullPath.Length))
             l.SubItems.Add(Dr(i).Item("Id").ToString)
             l.Name = Dr(i).Item("Name").ToString
             ListView1.Items.Add(l)
@@ -80,7 +80,7 @@ Public Class Frm_SelectNode
         For i = 0 To Dr2.Length - 1
             If ListView1.Items(Dr2(i).Item("Name").ToString) Is Nothing Then
                 Dim l As New ListViewItem(Dr2(i).Item("Name").ToString)
-                l.SubItems.Add(Dr2(i).Item("Path").ToString.Substring(Dr2(i).Item("Path").ToString.LastIndexOf(mdlRootNode.Text) + mdlRootNode.Text.Length))
+                l.SubItems.Add(Dr2(i).Item("Path").ToString.Substring(mdlRootNode.FullPath.Length))
                 l.SubItems.Add(Dr2(i).Item("Id").ToString)
                 ListView1.Items.Add(l)
             End If
