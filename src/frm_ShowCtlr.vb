@@ -124,15 +124,14 @@ Public Class frm_ShowCtlr
                 Me.dtp.Visible = True
                 ' With no old value, the picker's current value is written at once as a short date
                 ' string, so the caller holds a date even if the user never changes it; that
-                ' string follows the system short date layout rather than the fixed layout of
-                ' dtp_ValueChanged.
+                ' string uses the same fixed layout as dtp_ValueChanged.
                 If OldValue <> "" Then
                     Me.dtp.Text = OldValue
                 Else
                     If FormType = "NewTagging1" Then
-                        frm_NewTagging1.Value_frmCtrl = dtp.Value.ToShortDateString
+                        frm_NewTagging1.Value_frmCtrl = Val(dtp.Value.Day).ToString("#00") & "/" & Val(dtp.Value.Month).ToString("#00") & "/" & Val(dtp.Value.Year).ToString("#0000")
                     ElseIf FormType = "FillTuple" Then
-                        frm_FillTouple.Value_frmCtrl = dtp.Value.ToShortDateString
+                        frm_FillTouple.Value_frmCtrl = Val(dtp.Value.Day).ToString("#00") & "/" & Val(dtp.Value.Month).ToString("#00") & "/" & Val(dtp.Value.Year).ToString("#0000")
                     ElseIf FormType = "DirectorTuple" Then
 
                     End If
@@ -361,11 +360,15 @@ Public Class frm_ShowCtlr
 
         ' Val turns the box text into a Double, which is passed to GetRoundOff as text again. The
         ' box then shows the rounded value, and rounding that text a second time changes nothing.
-        ' Both amounts always go to frm_NewTagging1, whatever FormType is.
+        ' The amounts go to the calling form named by FormType.
         txt_CurrYear.Text = GetRoundOff(Val(txt_CurrYear.Text)).ToString
-        frm_NewTagging1.Value_frmCtrl = GetRoundOff(Val(txt_CurrYear.Text)).ToString
         txt_PrvYear.Text = GetRoundOff(Val(txt_PrvYear.Text)).ToString
-        frm_NewTagging1.Value_frmCtrlPrv = GetRoundOff(Val(txt_PrvYear.Text)).ToString
+        If FormType = "NewTagging1" Then
+            frm_NewTagging1.Value_frmCtrl = GetRoundOff(Val(txt_CurrYear.Text)).ToString
+            frm_NewTagging1.Value_frmCtrlPrv = GetRoundOff(Val(txt_PrvYear.Text)).ToString
+        ElseIf FormType = "FillTuple" Then
+            frm_FillTouple.Value_frmCtrl = GetRoundOff(Val(txt_CurrYear.Text)).ToString
+        End If
         Me.Close()
     End Sub
 End Class
