@@ -38,13 +38,17 @@ Partial Public Class frm_TagNotes
     ''' from the reloaded data.
     ''' </summary>
     Public Sub saveSelectedNode()
+        Dim Conn As OleDb.OleDbConnection = Nothing
+        Dim trans As OleDb.OleDbTransaction = Nothing
         Try
             Dim Bal As Double = 0
             ' The database file name is the company name with the .mdb extension appended to the
             ' connection string prefix.
-            Dim Conn As New OleDb.OleDbConnection(ConnSTR & Global_Comp & ".mdb")
+            Conn = New OleDb.OleDbConnection(ConnSTR & Global_Comp & ".mdb")
             Dim cm As New OleDb.OleDbCommand("", Conn)
             Conn.Open()
+            trans = Conn.BeginTransaction()
+            cm.Transaction = trans
             ' Each pending deletion picks its filter from its own fields. An Id of "0" deletes by
             ' cell position (Relation1). A blank Relation deletes every amount of that link id.
             ' Otherwise only the amounts with that label relation under that link id are removed.
@@ -156,6 +160,7 @@ Partial Public Class frm_TagNotes
                 cm.ExecuteNonQuery()
             Next
             cm.Parameters.Clear()
+            trans.Commit()
 
             cm.CommandText = "select * from MasterTreeCalNew"
             cm.CommandTimeout = 120
@@ -173,6 +178,11 @@ Partial Public Class frm_TagNotes
             da.Fill(ds, "PreviousLinkedAmount")
             Conn.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            If Conn IsNot Nothing Then
+                Conn.Dispose()
+            End If
         End Try
         DtDel.Rows.Clear()
         dt.Rows.Clear()
