@@ -15,14 +15,14 @@ Partial Public Class frm_TagNotes
     ''' Saves or clears the auto-fill settings and then reloads dtAuto and dtCompData, so the form's
     ''' in-memory copies match the database. When flg is 1, it writes the current LabelCol, AfRw,
     ''' AfCl and LvlOfRounding and turns the flag on. Any other value only clears AutoFillFlag and
-    ''' leaves the stored columns and rounding as they were. Any exception is caught and ignored, so
+    ''' leaves the stored columns and rounding as they were. Any exception is shown in a message, and
     ''' if a step fails the two tables keep their earlier contents.
     ''' </summary>
     Private Sub ActDeactAutoFill(ByVal flg As Integer)
         Try
             ' The company name plus ".mdb" is appended to ConnSTR, so each company's settings live
             ' in its own Access file.
-            Dim cn As OleDbConnection = New OleDbConnection(ConnSTR & Global_Comp & ".mdb")
+            Using cn As OleDbConnection = New OleDbConnection(ConnSTR & Global_Comp & ".mdb")
             Dim da As OleDbDataAdapter = New OleDbDataAdapter
             Dim cmd As New OleDbCommand("", cn)
             ' One open connection serves both update branches and the reload below, which is why
@@ -58,8 +58,9 @@ Partial Public Class frm_TagNotes
             dtCompData = New DataTable
             da.Fill(dtCompData)
             cn.Close()
+            End Using
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
