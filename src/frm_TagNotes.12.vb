@@ -141,9 +141,11 @@ Partial Public Class frm_TagNotes
             ColumnNo = GetColumnNo(Relat)
 
             Me.AxSpreadsheet1.Sheets.Item(SheetNo).Protection.Enabled = False
-            Me.AxSpreadsheet1.Sheets.Item(SheetNo).Cells(RowNo, ColumnNo).Interior.ColorIndex = 0 ' ----22 June 2009
-
-            Me.AxSpreadsheet1.Sheets.Item(SheetNo).Protection.Enabled = True
+            Try
+                Me.AxSpreadsheet1.Sheets.Item(SheetNo).Cells(RowNo, ColumnNo).Interior.ColorIndex = 0 ' ----22 June 2009
+            Finally
+                Me.AxSpreadsheet1.Sheets.Item(SheetNo).Protection.Enabled = True
+            End Try
         Catch ex As Exception
             ' no code
         End Try
@@ -156,7 +158,7 @@ Partial Public Class frm_TagNotes
     ''' </summary>
     Private Sub RemoveNode(ByVal node As AdvancedDataGridView.TreeGridNode)
         Dim objcmd As OleDbCommand
-        Dim objcn As OleDbConnection
+        Dim objcn As OleDbConnection = Nothing
         Dim da As OleDbDataAdapter
         Dim ScheduleRowId, ScheduleRowOf As Integer
 
@@ -220,6 +222,9 @@ Partial Public Class frm_TagNotes
                     UpdateAmnt(ScheduleRowId, Nothing)
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            Finally
+                If objcn IsNot Nothing Then objcn.Dispose()
             End Try
 
         Else
@@ -297,6 +302,9 @@ Partial Public Class frm_TagNotes
                     UpdateAmnt(ScheduleRowId, Nothing)
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            Finally
+                If objcn IsNot Nothing Then objcn.Dispose()
             End Try
         End If
     End Sub
