@@ -32,7 +32,9 @@ Partial Public Class frm_TagNotes
     'To normalise the colour of the node
     Private Sub RemoveLinkage(ByVal tn As AdvancedDataGridView.TreeGridNode, Optional ByVal LblRel As String = "")
 
-        ' Any exception reaching this outer Try is swallowed with no message, and every later step
+        If tn Is Nothing Then Exit Sub
+
+        ' Any exception reaching this outer Try is reported in a message, and every later step
         ' (recalculation, cash-flow rebuild, summary message) is skipped.
         Try
 
@@ -296,7 +298,7 @@ Partial Public Class frm_TagNotes
 
 
         Catch ex As Exception
-
+            MessageBox.Show("Problem in removing linkage : " & ex.Message)
         End Try
 
     End Sub
