@@ -48,9 +48,12 @@ Partial Public Class frm_TagNotes
                     row1 = GetRowNo(relation1)
                     column1 = GetColumnNo(relation1)
                     sheet1 = GetSheetNo(relation1)
-                    ' Val turns the LinkId into a number, so a null LinkId becomes 0. Indexing (0)
-                    ' throws when no MasterTreeCalNew row has that Id.
-                    oWb.Sheets(sheet1).cells(row1, column1).addcomment(ds.Tables(0).Select("Id = " + Val(odr("LinkId")).ToString)(0).Item("ActualName").ToString)
+                    ' Val turns the LinkId into a number, so a null LinkId becomes 0. No comment is
+                    ' added when no MasterTreeCalNew row has that Id.
+                    Dim linkedRows() As DataRow = ds.Tables(0).Select("Id = " + Val(odr("LinkId")).ToString)
+                    If linkedRows.Length > 0 Then
+                        oWb.Sheets(sheet1).cells(row1, column1).addcomment(linkedRows(0).Item("ActualName").ToString)
+                    End If
                 End If
             Next
             ' LabelRelation cells of current-year rows. A failure on one cell is ignored and the
@@ -100,7 +103,12 @@ Partial Public Class frm_TagNotes
 
             oXLApp.Parent.Windows(1).Visible = True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Try
+                oXLApp.Quit()
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(oXLApp)
+            Catch
+            End Try
         End Try
 
     End Sub
@@ -282,7 +290,7 @@ Partial Public Class frm_TagNotes
             Try
 
                 trv_Cal.Nodes.Add("")
-                Dim tn As AdvancedDataGridView.TreeGridNode = trv_Cal.Nodes(0)
+                Dim tn As AdvancedDataGridView.TreeGridNode = trv_Cal.Nodes(trv_Cal.Nodes.Count - 1)
                 Dim tnode As New System.Windows.Forms.TreeNode
                 tnode.Text = GetActualName1(drwMain("ActualName").ToString)
                 tnode.ToolTipText = tnode.Text
