@@ -173,8 +173,8 @@ Partial Public Class frm_TagNotes
 
     ''' <summary>
     ''' Any key opens the modal element-search dialog, but only if the tree has at least one root.
-    ''' The dialog is seeded from the key code, so pressing A (KeyCode 65) gives "A". Non-character
-    ''' keys also produce a character from their code.
+    ''' Letter and digit-row key codes seed the dialog with their character, so pressing A
+    ''' (KeyCode 65) gives "A"; number-pad keys give their digit, and other keys leave it empty.
     ''' </summary>
     Private Sub WebTextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles WebTextBox1.KeyDown
         If trv_Cal.Nodes.Count > 0 Then
@@ -183,7 +183,11 @@ Partial Public Class frm_TagNotes
             ' The dialog's X is the width of the left split panel and its Y is the text box's top,
             ' placing it beside the tree.
             frm.Location = New Point(SplitContainer1.Panel1.Width, WebTextBox1.Location.Y)
-            frm.txt_Search.Text = Convert.ToChar(e.KeyCode).ToString
+            If e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
+                frm.txt_Search.Text = ChrW(AscW("0"c) + CInt(e.KeyCode) - CInt(Keys.NumPad0))
+            ElseIf (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Then
+                frm.txt_Search.Text = Convert.ToChar(e.KeyCode).ToString
+            End If
             frm.ShowDialog()
             ' ShowDialog blocks until the search closes. Focusing the tree afterwards moves focus
             ' off the text box, so its Leave handler restores the prompt.
