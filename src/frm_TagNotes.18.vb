@@ -107,7 +107,7 @@ Partial Public Class frm_TagNotes
 
             Dim eee As New DataGridViewCellEventArgs(trv_Cal.CurrentCell.ColumnIndex, trv_Cal.CurrentCell.RowIndex)
             trv_Cal_CellEndEdit(sender, eee)
-        ElseIf (e.KeyCode = Keys.Multiply Or e.Shift = True And e.KeyCode = Keys.Oem8) And (trv_Cal.CurrentCell.ColumnIndex = 2 Or trv_Cal.CurrentCell.ColumnIndex = 3) Then
+        ElseIf (e.KeyCode = Keys.Multiply Or e.Shift = True And e.KeyCode = Keys.D8) And (trv_Cal.CurrentCell.ColumnIndex = 2 Or trv_Cal.CurrentCell.ColumnIndex = 3) Then
             Dim ee As New DataGridViewCellCancelEventArgs(trv_Cal.CurrentCell.ColumnIndex, trv_Cal.CurrentCell.RowIndex)
             trv_Cal_CellBeginEdit(sender, ee)
             frmCal = New frmCalculator1
