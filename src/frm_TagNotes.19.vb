@@ -108,6 +108,7 @@ Partial Public Class frm_TagNotes
 
 
                         NetIncreaseNode = GetNodeByName("NetIncreaseDecreaseCashCashEquivalents", GetRootNodeByNode(trv_Cal.CurrentNode), False)
+                        If TagTreeNode Is Nothing OrElse NetIncreaseNode Is Nothing Then Exit For
                         ' Ending cash is opening cash plus the net increase, per year; for example
                         ' 500 + (-120) gives 380, and a blank cell counts as 0 through Val.
                         CashTreeNode.Cells(2).Value = Val(NullCheckString(TagTreeNode.Cells(2).Value).Trim) + Val(NullCheckString(NetIncreaseNode.Cells(2).Value).Trim)
