@@ -42,9 +42,10 @@ Partial Public Class frm_TagNotes
                     Conn.Close()
 
                 Catch ex As Exception
-                    ' On any failure the connection is closed and the error is dropped. Column 1
+                    ' On any failure the connection is closed and the error is shown. Column 1
                     ' is then left as it was if the failure came before it was cleared.
                     If Conn.State = ConnectionState.Open Then Conn.Close()
+                    MessageBox.Show(ex.Message, "Web-XBRL", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             Else
@@ -144,12 +145,13 @@ Partial Public Class frm_TagNotes
                 SetModifiedFont(trv_Cal.CurrentNode, 2)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Web-XBRL", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
     ''' Shows a non-balloon tooltip near the mouse for 4000 ms. The X offset is added and the Y
-    ''' offset subtracted, so a mouse at (300,200) with the defaults gives the position (320,180),
-    ''' which is passed relative to _Control.
+    ''' offset subtracted, so a mouse at (300,200) within _Control with the defaults gives the
+    ''' position (320,180), which is passed relative to _Control.
     ''' </summary>
     Public Sub PopupBalloon(ByVal _Message As String, ByVal _Control As Control, Optional ByVal _TipIcon As ToolTipIcon = ToolTipIcon.Info, Optional ByVal _TipTitle As String = "Input Validation Error..!!", Optional ByVal addXaXIS As Integer = 20, Optional ByVal addyaXIS As Integer = 20)
         ' construct the "balloon tip" that pops up 
@@ -160,7 +162,7 @@ Partial Public Class frm_TagNotes
         _ToolTip.UseAnimation = True
         _ToolTip.UseFading = True
         ' display the tooltip
-        _ToolTip.Show(_Message, _Control, (Control.MousePosition.X + addXaXIS), (Control.MousePosition.Y - addyaXIS), 4000)
+        _ToolTip.Show(_Message, _Control, (_Control.PointToClient(Control.MousePosition).X + addXaXIS), (_Control.PointToClient(Control.MousePosition).Y - addyaXIS), 4000)
     End Sub
 
     ''' <summary>
@@ -212,6 +214,7 @@ Partial Public Class frm_TagNotes
                 SetModifiedFont(trv_Cal.CurrentNode, 3)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Web-XBRL", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -278,16 +281,22 @@ Partial Public Class frm_TagNotes
         obj_frm_wait = New frm_wait
         obj_frm_wait.Show()
         Dim Conn As New OleDbConnection(ConnSTR & Global_Comp & ".mdb")
-        Conn.Open()
-        Dim myadp As OleDbDataAdapter
-        myadp = New OleDbDataAdapter("Select * from LinkedAmount", Conn)
-        ds.Tables("LinkedAmount").Rows.Clear()
-        ds.Tables("PreviousLinkedAmount").Rows.Clear()
-        myadp.Fill(ds, "LinkedAmount")
-        ' The same adapter is reused by swapping its select text, and its connection stays open
-        ' for the second Fill.
-        myadp.SelectCommand.CommandText = "Select * from PreviousLinkedAmount"
-        myadp.Fill(ds, "PreviousLinkedAmount")
+        Try
+            Conn.Open()
+            Dim myadp As OleDbDataAdapter
+            myadp = New OleDbDataAdapter("Select * from LinkedAmount", Conn)
+            ds.Tables("LinkedAmount").Rows.Clear()
+            ds.Tables("PreviousLinkedAmount").Rows.Clear()
+            myadp.Fill(ds, "LinkedAmount")
+            ' The same adapter is reused by swapping its select text, and its connection stays open
+            ' for the second Fill.
+            myadp.SelectCommand.CommandText = "Select * from PreviousLinkedAmount"
+            myadp.Fill(ds, "PreviousLinkedAmount")
+        Catch
+            Conn.Dispose()
+            obj_frm_wait.Close()
+            Throw
+        End Try
         Conn.Close()
         Dim nd As AdvancedDataGridView.TreeGridNode = GetNodeByName("ScheduleShareCapital", Nothing, False)
         refreshNode(nd)
