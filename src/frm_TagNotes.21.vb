@@ -10,6 +10,7 @@ Partial Public Class frm_TagNotes
             Dim cm As OleDb.OleDbCommand
             Dim da As OleDb.OleDbDataAdapter
             cn = New OleDb.OleDbConnection(ConnSTR & Global_Comp & ".mdb")
+            Try
             cn.Open()
             ' Clears FlagN1 for the selected node's LinkId, which is item 0 of the node's Tag, in
             ' the current-period table and then in the previous-period table.
@@ -33,7 +34,9 @@ Partial Public Class frm_TagNotes
             da.Fill(ds, "LinkedAmount")
             da.SelectCommand.CommandText = "Select * from PreviousLinkedAmount"
             da.Fill(ds, "PreviousLinkedAmount")
+            Finally
             cn.Close()
+            End Try
 
             ' Tag item 4 holds the previous-period rows and item 1 the current-period rows. Each
             ' loop has its own Try, so a failure in one still lets the other footnotes be cleared.
