@@ -33,19 +33,19 @@ Partial Public Class frm_TagNotes
             End If
             PrevDataTable = Nothing : CurDataTable = Nothing
             SetNodeText(Val(trv_Cal.CurrentNode.Tag(0)), trv_Cal.CurrentNode)
-            ' And binds tighter than Or, so the schedule check pairs only with the empty root
-            ' name; Or does not short-circuit, so every operand runs and a node without a Parent
-            ' throws, ending the handler through the outer Catch.
-            If GetRootNodeByNode(trv_Cal.CurrentNode).Cells(5).Value.ToString.Trim.ToLower = "ScheduleReservesAndSurplus".ToLower Or _
-            CheckIfUnderSchedule(trv_Cal.CurrentNode) And GetRootNodeByNode(trv_Cal.CurrentNode).Cells(5).Value.ToString.ToLower.Trim = "" Or _
-            trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "ConsumptionRawMaterialsAbstract".ToLower Or _
-trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "ConsumptionPackingMaterialsAbstract".ToLower Or _
-trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "ConsumptionStoresSparesAbstract".ToLower Or _
-trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "ConsumptionOtherMaterialsAbstract".ToLower Or _
-trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "CostTradedGoodsAbstract".ToLower Or _
-trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "IncreaseDecreaseFinishedGoodsAbstract".ToLower Or _
-trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "ConsumptionRawMaterialsAbstract".ToLower Or _
-trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "IncreaseDecreaseWorkinProgressAbstract".ToLower Or _
+            ' And binds tighter than OrElse, so the schedule check pairs only with the empty root
+            ' name; OrElse stops at the first match, so the parent lookups run only when the
+            ' earlier tests fail.
+            If GetRootNodeByNode(trv_Cal.CurrentNode).Cells(5).Value.ToString.Trim.ToLower = "ScheduleReservesAndSurplus".ToLower OrElse _
+            CheckIfUnderSchedule(trv_Cal.CurrentNode) And GetRootNodeByNode(trv_Cal.CurrentNode).Cells(5).Value.ToString.ToLower.Trim = "" OrElse _
+            trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "ConsumptionRawMaterialsAbstract".ToLower OrElse _
+trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "ConsumptionPackingMaterialsAbstract".ToLower OrElse _
+trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "ConsumptionStoresSparesAbstract".ToLower OrElse _
+trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "ConsumptionOtherMaterialsAbstract".ToLower OrElse _
+trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "CostTradedGoodsAbstract".ToLower OrElse _
+trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "IncreaseDecreaseFinishedGoodsAbstract".ToLower OrElse _
+trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "ConsumptionRawMaterialsAbstract".ToLower OrElse _
+trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "IncreaseDecreaseWorkinProgressAbstract".ToLower OrElse _
 trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "IncreaseDecreaseOtherInventoriesAbstract".ToLower Then
                 ' Nodes under these schedules and material abstracts are recalculated from the
                 ' parent id rather than from the edited node.
@@ -65,8 +65,7 @@ trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "IncreaseDecre
                         curnode = GetNode(Val(nRow("Id")), GetRootNodeByNode(trv_Cal.CurrentNode))
                         If curnode Is Nothing = False Then
                             ' Takes the first Beginning row found under the same root; if there is
-                            ' none, prevnode is Nothing and the addition below throws into the
-                            ' outer Catch.
+                            ' none, or no net-change node, the closing balance is left as it is.
                             For Each nRow1 In ds.Tables(0).Select("Name = 'CashCashEquivalents' and ActualName like '%Beginning%'")
                                 prevnode = GetNode(Val(nRow1("Id")), GetRootNodeByNode(trv_Cal.CurrentNode))
                                 If prevnode Is Nothing = False Then
@@ -74,6 +73,7 @@ trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "IncreaseDecre
                                 End If
                             Next
                             NetIncreaseDecrease = GetNodeByName("NetIncreaseDecreaseCashCashEquivalents", GetRootNodeByNode(trv_Cal.CurrentNode), False)
+                            If prevnode Is Nothing OrElse NetIncreaseDecrease Is Nothing Then Exit For
                             ' Closing equals opening plus net change, per year: opening 500 and
                             ' net increase 120 give 620; blank cells count as 0 through Val.
                             curnode.Cells(2).Value = Val(NullCheckString(prevnode.Cells(2).Value).Trim) + Val(NullCheckString(NetIncreaseDecrease.Cells(2).Value).Trim)
@@ -132,12 +132,13 @@ trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "IncreaseDecre
                 CheckIfAmountMatched(Val(trv_Cal.CurrentNode.Tag(0)))
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
     ''' <summary>
     ''' Sets the current-year footnote: the dialog is prefilled from the first row of Tag(1), and an
-    ''' empty table makes Rows(0) throw into the silent Catch.
+    ''' empty table makes Rows(0) throw into the Catch, which shows the error.
     ''' </summary>
     Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem7.Click
         Try
@@ -167,6 +168,7 @@ trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "IncreaseDecre
                 SetRegularFontSpecific(trv_Cal.CurrentNode, 2)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -195,6 +197,7 @@ trv_Cal.CurrentNode.Parent.Cells(5).Value.ToString.ToLower.Trim = "IncreaseDecre
                 SetRegularFontSpecific(trv_Cal.CurrentNode, 3)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
