@@ -137,6 +137,7 @@ Partial Public Class frm_TagNotes
                             AxSpreadsheet1.Sheets(st).Columns(jj).ColumnWidth = ur.Columns(jj).ColumnWidth
                         Next
                     Catch exp As Exception
+                        MessageBox.Show(exp.Message)
                     End Try
 
                     ' This runs even when naming or pasting failed in the Try above, so every
@@ -215,8 +216,12 @@ Partial Public Class frm_TagNotes
         Catch ex As Exception
 
             ' Any exception here, including one from reading or decrypting the backup, leaves
-            ' LoadTree False. No view is then selected and the wait form stays open.
+            ' LoadTree False. No view is then selected; the wait form is closed and the error shown.
             LoadTree = False
+            If obj_frm_wait IsNot Nothing AndAlso Not obj_frm_wait.IsDisposed Then
+                obj_frm_wait.Close()
+            End If
+            MessageBox.Show(ex.Message)
         End Try
 
         If LoadTree = False Then
