@@ -293,6 +293,10 @@ Partial Public Class frm_TagNotes
             If CalForm.Parent.Tag(3) <> "1" Then
                 Dim cnd As TreeGridNode
                 cnd = GetNodeByName(cn.Cells(5).Value, GetRootNodeByNode(nd1), False)
+                If cnd Is Nothing Then
+                    MsgBox("No presentation item matches the calculation parent '" & NullCheckString(cn.Cells(5).Value) & "'. Its total was not updated.", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
                 cnd.Cells(2).Value = CType(sng, Double)
                 cnd.Cells(3).Value = CType(sng1, Double)
                 ' The label is taken from the calculation node cn, not the presentation node.
