@@ -167,8 +167,8 @@ Partial Public Class frm_TagNotes
             End If
         Else
             ' Stores the scaled number back as text, so the same digit split rounds at hundredths.
-            ' For example, "3.456" becomes "345.6", which rounds to 346 and returns 3.46.
-            amnt1 = Val(amnt1) * 100
+            ' For example, "3.456" becomes "345.600", which rounds to 346 and returns 3.46.
+            amnt1 = (CDec(Val(amnt1)) * 100).ToString(System.Globalization.CultureInfo.InvariantCulture)
             If amnt1.Contains(".") Then
                 If Val(amnt1) >= 0 Then
                     k = amnt1.Substring(amnt1.LastIndexOf("."))
