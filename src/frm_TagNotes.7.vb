@@ -148,6 +148,12 @@ Partial Public Class frm_TagNotes
                             ' new total.
                             PrevDtDel.Rows.Add(Val(EndNode.Tag(0)), "")
                             DtDel.Rows.Add(Val(EndNode.Tag(0)), "")
+                            For Each dr As DataRow In Prevdt.Select("LinkId = " & Val(EndNode.Tag.item(0).ToString))
+                                Prevdt.Rows.Remove(dr)
+                            Next
+                            For Each dr As DataRow In dt.Select("LinkId = " & Val(EndNode.Tag.item(0).ToString))
+                                dt.Rows.Remove(dr)
+                            Next
                             Prevdt.Rows.Add(0, Val(EndNode.Tag.item(0).ToString), Val(NullCheckString(EndNode.Cells(3).Value)), "", NullCheckString(EndNode.Cells(4).Value).Trim, "")
                             dt.Rows.Add(0, Val(EndNode.Tag.item(0).ToString), Val(NullCheckString(EndNode.Cells(2).Value)), "", NullCheckString(EndNode.Cells(4).Value).Trim, "")
                             Exit For
@@ -181,12 +187,11 @@ Partial Public Class frm_TagNotes
             ' values come from the active cell.
             AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Interior.ColorIndex = 36
             AxSpreadsheet1.ActiveSheet.Protection.Enabled = True
-            ' CDbl throws an exception on an empty or non-numeric active cell, whereas Val in node
-            ' mode yields 0.
-            CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(1).Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), CDbl(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
-            dt.Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), CDbl(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
-            CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(4).Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), CDbl(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
-            Prevdt.Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), CDbl(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            ' Val yields 0 for an empty or non-numeric active cell, as in node mode.
+            CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(1).Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            dt.Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(4).Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            Prevdt.Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
             trv_Cal.CurrentNode.Cells(2).Value = GetRoundOff(Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")))
             ' Column 3 repeats the active cell's value, so in tab mode the current and previous
             ' years are shown as equal.
