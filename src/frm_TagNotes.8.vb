@@ -12,7 +12,7 @@ Partial Public Class frm_TagNotes
     ''' the previous-year amount. Each branch runs only when the trimmed new value differs from the
     ''' matching Cell1 to Cell4 field. After an amount is saved, the code rolls totals up through
     ''' UpdateAmnt or UpdateAmnt1, recomputes the cash-flow closing balance where needed, and calls
-    ''' CheckIfAmountMatched and saveSelectedNode. Exceptions from all of this are swallowed. The
+    ''' CheckIfAmountMatched and saveSelectedNode. Exceptions from all of this are reported in a message box. The
     ''' status label is then always refreshed from WebCombo1.Text, even when nothing was written or
     ''' a write failed.
     ''' </summary>
@@ -26,7 +26,7 @@ Partial Public Class frm_TagNotes
                 ' The file path is ConnSTR followed by Global_Comp and ".mdb", so every write in
                 ' this handler goes to the file chosen by Global_Comp. Each branch opens its own
                 ' short-lived connection.
-                Dim ConnBs As New OleDbConnection(ConnSTR & Global_Comp & ".mdb")
+                Using ConnBs As New OleDbConnection(ConnSTR & Global_Comp & ".mdb")
                 Dim CmdBs As New OleDbCommand("", ConnBs)
                 ConnBs.Open()
                 ' The row key is item 0 of the node's Tag ArrayList, which is appended to the SQL
@@ -35,12 +35,13 @@ Partial Public Class frm_TagNotes
                 CmdBs.CommandText = "Update MasterTreeCalNew Set Extra2 = ? where Id = " & CType(trv_Cal.CurrentNode, Windows.Forms.DataGridViewBand).Tag(0).ToString()
                 ' The stored value is the untrimmed cell text, although the change test used the
                 ' trimmed form. A cell whose Value is Nothing throws here, and the outer Catch
-                ' drops the edit silently.
+                ' reports the error.
                 CmdBs.Parameters.AddWithValue("@Extra2", trv_Cal(e.ColumnIndex, e.RowIndex).Value.ToString())
                 CmdBs.CommandTimeout = 120
                 CmdBs.CommandType = CommandType.Text
                 CmdBs.ExecuteNonQuery()
                 ConnBs.Close()
+                End Using
 
 
             ElseIf e.ColumnIndex = 2 And NullCheckString(trv_Cal(e.ColumnIndex, e.RowIndex).Value).ToString().Trim() <> Cell2 Then
@@ -50,7 +51,7 @@ Partial Public Class frm_TagNotes
                 ' amount.
                 If GetDataType(NullCheckString(trv_Cal.CurrentNode.Cells(5).Value).ToLower()) = "string" Then
 
-                    Dim ConnAdt As New OleDb.OleDbConnection(ConnSTR & Global_Comp & ".mdb")
+                    Using ConnAdt As New OleDb.OleDbConnection(ConnSTR & Global_Comp & ".mdb")
                     Dim CmdAdt As New OleDb.OleDbCommand("", ConnAdt)
                     ConnAdt.Open()
                     ' Deleting every note for this LinkId before the insert leaves exactly one
@@ -69,6 +70,7 @@ Partial Public Class frm_TagNotes
                     CmdAdt.ExecuteNonQuery()
 
                     ConnAdt.Close()
+                    End Using
 
                 Else
 
@@ -97,7 +99,9 @@ Partial Public Class frm_TagNotes
                     End If
 
 
-                    Dim ConnAdt As New OleDb.OleDbConnection(ConnSTR & Global_Comp & ".mdb")
+                    ' The cell keeps the parsed amount, so the totals below add what is stored.
+                    trv_Cal(e.ColumnIndex, e.RowIndex).Value = Val(ParseAmount(trv_Cal(e.ColumnIndex, e.RowIndex).Value))
+                    Using ConnAdt As New OleDb.OleDbConnection(ConnSTR & Global_Comp & ".mdb")
                     Dim CmdAdt As New OleDb.OleDbCommand("", ConnAdt)
                     ConnAdt.Open()
 
@@ -112,11 +116,11 @@ Partial Public Class frm_TagNotes
                         CmdAdt.CommandTimeout = 120
                         CmdAdt.CommandType = CommandType.Text
                         CmdAdt.ExecuteNonQuery()
-                        ' Val turns the cell into a number by reading up to the first character it
-                        ' cannot use. So "1,250" gives 1, "12.5x" gives 12.5, and an empty cell
-                        ' gives 0. The amount goes into the SQL as text, and the label goes into
-                        ' the `?` parameter.
-                        CmdAdt.CommandText = "insert into LinkedAmount(Amount1,LinkId,LabelName) values(" & Val(trv_Cal(e.ColumnIndex, e.RowIndex).Value) & "," & CType(trv_Cal.CurrentNode, Windows.Forms.DataGridViewBand).Tag(0).ToString & ",?)"
+                        ' ParseAmount reads the cell with the current culture's separators, so
+                        ' "1,250" gives 1250 where the comma groups thousands; other text falls
+                        ' back to Val, and an empty cell gives 0. The amount goes into the SQL as
+                        ' invariant text, and the label goes into the `?` parameter.
+                        CmdAdt.CommandText = "insert into LinkedAmount(Amount1,LinkId,LabelName) values(" & ParseAmount(trv_Cal(e.ColumnIndex, e.RowIndex).Value) & "," & CType(trv_Cal.CurrentNode, Windows.Forms.DataGridViewBand).Tag(0).ToString & ",?)"
                         CmdAdt.Parameters.AddWithValue("@LabelName", NullCheckString(trv_Cal.CurrentNode.Cells(4).Value).Trim)
                     Else
                         ' The label parameter is added before the optional PreviousLinkedAmount
@@ -129,7 +133,7 @@ Partial Public Class frm_TagNotes
                             CmdAdt.CommandType = CommandType.Text
                             CmdAdt.ExecuteNonQuery()
                         End If
-                        CmdAdt.CommandText = "insert into LinkedAmount(Amount1,LinkId,LabelName) values(" & Val(trv_Cal(e.ColumnIndex, e.RowIndex).Value) & "," & CType(trv_Cal.CurrentNode, Windows.Forms.DataGridViewBand).Tag(0).ToString & ",?)"
+                        CmdAdt.CommandText = "insert into LinkedAmount(Amount1,LinkId,LabelName) values(" & ParseAmount(trv_Cal(e.ColumnIndex, e.RowIndex).Value) & "," & CType(trv_Cal.CurrentNode, Windows.Forms.DataGridViewBand).Tag(0).ToString & ",?)"
                     End If
                     ' This executes whichever LinkedAmount insert the branch above prepared, on
                     ' the connection that is still open.
@@ -137,6 +141,7 @@ Partial Public Class frm_TagNotes
                     CmdAdt.CommandType = CommandType.Text
                     CmdAdt.ExecuteNonQuery()
                     ConnAdt.Close()
+                    End Using
 
                     ' saveSelectedNode is called before the recalculation and again after
                     ' CheckIfAmountMatched, which brackets the UpdateAmnt work.
@@ -262,7 +267,9 @@ Partial Public Class frm_TagNotes
                     chk = 0
                 End If
 
-                Dim ConnAdt As New OleDb.OleDbConnection(ConnSTR & Global_Comp & ".mdb")
+                ' The cell keeps the parsed amount, so the totals below add what is stored.
+                trv_Cal(e.ColumnIndex, e.RowIndex).Value = Val(ParseAmount(trv_Cal(e.ColumnIndex, e.RowIndex).Value))
+                Using ConnAdt As New OleDb.OleDbConnection(ConnSTR & Global_Comp & ".mdb")
                 Dim CmdAdt As New OleDb.OleDbCommand("", ConnAdt)
                 ConnAdt.Open()
 
@@ -274,7 +281,7 @@ Partial Public Class frm_TagNotes
                     CmdAdt.CommandTimeout = 120
                     CmdAdt.CommandType = CommandType.Text
                     CmdAdt.ExecuteNonQuery()
-                    CmdAdt.CommandText = "insert into PreviousLinkedAmount(Amount1,LinkId,LabelName) values(" & Val(trv_Cal(e.ColumnIndex, e.RowIndex).Value) & "," & CType(trv_Cal.CurrentNode, Windows.Forms.DataGridViewBand).Tag(0).ToString & ",?)"
+                    CmdAdt.CommandText = "insert into PreviousLinkedAmount(Amount1,LinkId,LabelName) values(" & ParseAmount(trv_Cal(e.ColumnIndex, e.RowIndex).Value) & "," & CType(trv_Cal.CurrentNode, Windows.Forms.DataGridViewBand).Tag(0).ToString & ",?)"
                     CmdAdt.Parameters.AddWithValue("@LabelName", NullCheckString(trv_Cal.CurrentNode.Cells(4).Value).Trim)
                 Else
                     ' As in column 2, this single parameter serves both the optional LinkedAmount
@@ -286,14 +293,15 @@ Partial Public Class frm_TagNotes
                         CmdAdt.CommandType = CommandType.Text
                         CmdAdt.ExecuteNonQuery()
                     End If
-                    ' The previous-year figure is parsed with Val, so the same truncation rules
-                    ' apply: "2,000" is stored as 2.
-                    CmdAdt.CommandText = "insert into PreviousLinkedAmount(Amount1,LinkId,LabelName) values(" & Val(trv_Cal(e.ColumnIndex, e.RowIndex).Value) & "," & CType(trv_Cal.CurrentNode, Windows.Forms.DataGridViewBand).Tag(0).ToString & ",?)"
+                    ' The previous-year figure is parsed with ParseAmount, so the same rules
+                    ' apply: "2,000" is stored as 2000 where the comma groups thousands.
+                    CmdAdt.CommandText = "insert into PreviousLinkedAmount(Amount1,LinkId,LabelName) values(" & ParseAmount(trv_Cal(e.ColumnIndex, e.RowIndex).Value) & "," & CType(trv_Cal.CurrentNode, Windows.Forms.DataGridViewBand).Tag(0).ToString & ",?)"
                 End If
                 CmdAdt.CommandTimeout = 120
                 CmdAdt.CommandType = CommandType.Text
                 CmdAdt.ExecuteNonQuery()
                 ConnAdt.Close()
+                End Using
 
                 ' This is the first of the two saveSelectedNode calls around the previous-year
                 ' recalculation.
@@ -379,7 +387,7 @@ Partial Public Class frm_TagNotes
                 ' A label edit changes LabelName in both PreviousLinkedAmount and LinkedAmount and
                 ' sets LabelRelation to a single space. Both are UPDATEs, so a LinkId with no row
                 ' in a table gets nothing written there.
-                Dim ConnRel As New OleDbConnection(ConnSTR & Global_Comp & ".mdb")
+                Using ConnRel As New OleDbConnection(ConnSTR & Global_Comp & ".mdb")
                 Dim CmdRel As New OleDbCommand("", ConnRel)
                 ConnRel.Open()
                 ' The new label is the untrimmed cell text. A Nothing value makes ToString throw,
@@ -396,10 +404,11 @@ Partial Public Class frm_TagNotes
                 CmdRel.CommandType = CommandType.Text
                 CmdRel.ExecuteNonQuery()
                 ConnRel.Close()
+                End Using
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Problem in saving the change: " & ex.Message)
         End Try
 
         ' This block is outside the Try above and runs after every edit, including unchanged or
@@ -443,5 +452,13 @@ Partial Public Class frm_TagNotes
         End If
 
     End Sub
+
+    Private Function ParseAmount(ByVal value As Object) As String
+        Dim amount As Double
+        If Not Double.TryParse(NullCheckString(value).Trim(), Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture, amount) Then
+            amount = Val(value)
+        End If
+        Return amount.ToString(Globalization.CultureInfo.InvariantCulture)
+    End Function
 
 End Class
