@@ -88,6 +88,7 @@ Public Class frm_auditor
             counter += 1
             If counter > 20 Then Exit Do
             System.Threading.Thread.Sleep(1000)
+            handler = AxWebBrowser1.Document
 
             ' Only the first element is examined, and both branches leave the Do loop, so the
             ' 20-try cap of one-second sleeps applies only when handler.all is empty.
@@ -150,7 +151,7 @@ Public Class frm_auditor
         If connectionAvailable() = False Then
             ' Timer2 ticks after 10000 ms and its End stops the application whether or not this
             ' message is dismissed.
-            Me.Timer2.Enabled = True
+            Me.Invoke(New MethodInvoker(AddressOf EnableTimer2))
             MsgBox("internet connection is not available")
         Else
 
@@ -158,11 +159,14 @@ Public Class frm_auditor
 
 
     End Sub
+    Private Sub EnableTimer2()
+        Me.Timer2.Enabled = True
+    End Sub
     Public Shared Function connectionAvailable() As Boolean
 
         ' Only PingException is caught; other exceptions from Send reach the caller.
         connectionAvailable = True
-        Dim myPing As New System.Net.NetworkInformation.Ping
+        Using myPing As New System.Net.NetworkInformation.Ping
         Try
             Dim pingReply = myPing.Send(New Uri(My.Settings.ICAIMemberPage).Host)
             If pingReply.Status = Net.NetworkInformation.IPStatus.Success Then
@@ -173,6 +177,7 @@ Public Class frm_auditor
         Catch ex As Net.NetworkInformation.PingException
             connectionAvailable = False
         End Try
+        End Using
 
     End Function
 
@@ -182,6 +187,6 @@ Public Class frm_auditor
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Clipboard.SetText throws when the trimmed name is empty.
-        Clipboard.SetText(Me.TextBox2.Text.Trim)
+        If Me.TextBox2.Text.Trim <> "" Then Clipboard.SetText(Me.TextBox2.Text.Trim)
     End Sub
 End Class
