@@ -58,7 +58,7 @@ Public Class login
                 MessageBox.Show("LoginId or Password is wrong")
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -124,11 +124,11 @@ Public Class login
                 sOut.Dispose()
                 sOut.Close()
                 If s Is Nothing Then
+                    System.IO.File.Delete(Application.StartupPath + "\LastComp.txt")
                 Else
                     Me.cmb_Comp.SelectedItem = s
                 End If
             End If
-            System.IO.File.Delete(Application.StartupPath + "\LastComp.txt")
         Catch ex As Exception
 
         End Try

@@ -60,7 +60,7 @@ Public Class LoginTests
         obj_Login.Show()
         Assert.Equal(New String() {"Acme", "Zeta"}, obj_Login.cmb_Comp.Items.Cast(Of String).ToArray)
         Assert.Equal("Zeta", obj_Login.cmb_Comp.Text)
-        Assert.False(File.Exists(Path.Combine(Application.StartupPath, "LastComp.txt")))
+        Assert.True(File.Exists(Path.Combine(Application.StartupPath, "LastComp.txt")))
         obj_Login.Close()
     End Sub
 
