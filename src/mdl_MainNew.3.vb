@@ -232,7 +232,7 @@ Partial Module mdl_MainNew
             If (ItemPrevYr <> "") Then
                 If dttt.Select("Name = '" & [NameSpace] & ":" & GetName1(nd) & "' and Year = '" & GetIorD(id) & PrevYear.ToString & "'").Length > 0 Then Exit Sub
                 TabNo = TabNo + 10
-                sb.Append("<" & [NameSpace] & ":" & GetName1(nd) & " id=""TAB" & TabNo.ToString & """ decimals=""0"" contextRef=""" & GetIorD(id) & PrevYear & """ unitRef=""pure"">" & AssignXmlSpChar(ItemPrevYr) & "</" & [NameSpace] & ":" & GetName1(nd) & ">")
+                sb.Append("<" & [NameSpace] & ":" & GetName1(nd) & " id=""TAB" & TabNo.ToString & """ decimals=""0"" contextRef=""" & GetIorD(id) & PrevYear & """ unitRef=""Pure"">" & AssignXmlSpChar(ItemPrevYr) & "</" & [NameSpace] & ":" & GetName1(nd) & ">")
                 dttt.Rows.Add([NameSpace] & ":" & GetName1(nd), GetIorD(id) & PrevYear.ToString, "TAB" & TabNo.ToString)
                 sb.Append(vbCrLf)
             End If
@@ -291,13 +291,15 @@ Partial Module mdl_MainNew
                         Dim SbFromHTML As New StringBuilder
                         writer = New WebControlCS.HtmlWriter1(SbFromHTML)
                         writer.FilterOutput() = True
-                        ' An error while copying is swallowed here, so whatever reached SbFromHTML
-                        ' before it is still written as the fact.
+                        ' An error while copying is listed in dtmessage and passed on to the outer
+                        ' handler, so no partly copied text is written as the fact.
                         Try
                             While Not xmlReader.EOF
                                 writer.WriteNode(xmlReader, False)
                             End While
                         Catch exr As Exception
+                            dtmessage.Rows.Add("Text Block of " & nd.Cells(4).Value.ToString() & " could not be converted", "frm_NewTagging1", nd.Cells(4).Value.ToString(), Val(nd.Tag(0)), "Notes To Account")
+                            Throw
                         End Try
                         If Not SbFromHTML Is Nothing Then
                             TabNo = TabNo + 10
@@ -310,8 +312,8 @@ Partial Module mdl_MainNew
                         xmlReader = Nothing
                         writer = Nothing
                     Catch excr As Exception
-                        ' An error while building the reader or writer lands here, which skips the
-                        ' fact and leaves TabNo and dttt untouched for this node.
+                        ' An error while building the reader or writer, or while copying, lands here,
+                        ' which skips the fact and leaves TabNo and dttt untouched for this node.
                         xmlReader = Nothing
                         writer = Nothing
                     End Try
@@ -331,6 +333,8 @@ Partial Module mdl_MainNew
                                 writer.WriteNode(xmlReader, False)
                             End While
                         Catch exr As Exception
+                            dtmessage.Rows.Add("Text Block of " & nd.Cells(4).Value.ToString() & " could not be converted", "frm_NewTagging1", nd.Cells(4).Value.ToString(), Val(nd.Tag(0)), "Notes To Account")
+                            Throw
                         End Try
                         If Not SbFromHTML Is Nothing Then
                             TabNo = TabNo + 10
