@@ -258,8 +258,8 @@ Partial Module mdl_MainNew
         End If
 
         ' An exception anywhere, including one inside CheckIfValid or SetNodeText, ends this
-        ' node's loop silently. Text already appended to sb stays, and the remaining siblings are
-        ' not written.
+        ' node's loop and is passed on to the caller. Text already appended to sb stays, and the
+        ' remaining siblings are not written.
         Try
 
             If CheckIfValid(Node) Or Val(Node.Parent.Tag(0)) = 1 Then
@@ -284,7 +284,7 @@ Partial Module mdl_MainNew
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
