@@ -71,7 +71,7 @@ Partial Module mdl_MainNew
                 sb.Append("<" & [NameSpace] & ":" & ElementName & " id=" & Chr(34) & "TAB" & TabNo.ToString() & Chr(34) & " decimals=" & Chr(34) & "0" & Chr(34) & " contextRef=" & Chr(34) & GetIorD(LinkId) & Yr & Chr(34) & " unitRef=" & Chr(34) & "Pure" & Chr(34) & ">" & AssignXmlSpChar(NullCheckString(dr("Data")).Trim()) & "</" & [NameSpace] & ":" & ElementName & ">") : sb.Append(vbCrLf)
             ElseIf GetType111(LinkId).Trim().ToLower() = "num:percent".ToLower() Or GetType111(LinkId).Trim().ToLower() = "pure".ToLower() Then
                 sb.Append("<" & [NameSpace] & ":" & ElementName & " id=" & Chr(34) & "TAB" & TabNo.ToString() & Chr(34) & " decimals=" & Chr(34) & "INF" & Chr(34) & " contextRef=" & Chr(34) & GetIorD(LinkId) & Yr & Chr(34) & " unitRef=" & Chr(34) & "Pure" & Chr(34) & ">" & AssignXmlSpChar(NullCheckString(dr("Data")).Trim()) & "</" & [NameSpace] & ":" & ElementName & ">") : sb.Append(vbCrLf)
-            ElseIf NullCheckString(GetType111(LinkId)).Trim() = "date".ToLower() Then
+            ElseIf NullCheckString(GetType111(LinkId)).Trim().ToLower() = "date".ToLower() Then
                 Dim dtConvert As DateTime = UtilHelper.NumberToDate(AssignXmlSpChar(NullCheckString(dr("Data")).Trim()))
                 ' Dates are written as yyyy-MM-dd with no unit or decimals.
                 sb.Append("<" & [NameSpace] & ":" & ElementName & " id=" & Chr(34) & "TAB" & TabNo.ToString() & Chr(34) & " contextRef=" & Chr(34) & GetIorD(LinkId) & Yr & Chr(34) & ">" & Val(dtConvert.Year).ToString("#0000") & "-" & Val(dtConvert.Month).ToString("#00") & "-" & Val(dtConvert.Day).ToString("#00") & "</" & [NameSpace] & ":" & ElementName & ">") : sb.Append(vbCrLf)
