@@ -89,7 +89,11 @@ Partial Module mdl_MainNew
 
         GetAllCurrCodes()
         ' Generation starts at the first root node; its children are the top-level report items.
-        DefineRoles(Sblab, mdlTrv.Nodes.Item(0))
+        Try
+            DefineRoles(Sblab, mdlTrv.Nodes.Item(0))
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
     Private Sub GetAllCurrCodes()
         arrCurrCodes = New ArrayList
@@ -104,7 +108,7 @@ Partial Module mdl_MainNew
             For Each dr_namespace In mdlds.Tables("NotesToAccount").Select("LinkId = " & ReportingCurrencySub & " and GroupId > 0")
                 If NullCheckString(dr_namespace.Item("Data")).Trim = "" Then Continue For
                 If NullCheckString(dr_namespace.Item("Data")).Trim.ToUpper = "INR" Then Continue For
-                If arrCurrCodes.Contains(NullCheckString(dr_namespace.Item("Data")).ToUpper) = False Then arrCurrCodes.Add(NullCheckString(dr_namespace.Item("Data")).ToUpper)
+                If arrCurrCodes.Contains(NullCheckString(dr_namespace.Item("Data")).Trim.ToUpper) = False Then arrCurrCodes.Add(NullCheckString(dr_namespace.Item("Data")).Trim.ToUpper)
             Next
         Catch ex As Exception
 
