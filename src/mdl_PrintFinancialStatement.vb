@@ -119,6 +119,7 @@ Module mdl_PrintFinancialStatement
                 Next
             End If
         Catch ex As Exception
+            MsgBox("Some rows could not be added to the statement, so the printout is incomplete." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     ''' <summary>
