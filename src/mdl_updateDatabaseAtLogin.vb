@@ -17,9 +17,9 @@ Module mdl_updateDatabaseAtLogin
     Public Sub UpdateDatabaseSingle()
         ' One Try covers the whole series, so no single statement is retried or skipped on its
         ' own. The first failure decides how far the series got.
+        Dim dbconnectioniud As OleDb.OleDbConnection = Nothing
         Try
             Dim dbcmdiud As OleDb.OleDbCommand
-            Dim dbconnectioniud As OleDb.OleDbConnection
             Dim strConnectioniud As String
             Dim sql_iud As String = ""
             ' Passed on to FillMissingTupples; this routine never sets it to True.
@@ -589,6 +589,8 @@ Module mdl_updateDatabaseAtLogin
             ' fixed message. The exception text is not shown, and the statements after the failing
             ' one do not run.
             MessageBox.Show("Problem in updating Database")
+        Finally
+            If dbconnectioniud IsNot Nothing Then dbconnectioniud.Close()
         End Try
     End Sub
     ''' <summary>
@@ -648,15 +650,16 @@ Module mdl_updateDatabaseAtLogin
     ''' <summary>
     ''' Counts the rows of MasterTreeCalNew and sorts the result into three bands. A count of 4225
     ''' or fewer stops the program; 4226 to 4231 adds five fixed rows to each of the three tree
-    ''' tables; above 4231 does nothing. Only MasterTreeCalNew is counted, so MasterTree and
+    ''' tables unless MasterTreeCalNew already holds them; above 4231 does nothing. Only
+    ''' MasterTreeCalNew is counted, so MasterTree and
     ''' MasterTreeTemplate get their rows based on that one table's count. Example: with 4230 rows
     ''' the inserts run and the table ends with 4235, so the next login falls in the top band and
     ''' inserts nothing.
     ''' </summary>
     Private Sub FillMissingTupples(ByVal Strsql As String, ByVal dbRevisionNo As Double, ByVal cid As String, ByVal UpdateTemplate As Boolean)
+        Dim dbconnectioniud As OleDb.OleDbConnection = Nothing
         Try
             Dim dbcmdiud As OleDb.OleDbCommand
-            Dim dbconnectioniud As OleDb.OleDbConnection
             Dim strConnectioniud As String
             Dim sqlDataAdapter As OleDb.OleDbDataAdapter
             Dim sqlDataTable As DataTable
@@ -685,9 +688,9 @@ Module mdl_updateDatabaseAtLogin
                 MessageBox.Show("You are using the old taxonomy , Kindly contact the software vendor.")
                 End
             End If
-            ' Reached only when the count is above 4225. The test reuses the value already read
-            ' rather than querying again, so both checks see the same count.
-            If Val(NullCheckString(sqlDataTable.Rows(0)(0))) <= 4231 Then
+            ' Reached only when the count is above 4225. The test reuses the value already read,
+            ' so both checks see the same count, and also requires that the rows are not present.
+            If Val(NullCheckString(sqlDataTable.Rows(0)(0))) <= 4231 AndAlso Val(NullCheckString(New OleDb.OleDbCommand("Select Count(*) from MasterTreeCalNew where Name = 'RevenuesFromSegment'", dbconnectioniud).ExecuteScalar())) = 0 Then
                 dbcmdiud = New OleDb.OleDbCommand
                 dbcmdiud.Connection = dbconnectioniud
                 ' The five rows go into MasterTreeCalNew first, then MasterTree, then
@@ -772,6 +775,8 @@ Module mdl_updateDatabaseAtLogin
             ' Shows the raw exception message, then returns so that UpdateDatabaseSingle goes on
             ' with its remaining statements.
             MessageBox.Show(ex.Message)
+        Finally
+            If dbconnectioniud IsNot Nothing Then dbconnectioniud.Close()
         End Try
 
     End Sub
