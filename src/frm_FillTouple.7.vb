@@ -182,7 +182,7 @@ Partial Public Class frm_FillTouple
                     ExcelObj.ActiveSheet.Protection.Enabled = False
                 End If
             ElseIf SetExcelForDirector = True Then
-                If ExcelObj.ActiveCell.Column() = 12 Or ExcelObj.ActiveCell.Row = 1 Then
+                If ExcelObj.ActiveCell.Column() = 17 Or ExcelObj.ActiveCell.Row = 1 Then
                     ExcelObj.ActiveSheet.Protection.Enabled = True
                     Call Sleep(100)
                     Call SendKeys.Send("{Enter}")
