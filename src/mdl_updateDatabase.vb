@@ -358,9 +358,9 @@ Module mdl_updateDatabase
             da1.Fill(dt1)
 
             ' The count passes through NullCheckString and Val to become a number. A count of 4231
-            ' leads to all fifteen inserts, while 4232 skips them. The inserts do not check
-            ' whether a row with the same Name already exists.
-            If Val(NullCheckString(dt1.Rows(0).Item(0))) <= 4231 Then
+            ' leads to all fifteen inserts, while 4232 skips them, and so does a MasterTreeCalNew
+            ' that already holds RevenuesFromSegment.
+            If Val(NullCheckString(dt1.Rows(0).Item(0))) <= 4231 AndAlso Val(NullCheckString(New OleDbCommand("Select Count(*) from MasterTreeCalNew where Name = 'RevenuesFromSegment'", objCon).ExecuteScalar())) = 0 Then
                 objcmd = New OleDbCommand
                 objcmd.Connection = objCon
                 ' Id is not among the listed columns, so each new row takes whatever Id the table
@@ -439,12 +439,12 @@ Module mdl_updateDatabase
 
                 objcmd = New OleDbCommand
                 ' The count again comes from Template.mdb's own MasterTreeCalNew table, and the
-                ' same 4231 limit applies as for the company file.
+                ' same 4231 limit and RevenuesFromSegment test apply as for the company file.
                 da1 = New OleDbDataAdapter("Select Count(*) from MasterTreeCalNew", objCon)
                 dt1 = New DataTable
                 da1.Fill(dt1)
 
-                If Val(NullCheckString(dt1.Rows(0).Item(0))) <= 4231 Then
+                If Val(NullCheckString(dt1.Rows(0).Item(0))) <= 4231 AndAlso Val(NullCheckString(New OleDbCommand("Select Count(*) from MasterTreeCalNew where Name = 'RevenuesFromSegment'", objCon).ExecuteScalar())) = 0 Then
                     objcmd = New OleDbCommand
                     objcmd.Connection = objCon
                     ' These fifteen inserts repeat the company-file rows value for value. A change
