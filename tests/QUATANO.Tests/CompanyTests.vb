@@ -229,6 +229,27 @@ Public Class CompanyTests
     End Sub
 
     <Fact>
+    Public Sub AnArchiveWithoutItsOrgFileIsNotReportedAsRestored()
+        Begin()
+        AddCompany("Acme", "admin", "secret")
+        Dim dir As String = Path.Combine(Here, "Backup", "NoOrg")
+        Directory.CreateDirectory(dir)
+        File.Copy(Path.Combine(Here, "Database", "Comp1.mdb"), Path.Combine(dir, "Comp1.mdb"), True)
+        Dim zip As String = Path.Combine(Here, "NoOrg.quatano")
+        File.Delete(zip)
+        IO.Compression.ZipFile.CreateFromDirectory(dir, zip)
+        Dim f As New frm_CompBackup
+        f.Show()
+        Messages.Clear()
+        ChooseFile(zip)
+        f.btn_Restore.PerformClick()
+        Assert.Single(Messages)
+        Assert.DoesNotContain("Database restored Successfully", Messages)
+        Assert.Equal(1, Rows("WCORG.mdb", "select * from Organisation").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub AQuatanoFileGivenToTheProgramIsRestoredAsItStarts()
         Begin()
         AddCompany("Acme", "admin", "secret")

@@ -210,6 +210,13 @@ Public Class GenerateTests
         Dim rows As DataTable = Sql("select GroupId, TagName, Data from NotesToAccount where ParentTupleID = 3601 and Flag1 = 2011")
         Assert.Equal(8, rows.Rows.Count)
         Assert.Equal("19700101", rows.Select("GroupId = 2 and TagName = 'DateOfBirthOfDirector'")(0)("Data"))
+        Put(f.ExcelObj, "B8", "Ravi Iyer")
+        Put(f.ExcelObj, "D8", "31.02.1980")
+        Click(f.ExcelObj, "B8")
+        f.btn_Save.PerformClick()
+        Pump()
+        Assert.Equal("'Date Of Birth Of Director' in cell D8 : Enter a Valid Date (dd.mm.yyyy).", Messages.Last)
+        Assert.Equal(8, Sql("select * from NotesToAccount where ParentTupleID = 3601 and Flag1 = 2011").Rows.Count)
     End Sub
 
     <Fact>
@@ -374,6 +381,8 @@ Public Class GenerateTests
         Start()
         Sql("insert into LinkedAmount (LinkId, Amount1) values (33, 7500)")
         Sql("update MasterTreeCalNew set Mandatory = '1' where Id = 37")
+        Sql("insert into LinkedAmount (LinkId, Amount1) values (72, 0.5)")
+        Sql("insert into PreviousLinkedAmount (LinkId, Amount1) values (72, 1)")
         Dim file As String = Path.Combine(Application.StartupPath, "instance.xml")
         IO.File.Delete(file)
         Dim listed As New List(Of String)
@@ -385,6 +394,7 @@ Public Class GenerateTests
         Assert.Contains("List Of Element Which are mandatory but not tagged", listed)
         Assert.Contains("Details of every class of share capital not Provided", listed)
         Assert.Contains("Detail tagging of Paid-up share capital is required.", listed)
+        Assert.Contains("Sum of elements of Breakup Of Equity Capital Abstract should be equal to 1.", listed)
         Assert.Contains("List Of Element Which are mandatory and assigned with zero value", listed)
         Assert.Contains("Secured loans | Not Available | Not Available", listed)
         Assert.Equal({"Table1", "Table2"}, CType(obj_frm_Report.TabControl1.TabPages.Cast(Of TabPage).Select(Function(t) t.Text), IEnumerable(Of String)))

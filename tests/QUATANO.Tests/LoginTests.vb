@@ -32,6 +32,20 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub TheRowsALoginAddsToAShortTreeAreNotAddedAgainAtTheNextLogin()
+        Begin()
+        AddCompany("Acme", "admin", "secret")
+        For Each t As String In {"MasterTreeCalNew", "MasterTree", "MasterTreeTemplate"}
+            Scalar("Comp1.mdb", "Delete from " & t & " where Id > 4226")
+        Next
+        LogIn("Acme", "admin", "secret")
+        LogIn("Acme", "admin", "secret")
+        Assert.True(lOGINflag)
+        Assert.Equal(4231, CInt(Scalar("Comp1.mdb", "Select Count(*) from MasterTreeCalNew")))
+        Assert.Equal(1, CInt(Scalar("Comp1.mdb", "Select Count(*) from MasterTree where Name = 'CINOfGuaranteedParty'")))
+    End Sub
+
+    <Fact>
     Public Sub AnEmptyUserNameIsRefused()
         Begin()
         AddCompany("Acme", "admin", "secret")

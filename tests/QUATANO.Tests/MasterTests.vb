@@ -199,6 +199,37 @@ Public Class MasterTests
     End Sub
 
     <Fact>
+    Public Sub AuditorMasterSavesTheEditsOfAnAuditorAnotherCompanyAdded()
+        Begin()
+        AddCompany("Acme", "admin", "secret")
+        AddCompany("Beta", "boss", "pw")
+        LogIn("Acme", "admin", "secret")
+        obj_Login.Close()
+        Dim f As New Frm_AuditMaster
+        f.Show()
+        Pump()
+        FillAuditor(f, "Iyer")
+        f.btn_save.PerformClick()
+        Pump()
+        f.Close()
+        LogIn("Beta", "boss", "pw")
+        obj_Login.Close()
+        Messages.Clear()
+        Dim g As New Frm_AuditMaster
+        g.Show()
+        Pump()
+        g.lst_details.Items(0).Selected = True
+        Raise(g.lst_details, "OnDoubleClick", EventArgs.Empty)
+        g.txt_City.Text = "MUMBAI"
+        g.btn_save.PerformClick()
+        Pump()
+        Assert.Equal({"Data Updated Successfully"}, Messages)
+        Assert.Equal("MUMBAI", Rows("WCORG.mdb", "select City from AuditMas where AuditID=1")(0)(0))
+        Assert.Equal(1, Rows("WCORG.mdb", "select * from AuditLinking where AuditID=1 and compID=2").Count)
+        g.Close()
+    End Sub
+
+    <Fact>
     Public Sub AuditorMasterRefusesWhatItsRulesForbid()
         Company()
         Dim f As New Frm_AuditMaster

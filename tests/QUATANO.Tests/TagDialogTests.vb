@@ -131,6 +131,21 @@ Public Class TagDialogTests
         Assert.Equal("525", CStr(f.GetNode(33).Cells(2).Value))
     End Sub
     <Fact>
+    Public Sub ANumberPadDigitTypedInTheSearchBoxSeedsTheSearchWithThatDigit()
+        Dim f As frm_TagNotes = TaggingTests.Loaded("Share capital|500|450")
+        Dim seeded As String = Nothing, ticks As Integer
+        OnDialog = Sub(d)
+                       Dim s As Frm_NewSelectNode = TryCast(d, Frm_NewSelectNode)
+                       If s IsNot Nothing Then ticks += 1
+                       If ticks <> 3 OrElse s Is Nothing Then Return
+                       seeded = s.txt_Search.Text
+                       s.BeginInvoke(New MethodInvoker(AddressOf s.Close))
+                   End Sub
+        GetType(frm_TagNotes).GetMethod("WebTextBox1_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.WebTextBox1, New KeyEventArgs(Keys.NumPad5)})
+        Pump()
+        Assert.Equal("5", seeded)
+    End Sub
+    <Fact>
     Public Sub ScheduleIsRenamedGoneToAndRemovedFromBothSides()
         Dim f As frm_TagNotes = TaggingTests.Loaded("Share capital|500|450")
         Dim nd = f.GetNodeByName("ReservesSurplus")
@@ -207,6 +222,32 @@ Public Class TagDialogTests
         Assert.Equal("600|450|", TaggingTests.Shown(f, 41))
         Assert.Equal("600||Share capital|1,1^1 ; 450|1,3^1|Share capital|1,1^1", TaggingTests.Saved(33))
         Assert.Equal(0, CInt(TaggingTests.Cell(f, "B1").Interior.ColorIndex))
+    End Sub
+
+    <Fact>
+    Public Sub ViewDetailsKeepsThePreviousYearFootNoteOfALineInBothYears()
+        Dim f As frm_TagNotes = TaggingTests.Loaded("Share capital|500|450")
+        TaggingTests.Tag(f, 33, "B1")
+        OnDialog = Sub(d)
+                       Dim n As frm_AddFootNote = TryCast(d, frm_AddFootNote)
+                       If n Is Nothing Then Return
+                       n.TextBox1.Text = "Restated"
+                       n.btn_Save.PerformClick()
+                   End Sub
+        f.FocusNode(33)
+        f.PreviousYearToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal("Restated", Flag("PreviousLinkedAmount", 33))
+        OnDialog = Sub(d)
+                       Dim s As Frm_ShowDetails = TryCast(d, Frm_ShowDetails)
+                       If s Is Nothing Then Return
+                       s.dgv_Detail.Rows(0).Cells(1).Value = "600"
+                       s.btn_Save.PerformClick()
+                   End Sub
+        f.ViewDetailsToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal("600|450|Share capital", TaggingTests.Shown(f, 33))
+        Assert.Equal("Restated", Flag("PreviousLinkedAmount", 33))
     End Sub
 
     <Fact>

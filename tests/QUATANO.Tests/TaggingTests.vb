@@ -260,6 +260,20 @@ Public Class TaggingTests
     End Sub
 
     <Fact>
+    Public Sub AnAmountTypedWithThousandsSeparatorsIsStoredAndTotalledWhole()
+        Dim f As frm_TagNotes = Loaded("Share capital|500|450", "Reserves|300|200")
+        Tag(f, 33, "B1")
+        Tag(f, 34, "B2")
+        f.FocusNode(34)
+        Dim row As Integer = f.trv_Cal.CurrentRow.Index
+        Run(f, "trv_Cal_CellBeginEdit", f.trv_Cal, New DataGridViewCellCancelEventArgs(2, row))
+        f.GetNode(34).Cells(2).Value = "1,300"
+        Run(f, "trv_Cal_CellEndEdit", f.trv_Cal, New DataGridViewCellEventArgs(2, row))
+        Assert.StartsWith("1300||Reserves|", Saved(34))
+        Assert.Equal("1800|650|", Shown(f, 35))
+    End Sub
+
+    <Fact>
     Public Sub ChangeSignNegatesBothYearsOfTheLineAndItsTotals()
         Dim f As frm_TagNotes = Loaded("Share capital|500|450", "Reserves|300|200")
         Tag(f, 33, "B1")
