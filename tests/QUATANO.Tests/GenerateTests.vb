@@ -503,4 +503,42 @@ Public Class GenerateTests
         Assert.Null(fact("GeneralReserve", "I2010"))
         Assert.Equal("750000000", fact("PaidupShareCapital", "I2011").InnerText)
     End Sub
+
+    <Fact>
+    Public Sub GenerateWritesEveryNumberWithADeclaredUnit()
+        Start()
+        TagBalanceSheet()
+        Sql("update MasterTreeCalNew set DataType = 'decimal' where Id = 195")
+        Sql("insert into LinkedAmount (LinkId, Amount1) values (195, 5)")
+        Sql("insert into PreviousLinkedAmount (LinkId, Amount1) values (195, 4)")
+        Dim file As String = Path.Combine(Application.StartupPath, "instance.xml")
+        IO.File.Delete(file)
+        Generate(file, Nothing, Sub(r As Frm_ErrReport) r.Button1.PerformClick())
+        Dim x As New Xml.XmlDocument
+        x.Load(file)
+        Dim units = x.SelectNodes("//*[local-name()='unit']/@id").Cast(Of Xml.XmlNode).Select(Function(n) n.Value).ToList
+        Assert.Equal("4", x.SelectSingleNode("//*[local-name()='GeneralReserve'][@contextRef='I2010']").InnerText)
+        For Each u As Xml.XmlNode In x.SelectNodes("//@unitRef")
+            Assert.Contains(u.Value, units)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub GenerateListsATextBlockItCannotConvertInsteadOfCuttingItShort()
+        Start()
+        TagBalanceSheet()
+        Sql("update MasterTreeCalNew set DataType = 'nonnum:textBlock' where Id = 4097")
+        Sql("update NotesToAccount set Data = 'Basis of ' || '" & ChrW(11) & "' || 'presentation' where LinkId = 4097")
+        Dim file As String = Path.Combine(Application.StartupPath, "instance.xml")
+        IO.File.Delete(file)
+        Dim listed As New List(Of String)
+        Generate(file, Nothing, Sub(r As Frm_ErrReport)
+                                    listed.AddRange(r.Lst.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                    r.Button1.PerformClick()
+                                End Sub)
+        Assert.Contains("Text Block of DisclosureOfBasisOfPresentationExplanatory could not be converted", listed)
+        Dim x As New Xml.XmlDocument
+        x.Load(file)
+        Assert.Null(x.SelectSingleNode("//*[local-name()='DisclosureOfBasisOfPresentationExplanatory']"))
+    End Sub
 End Class
