@@ -286,6 +286,21 @@ Public Class NotesTests
     End Sub
 
     <Fact>
+    Public Sub TaggingRefusesACountryThatIsNotInTheCountryList()
+        Dim f As frm_NewTagging1 = Open()
+        Exec("insert into MasterTreeCalNew (Id, PatentID, TagOrder, Name, ActualName, Extra3, DataType) values (5005, 4096, 7, 'CountryOfIncorporation', 'Country of incorporation', 'SubItem', 'in-ca-types:CountryName')")
+        Choose(Docx("Atlantis India"))
+        f.btn_LoadData.PerformClick()
+        WaitTree(f)
+        Messages.Clear()
+        Tag(f, "Atlantis", "NotesAccountingPoliciesAndBasisOfPresentation", "CountryOfIncorporation")
+        Assert.Equal({"Invalid Country Name."}, Messages)
+        Assert.Empty(Notes())
+        Tag(f, "India", "NotesAccountingPoliciesAndBasisOfPresentation", "CountryOfIncorporation")
+        Assert.Equal({"5005|India|2011"}, Notes())
+    End Sub
+
+    <Fact>
     Public Sub ImportNewExcelAppliesTheDifferencesOfAChangedWorkbook()
         MainWindow()
         Exec("insert into LinkedAmount (LinkId, Amount1, Relation1, LabelName, LabelRelation) values (3101, 1000, '1,2^1', 'Share capital', '1,1^1'), (3102, 500, '2,2^1', 'Reserves', '2,1^1')")
@@ -311,6 +326,22 @@ Public Class NotesTests
         Assert.Equal({"3101|1100|1,2^1|1,1^1", "3102|500|3,2^1|3,1^1"}, links("LinkedAmount"))
         Assert.Equal({"3101|900|1,3^1|1,1^1", "3102|400|3,3^1|3,1^1"}, links("PreviousLinkedAmount"))
         d.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ImportNewExcelOfAFileExcelCannotOpenMatchesNothingAndWritesNoBackup()
+        MainWindow()
+        obj_frm_main.ImportNewExcelToolStripMenuItem.PerformClick()
+        Pump()
+        Dim bad As String = Path.Combine(Path.GetTempPath, "notaworkbook.xls")
+        IO.File.WriteAllText(bad, "not a workbook")
+        Choose(bad)
+        obj_frm_Note.btn_Load.PerformClick()
+        Pump()
+        Assert.Contains("Problem in Opening Excel File", Messages)
+        Assert.DoesNotContain("All data matched successfully", Messages)
+        Assert.False(File.Exists(Path.Combine(Application.StartupPath, "Backup", "Comp1", "FT.dll")))
+        Assert.Empty(Application.OpenForms.OfType(Of frm_wait))
     End Sub
 
     <Fact>
