@@ -101,11 +101,14 @@ Public Class CompanyTests
             f.txt_displayname.Text = "Acme Two"
             f.txt_City.Text = "Pune"
             f.cmb_NatureOfReport.Text = "Consolidated"
+            f.rbn_holdingyes.Checked = True
+            f.rbtn_RPno.Checked = True
             Ctl(f, "btn_Save").PerformClick()
             Assert.Equal("Record Updated Successfully", Messages.Last)
             Assert.Equal("Acme Two", Rows("WCORG.mdb", "select * from Organisation where CompanyID=1").Rows(0)("CompanyName"))
             Dim c As DataRow = Rows("Comp1.mdb", "select * from CompanyMas").Rows(0)
             Assert.Equal({"Pune", "Consolidated"}, {c("City"), c("NatureOfReport")})
+            Assert.Equal("true", Rows("Comp1.mdb", "select Data from NotesToAccount where LinkId=3829").Rows(0)("Data"))
             Assert.False(obj_frm_main.DetailsOfDirectorsToolStripMenuItem.Available)
             f.Close()
         Finally

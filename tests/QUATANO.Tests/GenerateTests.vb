@@ -256,6 +256,22 @@ Public Class GenerateTests
     End Sub
 
     <Fact>
+    Public Sub DirectorsWhoseDesignationWasDeletedAreStillListed()
+        Start()
+        AddDirector("00012345", "Anil", "", "Kumar", 1, 19650412)
+        AddDirector("00067890", "Sunita", "R", "Shah", 1, 19700101)
+        Sql("delete from DesignationMas where DesignationCode = 1")
+        obj_frm_main.Tuples.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Name = "-999999").PerformClick()
+        Pump()
+        Assert.Equal({"Anil", "Sunita"}, obj_frm_DirectorTuple.LstDetail.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+        Dim m As New Frm_DirectorMas
+        m.Show()
+        Pump()
+        Assert.Equal({"00012345", "00067890"}, m.LstDetail.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(16).Text))
+        m.Close()
+    End Sub
+
+    <Fact>
     Public Sub TupleSaveRefusesYearParentSharesAndCellsThatBreakItsRules()
         Start()
         Sql("insert into NotesToAccount (ParentTupleID, LinkId, GroupId, TagName, Data, Flag1) values (3810, 3811, 1, 'NameOfSubsidiary', 'Beta Private Limited', 2011)")
