@@ -15,7 +15,7 @@ Partial Module mdl_MainNew
     ''' Returns the trimmed ActualName of the first row whose Id matches; a missing row or any other
     ''' exception gives an empty string instead of an error.
     ''' </summary>
-    Private Function GetActualName111(ByVal Id As Integer) As String
+    Private Function GetActualNameById(ByVal Id As Integer) As String
         Try
             Return NullCheckString(mdlds.Tables(0).Select("Id = " & Id.ToString)(0)("ActualName")).Trim
         Catch ex As Exception
@@ -25,7 +25,7 @@ Partial Module mdl_MainNew
     ''' <summary>
     ''' Same lookup as above but on the Name column, with the same empty-string fallback.
     ''' </summary>
-    Private Function GetName111(ByVal Id As Integer) As String
+    Private Function GetNameById(ByVal Id As Integer) As String
         Try
             Return NullCheckString(mdlds.Tables(0).Select("Id = " & Id.ToString)(0)("Name")).Trim
         Catch ex As Exception
@@ -35,7 +35,7 @@ Partial Module mdl_MainNew
     ''' <summary>
     ''' Same lookup on the DataType column; for example, an Id with no row returns an empty string.
     ''' </summary>
-    Private Function GetType111(ByVal Id As Integer) As String
+    Private Function GetDataTypeById(ByVal Id As Integer) As String
         Try
             Return NullCheckString(mdlds.Tables(0).Select("Id = " & Id.ToString)(0)("DataType")).Trim
         Catch ex As Exception

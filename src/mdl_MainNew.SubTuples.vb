@@ -25,7 +25,7 @@ Partial Module mdl_MainNew
         Dim dr As DataRow
         For Each dr In drr
             LinkId = Val(dr("LinkId"))
-            ElementName = GetName111(LinkId)
+            ElementName = GetNameById(LinkId)
             [NameSpace] = GetNameSpace(LinkId)
             GroupId = Val(dr("GroupId")) : ParentTupleId1 = Val(dr("ParentTupleID"))
             ' preGroupId holds the open parent tuple id and OldParentTupAdd its group id; a row
@@ -35,13 +35,13 @@ Partial Module mdl_MainNew
             If preGroupId = ParentTupleId1 And OldParentTupAdd = GroupId Then
             Else
                 If preGroupId = 0 And OldParentTupAdd = 0 Then
-                    sb.Append("<" & GetNameSpace(ParentTupleId1) & ":" & GetName111(ParentTupleId1) & ">") : sb.Append(vbCrLf)
+                    sb.Append("<" & GetNameSpace(ParentTupleId1) & ":" & GetNameById(ParentTupleId1) & ">") : sb.Append(vbCrLf)
                     preGroupId = ParentTupleId1
                     OldParentTupAdd = GroupId
 
                 Else
-                    sb.Append("</" & GetNameSpace(preGroupId) & ":" & GetName111(preGroupId) & ">") : sb.Append(vbCrLf)
-                    sb.Append("<" & GetNameSpace(ParentTupleId1) & ":" & GetName111(ParentTupleId1) & ">") : sb.Append(vbCrLf)
+                    sb.Append("</" & GetNameSpace(preGroupId) & ":" & GetNameById(preGroupId) & ">") : sb.Append(vbCrLf)
+                    sb.Append("<" & GetNameSpace(ParentTupleId1) & ":" & GetNameById(ParentTupleId1) & ">") : sb.Append(vbCrLf)
                     preGroupId = ParentTupleId1
                     OldParentTupAdd = GroupId
                 End If
@@ -51,14 +51,14 @@ Partial Module mdl_MainNew
             ' TabNo is ByRef and grows by 10 per fact, so ids keep counting across calls: a TabNo
             ' of 20 gives the first fact here the id TAB30.
             TabNo += 10
-            If GetType111(LinkId).Trim().ToLower() = "monetary".ToLower() Then
+            If GetDataTypeById(LinkId).Trim().ToLower() = "monetary".ToLower() Then
                 ' The rounded value is scaled by 10 to the absolute mdl_Decimal. A rounded 12.5
                 ' with mdl_Decimal of 3 or -3 becomes 12500.
                 sb.Append("<" & [NameSpace] & ":" & ElementName & " id=" & Chr(34) & "TAB" & TabNo.ToString() & Chr(34) & " decimals=" & Chr(34) & mdl_Precision.ToString() & Chr(34) & " contextRef=" & Chr(34) & GetIorD(LinkId) & Yr.ToString() & Chr(34) & " unitRef=" & Chr(34) & CurrncyCode & Chr(34) & ">" & (GetRoundOff(Val(NullCheckString(dr("Data")).Trim()).ToString()) * (10 ^ Math.Abs(mdl_Decimal))).ToString() & "</" & [NameSpace] & ":" & ElementName & ">") : sb.Append(vbCrLf)
-            ElseIf GetType111(LinkId).Trim().ToLower() = "num:perShare".ToLower() Then
+            ElseIf GetDataTypeById(LinkId).Trim().ToLower() = "num:perShare".ToLower() Then
                 sb.Append("<" & [NameSpace] & ":" & ElementName & " id=" & Chr(34) & "TAB" & TabNo.ToString() & Chr(34) & " decimals=" & Chr(34) & "INF" & Chr(34) & " contextRef=" & Chr(34) & GetIorD(LinkId) & Yr & Chr(34) & " unitRef=" & Chr(34) & CurrncyCode & "PerShare" & Chr(34) & ">" & AssignXmlSpChar(NullCheckString(dr("Data")).Trim()) & "</" & [NameSpace] & ":" & ElementName & ">") : sb.Append(vbCrLf)
 
-            ElseIf GetType111(LinkId).Trim().ToLower() = "shares".ToLower() Then
+            ElseIf GetDataTypeById(LinkId).Trim().ToLower() = "shares".ToLower() Then
                 ' A share type of 1 writes decimals "INF"; any other value writes "0".
                 If mdl_ShareType = 1 Then
                     sb.Append("<" & [NameSpace] & ":" & ElementName & " id=" & Chr(34) & "TAB" & TabNo.ToString() & Chr(34) & " decimals=" & Chr(34) & "INF" & Chr(34) & " contextRef=" & Chr(34) & GetIorD(LinkId) & Yr & Chr(34) & " unitRef=" & Chr(34) & "Shares" & Chr(34) & ">" & AssignXmlSpChar(NullCheckString(dr("Data")).Trim()) & "</" & [NameSpace] & ":" & ElementName & ">")
@@ -67,11 +67,11 @@ Partial Module mdl_MainNew
                 End If
                 sb.Append(vbCrLf)
 
-            ElseIf GetType111(LinkId).Trim().ToLower() = "decimal".ToLower() Then
+            ElseIf GetDataTypeById(LinkId).Trim().ToLower() = "decimal".ToLower() Then
                 sb.Append("<" & [NameSpace] & ":" & ElementName & " id=" & Chr(34) & "TAB" & TabNo.ToString() & Chr(34) & " decimals=" & Chr(34) & "0" & Chr(34) & " contextRef=" & Chr(34) & GetIorD(LinkId) & Yr & Chr(34) & " unitRef=" & Chr(34) & "Pure" & Chr(34) & ">" & AssignXmlSpChar(NullCheckString(dr("Data")).Trim()) & "</" & [NameSpace] & ":" & ElementName & ">") : sb.Append(vbCrLf)
-            ElseIf GetType111(LinkId).Trim().ToLower() = "num:percent".ToLower() Or GetType111(LinkId).Trim().ToLower() = "pure".ToLower() Then
+            ElseIf GetDataTypeById(LinkId).Trim().ToLower() = "num:percent".ToLower() Or GetDataTypeById(LinkId).Trim().ToLower() = "pure".ToLower() Then
                 sb.Append("<" & [NameSpace] & ":" & ElementName & " id=" & Chr(34) & "TAB" & TabNo.ToString() & Chr(34) & " decimals=" & Chr(34) & "INF" & Chr(34) & " contextRef=" & Chr(34) & GetIorD(LinkId) & Yr & Chr(34) & " unitRef=" & Chr(34) & "Pure" & Chr(34) & ">" & AssignXmlSpChar(NullCheckString(dr("Data")).Trim()) & "</" & [NameSpace] & ":" & ElementName & ">") : sb.Append(vbCrLf)
-            ElseIf NullCheckString(GetType111(LinkId)).Trim().ToLower() = "date".ToLower() Then
+            ElseIf NullCheckString(GetDataTypeById(LinkId)).Trim().ToLower() = "date".ToLower() Then
                 Dim dtConvert As DateTime = UtilHelper.NumberToDate(AssignXmlSpChar(NullCheckString(dr("Data")).Trim()))
                 ' Dates are written as yyyy-MM-dd with no unit or decimals.
                 sb.Append("<" & [NameSpace] & ":" & ElementName & " id=" & Chr(34) & "TAB" & TabNo.ToString() & Chr(34) & " contextRef=" & Chr(34) & GetIorD(LinkId) & Yr & Chr(34) & ">" & Val(dtConvert.Year).ToString("#0000") & "-" & Val(dtConvert.Month).ToString("#00") & "-" & Val(dtConvert.Day).ToString("#00") & "</" & [NameSpace] & ":" & ElementName & ">") : sb.Append(vbCrLf)
@@ -83,7 +83,7 @@ Partial Module mdl_MainNew
         ' Nothing compares as 0 for an Integer, so the last tuple is closed only if a row with a
         ' nonzero parent id opened one.
         If preGroupId <> Nothing Then
-            sb.Append("</" & GetNameSpace(preGroupId) & ":" & GetName111(preGroupId) & ">") : sb.Append(vbCrLf)
+            sb.Append("</" & GetNameSpace(preGroupId) & ":" & GetNameById(preGroupId) & ">") : sb.Append(vbCrLf)
         End If
 
 

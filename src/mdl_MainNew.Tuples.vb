@@ -81,11 +81,11 @@ Partial Module mdl_MainNew
                             ' TupId is the row's LinkId, the element whose name, namespace, type,
                             ' order and context prefix are looked up below.
                             TupId = Val(drow("LinkId"))
-                            PrevName = GetName111(TupId)
+                            PrevName = GetNameById(TupId)
                             PrevNameSpace = GetNameSpace(TupId)
                             PrevGroupId = Val(drow("GroupId"))
                             PrevParentTup = Val(drow("ParentTupleID"))
-                            ParentName = GetName111(PrevParentTup)
+                            ParentName = GetNameById(PrevParentTup)
                             ' Only children of DetailsOfSubsidiaries take their unit from the
                             ' group, so each subsidiary group can carry its own currency code;
                             ' every other fact is tagged "INR".
@@ -139,7 +139,7 @@ Partial Module mdl_MainNew
                                 ' Nothing is open yet, so this opens the row's parent element. It
                                 ' records parent and group so that following rows of the same
                                 ' group stay inside it.
-                                sb.Append("<" & GetNameSpace(PrevParentTup) & ":" & GetName111(PrevParentTup) & ">")
+                                sb.Append("<" & GetNameSpace(PrevParentTup) & ":" & GetNameById(PrevParentTup) & ">")
                                 sb.Append(vbNewLine)
                                 LastParentTupleId = PrevParentTup
                                 RemoveIndex = PrevGroupId
@@ -182,9 +182,9 @@ Partial Module mdl_MainNew
                                 ' tuples never nest. This also happens when only GroupId changes
                                 ' under the same parent, which starts a fresh instance of that
                                 ' tuple.
-                                sb.Append("</" & GetNameSpace(LastParentTupleId) & ":" & GetName111(LastParentTupleId) & ">")
+                                sb.Append("</" & GetNameSpace(LastParentTupleId) & ":" & GetNameById(LastParentTupleId) & ">")
                                 sb.Append(vbNewLine)
-                                sb.Append("<" & GetNameSpace(PrevParentTup) & ":" & GetName111(PrevParentTup) & ">")
+                                sb.Append("<" & GetNameSpace(PrevParentTup) & ":" & GetNameById(PrevParentTup) & ">")
                                 sb.Append(vbNewLine)
                                 LastParentTupleId = PrevParentTup
                                 RemoveIndex = PrevGroupId
@@ -214,7 +214,7 @@ Partial Module mdl_MainNew
 
                             ' Type tests run in order and the first match wins; the type is
                             ' trimmed and lowercased, so "Monetary" also matches here.
-                            If GetType111(TupId).Trim.ToLower = "monetary".ToLower Then
+                            If GetDataTypeById(TupId).Trim.ToLower = "monetary".ToLower Then
 
                                 ' Monetary facts carry mdl_Precision as decimals and the currency
                                 ' chosen above as unit. Their context id is the result of GetIorD
@@ -228,7 +228,7 @@ Partial Module mdl_MainNew
                                 sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 sb.Append(vbNewLine)
 
-                            ElseIf GetType111(TupId).Trim.ToLower = "num:perShare".ToLower Then
+                            ElseIf GetDataTypeById(TupId).Trim.ToLower = "num:perShare".ToLower Then
 
                                 ' The per-share unit is the currency code with "PerShare"
                                 ' appended, for example "INRPerShare". The stored text is written
@@ -237,7 +237,7 @@ Partial Module mdl_MainNew
                                 sb.Append(AssignXmlSpChar(mdl_GlobalFunctions.NullCheckString(drow("Data")).Trim))
                                 sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 sb.Append(vbNewLine)
-                            ElseIf GetType111(TupId).Trim.ToLower = "shares".ToLower Then
+                            ElseIf GetDataTypeById(TupId).Trim.ToLower = "shares".ToLower Then
                                 ' When mdl_ShareType is 1, share counts get decimals "INF"; any
                                 ' other value gives decimals "0".
                                 If mdl_ShareType = 1 Then
@@ -251,20 +251,20 @@ Partial Module mdl_MainNew
                                     sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 End If
                                 sb.Append(vbNewLine)
-                            ElseIf GetType111(TupId).Trim.ToLower = "decimal".ToLower Then
+                            ElseIf GetDataTypeById(TupId).Trim.ToLower = "decimal".ToLower Then
                                 ' Decimal-typed facts use the "Pure" unit with decimals "0", while
                                 ' the percent and pure types below use "Pure" with "INF".
                                 sb.Append("<" & PrevNameSpace & ":" & PrevName & " id=""TAB" & TabNo.ToString & """ decimals=""" & "0" & """ contextRef=""" & GetIorD(TupId) & CYId & """ unitRef=""" & "Pure" & """>")
                                 sb.Append(AssignXmlSpChar(mdl_GlobalFunctions.NullCheckString(drow("Data")).Trim))
                                 sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 sb.Append(vbNewLine)
-                            ElseIf GetType111(TupId).Trim.ToLower = "num:percent".ToLower Or GetType111(TupId).Trim.ToLower = "pure".ToLower Then
+                            ElseIf GetDataTypeById(TupId).Trim.ToLower = "num:percent".ToLower Or GetDataTypeById(TupId).Trim.ToLower = "pure".ToLower Then
                                 sb.Append("<" & PrevNameSpace & ":" & PrevName & " id=""TAB" & TabNo.ToString & """ decimals=""" & "INF" & """ contextRef=""" & GetIorD(TupId) & CYId & """ unitRef=""" & "Pure" & """>")
                                 sb.Append(AssignXmlSpChar(mdl_GlobalFunctions.NullCheckString(drow("Data")).Trim))
                                 sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 sb.Append(vbNewLine)
 
-                            ElseIf mdl_GlobalFunctions.NullCheckString(GetType111(TupId)).Trim.ToLower = "date".ToLower Then
+                            ElseIf mdl_GlobalFunctions.NullCheckString(GetDataTypeById(TupId)).Trim.ToLower = "date".ToLower Then
 
                                 ' The stored number is converted by NumberToDate and written
                                 ' zero-padded, so year 2011, month 4, day 1 becomes 2011-04-01,
@@ -307,7 +307,7 @@ Partial Module mdl_MainNew
             ' This closes the last parent element the loop left open and zeroes both trackers, so
             ' the previous-year pass starts in its nothing-open branch.
             If LastParentTupleId <> 0 And RemoveIndex <> 0 Then
-                sb.Append("</" & GetNameSpace(LastParentTupleId) & ":" & GetName111(LastParentTupleId) & ">")
+                sb.Append("</" & GetNameSpace(LastParentTupleId) & ":" & GetNameById(LastParentTupleId) & ">")
                 sb.Append(vbNewLine)
                 LastParentTupleId = 0
                 RemoveIndex = 0
@@ -338,11 +338,11 @@ Partial Module mdl_MainNew
                             ' Every per-row lookup here reads from drow1, matching the first pass
                             ' field for field.
                             TupId = Val(drow1("LinkId"))
-                            PrevName = GetName111(TupId)
+                            PrevName = GetNameById(TupId)
                             PrevNameSpace = GetNameSpace(TupId)
                             PrevGroupId = Val(drow1("GroupId"))
                             PrevParentTup = Val(drow1("ParentTupleID"))
-                            ParentName = GetName111(PrevParentTup)
+                            ParentName = GetNameById(PrevParentTup)
                             If ParentName.ToLower = "DetailsOfSubsidiaries".ToLower Then
                                 curr_Code = GetCurrCode(PrevGroupId)
                             Else
@@ -381,7 +381,7 @@ Partial Module mdl_MainNew
                                 ' After the close at the end of the first pass, the first
                                 ' qualifying row of this pass always arrives here and opens its
                                 ' parent.
-                                sb.Append("<" & GetNameSpace(PrevParentTup) & ":" & GetName111(PrevParentTup) & ">")
+                                sb.Append("<" & GetNameSpace(PrevParentTup) & ":" & GetNameById(PrevParentTup) & ">")
                                 sb.Append(vbNewLine)
                                 LastParentTupleId = PrevParentTup
                                 RemoveIndex = PrevGroupId
@@ -423,10 +423,10 @@ Partial Module mdl_MainNew
 
                                 ' The old parent closes before the new one opens, even when only
                                 ' GroupId differs under the same parent.
-                                sb.Append("</" & GetNameSpace(LastParentTupleId) & ":" & GetName111(LastParentTupleId) & ">")
+                                sb.Append("</" & GetNameSpace(LastParentTupleId) & ":" & GetNameById(LastParentTupleId) & ">")
                                 sb.Append(vbNewLine)
 
-                                sb.Append("<" & GetNameSpace(PrevParentTup) & ":" & GetName111(PrevParentTup) & ">")
+                                sb.Append("<" & GetNameSpace(PrevParentTup) & ":" & GetNameById(PrevParentTup) & ">")
                                 sb.Append(vbNewLine)
                                 LastParentTupleId = PrevParentTup
                                 RemoveIndex = PrevGroupId
@@ -453,7 +453,7 @@ Partial Module mdl_MainNew
                             ' facts never reuse a TAB id from this call.
                             TabNo = TabNo + 10
 
-                            If GetType111(TupId).Trim.ToLower = "monetary".ToLower Then
+                            If GetDataTypeById(TupId).Trim.ToLower = "monetary".ToLower Then
 
                                 ' The previous-year monetary fact uses the same precision and
                                 ' currency rules, with PYId ending the context id.
@@ -463,13 +463,13 @@ Partial Module mdl_MainNew
                                 sb.Append((GetRoundOff(Val(mdl_GlobalFunctions.NullCheckString(drow1("Data")).Trim).ToString) * (10 ^ (Abs(mdl_Decimal)))).ToString())
                                 sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 sb.Append(vbNewLine)
-                            ElseIf GetType111(TupId).Trim.ToLower = "num:perShare".ToLower Then
+                            ElseIf GetDataTypeById(TupId).Trim.ToLower = "num:perShare".ToLower Then
 
                                 sb.Append("<" & PrevNameSpace & ":" & PrevName & " id=""TAB" & TabNo.ToString & """ decimals=""" & "INF" & """ contextRef=""" & GetIorD(TupId) & PYId & """ unitRef=""" & curr_Code & "PerShare" & """>")
                                 sb.Append(AssignXmlSpChar(mdl_GlobalFunctions.NullCheckString(drow1("Data")).Trim))
                                 sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 sb.Append(vbNewLine)
-                            ElseIf GetType111(TupId).Trim.ToLower = "shares".ToLower Then
+                            ElseIf GetDataTypeById(TupId).Trim.ToLower = "shares".ToLower Then
                                 ' The share decimals rule matches the current year: "INF" when
                                 ' mdl_ShareType is 1, otherwise "0".
                                 If mdl_ShareType = 1 Then
@@ -483,17 +483,17 @@ Partial Module mdl_MainNew
                                     sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 End If
                                 sb.Append(vbNewLine)
-                            ElseIf GetType111(TupId).Trim.ToLower = "decimal".ToLower Then
+                            ElseIf GetDataTypeById(TupId).Trim.ToLower = "decimal".ToLower Then
                                 sb.Append("<" & PrevNameSpace & ":" & PrevName & " id=""TAB" & TabNo.ToString & """ decimals=""" & "0" & """ contextRef=""" & GetIorD(TupId) & PYId & """ unitRef=""" & "Pure" & """>")
                                 sb.Append(AssignXmlSpChar(mdl_GlobalFunctions.NullCheckString(drow1("Data")).Trim))
                                 sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 sb.Append(vbNewLine)
-                            ElseIf GetType111(TupId).Trim.ToLower = "num:percent".ToLower Or GetType111(TupId).Trim.ToLower = "pure".ToLower Then
+                            ElseIf GetDataTypeById(TupId).Trim.ToLower = "num:percent".ToLower Or GetDataTypeById(TupId).Trim.ToLower = "pure".ToLower Then
                                 sb.Append("<" & PrevNameSpace & ":" & PrevName & " id=""TAB" & TabNo.ToString & """ decimals=""" & "INF" & """ contextRef=""" & GetIorD(TupId) & PYId & """ unitRef=""" & "Pure" & """>")
                                 sb.Append(AssignXmlSpChar(mdl_GlobalFunctions.NullCheckString(drow1("Data")).Trim))
                                 sb.Append("</" & PrevNameSpace & ":" & PrevName & ">")
                                 sb.Append(vbNewLine)
-                            ElseIf mdl_GlobalFunctions.NullCheckString(GetType111(TupId)).Trim.ToLower = "date".ToLower Then
+                            ElseIf mdl_GlobalFunctions.NullCheckString(GetDataTypeById(TupId)).Trim.ToLower = "date".ToLower Then
 
                                 ' The date is written in the same zero-padded year-month-day form.
                                 Dim dtDate As Date = WebControlCS.UtilHelper.NumberToDate(AssignXmlSpChar(mdl_GlobalFunctions.NullCheckString(drow1("Data")).Trim))
@@ -532,7 +532,7 @@ Partial Module mdl_MainNew
             ' This closes the element still open after the previous-year loop and resets the
             ' trackers, leaving every opened parent tag matched.
             If LastParentTupleId <> 0 And RemoveIndex <> 0 Then
-                sb.Append("</" & GetNameSpace(LastParentTupleId) & ":" & GetName111(LastParentTupleId) & ">")
+                sb.Append("</" & GetNameSpace(LastParentTupleId) & ":" & GetNameById(LastParentTupleId) & ">")
                 sb.Append(vbNewLine)
                 LastParentTupleId = 0
                 RemoveIndex = 0

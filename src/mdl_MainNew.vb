@@ -291,9 +291,9 @@ Partial Module mdl_MainNew
         ' skipped here and handled by the table 1 loop.
         For Each dr_namespace In mdlds.Tables(2).Select("FlagN1 <> ''")
             Try
-                nam = GetName111(Val(dr_namespace.Item("LinkId")))
+                nam = GetNameById(Val(dr_namespace.Item("LinkId")))
                 nameSp = GetNameSpace(Val(dr_namespace.Item("LinkId")))
-                If IsOpeningBalStr(GetActualName111(Val(dr_namespace.Item("LinkId")))) = True Then GoTo line
+                If IsOpeningBalStr(GetActualNameById(Val(dr_namespace.Item("LinkId")))) = True Then GoTo line
                 ' The lookup key is namespace:name plus GetIorD and the year. For example, prefix
                 ' in-gaap, name X and GetIorD returning D match Name 'in-gaap:X' with Year D
                 ' followed by PY.
@@ -326,10 +326,10 @@ line:
         ' CY. Val(CY) - 1 yields the same digits as PY.
         For Each dr_namespace1 In mdlds.Tables(1).Select("FlagN1 <> ''")
             Try
-                nam = GetName111(Val(dr_namespace1.Item("LinkId")))
+                nam = GetNameById(Val(dr_namespace1.Item("LinkId")))
                 nameSp = GetNameSpace(Val(dr_namespace1.Item("LinkId")))
 
-                If IsOpeningBalStr(GetActualName111(Val(dr_namespace1.Item("LinkId")))) = True Then
+                If IsOpeningBalStr(GetActualNameById(Val(dr_namespace1.Item("LinkId")))) = True Then
                     If dttt.Select("Name = '" & nameSp & ":" & nam & "' and Year = '" & GetIorD(Val(dr_namespace1.Item("LinkId"))) & (Val(CY) - 1) & "'").Length > 0 Then
                         dr_name_y1 = dttt.Select("Name = '" & nameSp & ":" & nam & "' and Year = '" & GetIorD(Val(dr_namespace1.Item("LinkId"))) & (Val(CY) - 1) & "'")(0)
                         ' This branch shares arrTags with the table 2 loop, because both target
