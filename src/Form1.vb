@@ -58,7 +58,7 @@ Public Class Form1
     ''' 1, only 12 is updated. A chain that never reaches Id 1 ends with a null Parent, and the
     ''' exception ends that call.
     ''' </summary>
-    Private Sub Updte(ByVal nde As TreeNode, ByRef cmd As OleDbCommand)
+    Private Sub MarkAncestorsMandatory(ByVal nde As TreeNode, ByRef cmd As OleDbCommand)
         Try
             Dim tn As TreeNode
             For Each tn In nde.Nodes
@@ -80,7 +80,7 @@ Public Class Form1
                         pnode = pnode.Parent
                     End While
                 End If
-                Updte(tn, cmd)
+                MarkAncestorsMandatory(tn, cmd)
             Next
         Catch ex As Exception
 
@@ -118,7 +118,7 @@ Public Class Form1
     ''' four tables. Apostrophes in the name are doubled for the filter, and any exception is passed
     ''' on to the caller.
     ''' </summary>
-    Private Sub Updte1(ByVal nde As TreeNode, ByRef cmd As OleDbCommand)
+    Private Sub MarkAbstractNamesakesMandatory(ByVal nde As TreeNode, ByRef cmd As OleDbCommand)
         Try
             Dim tn As TreeNode
             For Each tn In nde.Nodes
@@ -143,7 +143,7 @@ Public Class Form1
                 End If
                 ' The recursion happens after the check, so children are visited whether or not
                 ' the node matched.
-                Updte1(tn, cmd)
+                MarkAbstractNamesakesMandatory(tn, cmd)
             Next
         Catch ex As Exception
             Throw
@@ -152,7 +152,7 @@ Public Class Form1
 
     ''' <summary>
     ''' Walks only the children of the first root. The root itself is never checked. The updates go
-    ''' to the database only, so the tree tags and ds stay as loaded. "done" is shown only when Updte1
+    ''' to the database only, so the tree tags and ds stay as loaded. "done" is shown only when MarkAbstractNamesakesMandatory
     ''' finished without an error.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -164,7 +164,7 @@ Public Class Form1
             Dim cmd As New OleDbCommand("", conn)
             Try
                 conn.Open()
-                Updte1(TreeView1.Nodes(0), cmd)
+                MarkAbstractNamesakesMandatory(TreeView1.Nodes(0), cmd)
                 conn.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
