@@ -22,7 +22,7 @@ Public Class Frm_ProxySettings
         Catch ex As Exception
         End Try
     End Sub
-    Private Function checkRejex(ByVal strFindin As String) As Boolean
+    Private Function IsValidIpAddress(ByVal strFindin As String) As Boolean
         Dim rx As New Regex("^(([01]?\d\d?|2[0-4]\d|25[0-5])\.){3}([01]?\d\d?|25[0-5]|2[0-4]\d)$")
         If rx.IsMatch(strFindin) Then
             Return True
@@ -34,7 +34,7 @@ Public Class Frm_ProxySettings
         If WebTextBox1.Text.Trim = "" And WebTextBox2.Text.Trim = "" Then
         Else
             If WebTextBox1.Text.Trim <> "" Then
-                If checkRejex(WebTextBox1.Text) = False Then
+                If IsValidIpAddress(WebTextBox1.Text) = False Then
                     MessageBox.Show("Please enter a valid IP Address")
                     WebTextBox1.Focus()
                     Exit Sub
