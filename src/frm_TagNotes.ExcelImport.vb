@@ -190,19 +190,19 @@ Partial Public Class frm_TagNotes
                 obj_frm_wait.Refresh()
                 System.Windows.Forms.Application.DoEvents()
                 Dim objfncrd_enc As New ReadEncFile
-                ' ddd records whether the backup text parses as XML. Parsable text is loaded as
+                ' isPlainXml records whether the backup text parses as XML. Parsable text is loaded as
                 ' plain XMLData; anything else is passed to ReadEncFile.EncRead for decryption.
-                Dim ddd As Boolean = True
+                Dim isPlainXml As Boolean = True
                 Dim sstr_exist As String
                 sstr_exist = System.IO.File.ReadAllText(Application.StartupPath + "\Backup\" + Global_Comp + "\FT.dll")
                 Try
                     Dim xexist As New System.Xml.XmlDocument()
                     xexist.LoadXml(sstr_exist)
-                    ddd = True
+                    isPlainXml = True
                 Catch ex As Exception
-                    ddd = False
+                    isPlainXml = False
                 End Try
-                If ddd = True Then
+                If isPlainXml = True Then
                     AxSpreadsheet1.XMLData = sstr_exist
                 Else
                     AxSpreadsheet1.XMLData = objfncrd_enc.EncRead(Application.StartupPath + "\Backup\" + Global_Comp + "\FT.dll")
