@@ -409,17 +409,17 @@ Partial Public Class Frm_CompanyMas
     Private Sub GetComps()
 
         Dim conn As OleDbConnection = New OleDbConnection(ConnSTR & "WCORG.mdb")
-        Dim studentData As OleDbCommand = New OleDbCommand("", conn)
+        Dim cmdCompanyNames As OleDbCommand = New OleDbCommand("", conn)
         Try
 
             conn.Open()
-            studentData.CommandText = "Select CompanyName from Organisation"
+            cmdCompanyNames.CommandText = "Select CompanyName from Organisation"
 
-            studentData.CommandTimeout = 120
-            studentData.CommandType = CommandType.Text
+            cmdCompanyNames.CommandTimeout = 120
+            cmdCompanyNames.CommandType = CommandType.Text
             DS_Comp = New DataSet
 
-            Dim da As New OleDbDataAdapter(studentData)
+            Dim da As New OleDbDataAdapter(cmdCompanyNames)
             da.Fill(DS_Comp)
 
 
