@@ -220,7 +220,7 @@ Partial Public Class frm_GenerateXML
             End If
         End If
         ' Backspace (code 8) is always allowed, overriding the filters above.
-        If Asc(e.KeyChar) = 8 Then
+        If e.KeyChar = ControlChars.Back Then
             e.Handled = False
         End If
     End Sub

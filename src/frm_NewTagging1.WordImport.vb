@@ -212,7 +212,7 @@ Partial Public Class frm_NewTagging1
     ''' </summary>
     Private Sub frm_NewTagging1_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
-            If e.KeyValue = 9 And txt_Html.SelectedHtml.Trim <> "" Then
+            If e.KeyValue = Keys.Tab And txt_Html.SelectedHtml.Trim <> "" Then
                 trv_Cal_CellDoubleClick(Nothing, Nothing)
             End If
 

@@ -52,7 +52,7 @@ Module mdl_GlobalVar
     Public Global_CompId As Integer = 0
 
     Public Theme_Automation As New Theme
-    Public Glb_pub_THEME_NAME_int As Integer = 8
+    Public Glb_pub_THEME_NAME_int As Integer = Theme.ThemeOptions.NewCustom
 
 
     Public loginType As Boolean = False
