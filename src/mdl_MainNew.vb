@@ -61,7 +61,6 @@ Partial Module mdl_MainNew
     ''' GetAllCurrCodes needs mdlds and ReportingCurrencySub already set.
     ''' </summary>
     Public Sub SetVariablesNew3(ByVal ds As DataSet, ByVal Trv As TreeGridView)
-        dttt = New DataTable
         resSurp = 0
         ChngeresSurpCurr = 0
         ChngeresSurpPrv = 0
