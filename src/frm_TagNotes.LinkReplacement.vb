@@ -32,15 +32,15 @@ Partial Public Class frm_TagNotes
         Dim dtp As DataTable
         If Cmb_SelectYear.SelectedIndex = 0 Then
             'NOdE
-            If DtDel.Select("Id = " & CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0).ToString).Length = 0 Then
+            If DtDel.Select("Id = " & trv_Cal.CurrentNode.Tag(0).ToString).Length = 0 Then
                 ' The DtDel lookup just above keeps a node from being queued twice; PrevDtDel is
                 ' appended alongside without its own check.
-                DtDel.Rows.Add(Val(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0).ToString), "")
-                PrevDtDel.Rows.Add(Val(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0).ToString), "")
+                DtDel.Rows.Add(Val(trv_Cal.CurrentNode.Tag(0).ToString), "")
+                PrevDtDel.Rows.Add(Val(trv_Cal.CurrentNode.Tag(0).ToString), "")
             End If
             ' The tables are copied so that RemoveColor can be called for every old relation
             ' before the originals are cleared further down.
-            dts = CType(CType(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag, ArrayList)(1), DataTable).Copy
+            dts = CType(CType(trv_Cal.CurrentNode.Tag, ArrayList)(1), DataTable).Copy
             For Each dr As DataRow In dts.Rows
                 Try
                     Dim Ele As String = NullCheckString(dr("Relation"))
@@ -51,7 +51,7 @@ Partial Public Class frm_TagNotes
 
                 End Try
             Next
-            dtp = CType(CType(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag, ArrayList)(4), DataTable).Copy
+            dtp = CType(CType(trv_Cal.CurrentNode.Tag, ArrayList)(4), DataTable).Copy
             For Each dr As DataRow In dtp.Rows
                 Try
                     Dim Ele As String = NullCheckString(dr("Relation"))
@@ -62,14 +62,14 @@ Partial Public Class frm_TagNotes
             Next
             ' Old rows are removed from the shared tables by LinkId before the node's own tables
             ' are cleared, so that both stores drop the same links.
-            For Each dr As DataRow In Prevdt.Select("LinkId = " & CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0).ToString)
+            For Each dr As DataRow In Prevdt.Select("LinkId = " & trv_Cal.CurrentNode.Tag(0).ToString)
                 Prevdt.Rows.Remove(dr)
             Next
-            CType(CType(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag, ArrayList)(4), DataTable).Rows.Clear()
-            For Each dr As DataRow In dt.Select("LinkId = " & CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0).ToString)
+            CType(CType(trv_Cal.CurrentNode.Tag, ArrayList)(4), DataTable).Rows.Clear()
+            For Each dr As DataRow In dt.Select("LinkId = " & trv_Cal.CurrentNode.Tag(0).ToString)
                 dt.Rows.Remove(dr)
             Next
-            CType(CType(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag, ArrayList)(1), DataTable).Rows.Clear()
+            CType(CType(trv_Cal.CurrentNode.Tag, ArrayList)(1), DataTable).Rows.Clear()
             ' A protected sheet rejects formatting, so protection is switched off around each
             ' colour write and switched back on afterwards.
             AxSpreadsheet1.ActiveSheet.Protection.Enabled = False
@@ -81,11 +81,11 @@ Partial Public Class frm_TagNotes
             ' The previous-year row takes its amount and relation from the offset cell. Val
             ' returns 0 for an empty cell, and commas are stripped first, so "1,250" is stored as
             ' 1250.
-            CType(CType(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag, ArrayList)(4), DataTable).Rows.Add(0, Val(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row + AfRw & "," & AxSpreadsheet1.ActiveCell.Column + AfCl & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
-            Prevdt.Rows.Add(0, Val(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row + AfRw & "," & AxSpreadsheet1.ActiveCell.Column + AfCl & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            CType(CType(trv_Cal.CurrentNode.Tag, ArrayList)(4), DataTable).Rows.Add(0, Val(trv_Cal.CurrentNode.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row + AfRw & "," & AxSpreadsheet1.ActiveCell.Column + AfCl & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            Prevdt.Rows.Add(0, Val(trv_Cal.CurrentNode.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row + AfRw & "," & AxSpreadsheet1.ActiveCell.Column + AfCl & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
             ' The current-year row takes its amount and relation from the active cell itself.
-            CType(CType(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag, ArrayList)(1), DataTable).Rows.Add(0, Val(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
-            dt.Rows.Add(0, Val(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            CType(CType(trv_Cal.CurrentNode.Tag, ArrayList)(1), DataTable).Rows.Add(0, Val(trv_Cal.CurrentNode.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            dt.Rows.Add(0, Val(trv_Cal.CurrentNode.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
             ' Grid column 2 shows the current year, column 3 the previous year and column 4 the
             ' label; all of these are set before the totals are recalculated.
             trv_Cal.CurrentNode.Cells(2).Value = GetRoundOff(Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")))
@@ -112,7 +112,7 @@ Partial Public Class frm_TagNotes
             Else
                 ' Every other node is rolled up from itself. This must finish before the cash-flow
                 ' block below, because that block reads the freshly updated net increase.
-                UpdateAmnt(Val(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0)), trv_Cal.CurrentNode)
+                UpdateAmnt(Val(trv_Cal.CurrentNode.Tag(0)), trv_Cal.CurrentNode)
 
                 'CASH FLOW
                 If GetRootNodeByNode(trv_Cal.CurrentNode).Cells(5).Value.ToString.Trim.ToLower = "statementofcashflowsdirectmethod".ToLower Or _
@@ -163,22 +163,22 @@ Partial Public Class frm_TagNotes
             End If
         Else
             'TAB
-            If DtDel.Select("Id = " & CInt(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0).ToString)).Length = 0 Then
+            If DtDel.Select("Id = " & CInt(trv_Cal.CurrentNode.Tag(0).ToString)).Length = 0 Then
                 ' Tab mode converts the id with CInt rather than Val, so a non-numeric Tag(0)
                 ' throws an exception here instead of becoming 0.
-                DtDel.Rows.Add(CInt(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0).ToString), "")
-                PrevDtDel.Rows.Add(CInt(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0).ToString), "")
+                DtDel.Rows.Add(CInt(trv_Cal.CurrentNode.Tag(0).ToString), "")
+                PrevDtDel.Rows.Add(CInt(trv_Cal.CurrentNode.Tag(0).ToString), "")
             End If
-            For Each dr As DataRow In Prevdt.Select("LinkId = " & CInt(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0).ToString))
+            For Each dr As DataRow In Prevdt.Select("LinkId = " & CInt(trv_Cal.CurrentNode.Tag(0).ToString))
                 Prevdt.Rows.Remove(dr)
             Next
             ' Tab mode clears the old rows without calling RemoveColor, so highlights on
             ' previously linked cells remain.
-            CType(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag, ArrayList)(4).Rows.Clear()
-            For Each dr As DataRow In dt.Select("LinkId = " & CInt(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0).ToString))
+            CType(trv_Cal.CurrentNode.Tag, ArrayList)(4).Rows.Clear()
+            For Each dr As DataRow In dt.Select("LinkId = " & CInt(trv_Cal.CurrentNode.Tag(0).ToString))
                 dt.Rows.Remove(dr)
             Next
-            CType(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag, ArrayList)(1).Rows.Clear()
+            CType(trv_Cal.CurrentNode.Tag, ArrayList)(1).Rows.Clear()
             AxSpreadsheet1.ActiveSheet.Protection.Enabled = False
             AxSpreadsheet1.ActiveCell.Interior.ColorIndex = 36
             AxSpreadsheet1.ActiveSheet.Protection.Enabled = True
@@ -188,10 +188,10 @@ Partial Public Class frm_TagNotes
             AxSpreadsheet1.ActiveSheet.Cells(AxSpreadsheet1.ActiveCell.Row + AfRw, AxSpreadsheet1.ActiveCell.Column + AfCl).Interior.ColorIndex = 36
             AxSpreadsheet1.ActiveSheet.Protection.Enabled = True
             ' Val yields 0 for an empty or non-numeric active cell, as in node mode.
-            CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(1).Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
-            dt.Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
-            CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(4).Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
-            Prevdt.Rows.Add(0, CDbl(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            trv_Cal.CurrentNode.Tag(1).Rows.Add(0, CDbl(trv_Cal.CurrentNode.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            dt.Rows.Add(0, CDbl(trv_Cal.CurrentNode.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            trv_Cal.CurrentNode.Tag(4).Rows.Add(0, CDbl(trv_Cal.CurrentNode.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
+            Prevdt.Rows.Add(0, CDbl(trv_Cal.CurrentNode.Tag.item(0).ToString), Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")), AxSpreadsheet1.ActiveCell.Row & "," & AxSpreadsheet1.ActiveCell.Column & "^" & AxSpreadsheet1.ActiveSheet.Index, lstLbl(0), lstLbl(1))
             trv_Cal.CurrentNode.Cells(2).Value = GetRoundOff(Val(NullCheckString(AxSpreadsheet1.ActiveCell.Value).Trim.Replace(",", "")))
             ' Column 3 repeats the active cell's value, so in tab mode the current and previous
             ' years are shown as equal.
@@ -199,7 +199,7 @@ Partial Public Class frm_TagNotes
             trv_Cal.CurrentNode.Cells(4).Value = lstLbl(0)
             ' Tab mode always uses the plain roll-up, with no schedule routing and no cash-flow
             ' recalculation.
-            UpdateAmnt(Val(CType(trv_Cal.CurrentNode, AdvancedDataGridView.TreeGridNode).Tag(0)), trv_Cal.CurrentNode)
+            UpdateAmnt(Val(trv_Cal.CurrentNode.Tag(0)), trv_Cal.CurrentNode)
         End If
     End Sub
     Private Sub trv_Cal_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles trv_Cal.CellBeginEdit
