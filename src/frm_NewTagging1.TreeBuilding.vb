@@ -227,8 +227,8 @@ Partial Public Class frm_NewTagging1
             ' The context menu opens only for rows whose value cell is not blank once trimmed.
             If NullCheckString(trv_Cal.CurrentNode.Cells(2).Value).Trim = "" Then
             Else
-                ' xxx and yyy are client coordinates inside trv_Cal.
-                ContextMenuStrip1.Show(trv_Cal, xxx, yyy)
+                ' menuX and menuY are client coordinates inside trv_Cal.
+                ContextMenuStrip1.Show(trv_Cal, menuX, menuY)
             End If
         End If
     End Sub

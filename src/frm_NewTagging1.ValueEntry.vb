@@ -16,8 +16,8 @@ Partial Public Class frm_NewTagging1
     Private Sub trv_Cal_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles trv_Cal.MouseClick
         Try
             If Not (e Is Nothing) Then
-                xxx = e.X
-                yyy = e.Y
+                menuX = e.X
+                menuY = e.Y
 
             End If
             HtmlEditorControl1.ReadOnly = False

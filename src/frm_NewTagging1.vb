@@ -124,8 +124,8 @@ Partial Public Class frm_NewTagging1
     ''' </summary>
     Private SelectedRowIndex As Integer = -1
     Private OldValue As String
-    Private xxx As Integer = 0
-    Private yyy As Integer = 0
+    Private menuX As Integer = 0
+    Private menuY As Integer = 0
 
     ''' <summary>
     ''' Left as Nothing until code creates it with New; appending before that throws a

@@ -179,9 +179,9 @@ Partial Public Class frm_TagNotes
                     If intTagSubMainn = 0 Then
 
                         ' A node that already has link rows in either year does not take a second
-                        ' link. ContextMenuStrip2 is shown at xxx, yyy and nothing is written.
+                        ' link. ContextMenuStrip2 is shown at menuX, menuY and nothing is written.
                         If DirectCast(DirectCast(trv_Cal.CurrentNode, System.Windows.Forms.DataGridViewBand).Tag, System.Collections.ArrayList).Item(1).Rows.Count > 0 Or DirectCast(DirectCast(trv_Cal.CurrentNode, System.Windows.Forms.DataGridViewBand).Tag, System.Collections.ArrayList).Item(4).Rows.Count > 0 Then
-                            ContextMenuStrip2.Show(trv_Cal, xxx, yyy)
+                            ContextMenuStrip2.Show(trv_Cal, menuX, menuY)
 
                             Exit Sub
                         End If
@@ -291,7 +291,7 @@ Partial Public Class frm_TagNotes
                         If intResult = Windows.Forms.DialogResult.Yes Then
                             RemoveLinkage(GetNode(intTagSubMainn), strSplitlbl(1))
                             If DirectCast(DirectCast(trv_Cal.CurrentNode, System.Windows.Forms.DataGridViewBand).Tag, System.Collections.ArrayList).Item(1).Rows.Count > 0 Or DirectCast(DirectCast(trv_Cal.CurrentNode, System.Windows.Forms.DataGridViewBand).Tag, System.Collections.ArrayList).Item(4).Rows.Count > 0 Then
-                                ContextMenuStrip2.Show(trv_Cal, xxx, yyy)
+                                ContextMenuStrip2.Show(trv_Cal, menuX, menuY)
 
                                 Exit Sub
                             End If

@@ -332,12 +332,12 @@ ExitHere:
 
     End Function
     ''' <summary>
-    ''' The client coordinates saved in xxx and yyy are where CellMouseClick shows its context menus
+    ''' The client coordinates saved in menuX and menuY are where CellMouseClick shows its context menus
     ''' inside trv_Cal.
     ''' </summary>
     Private Sub trv_Cal_MouseClick(sender As Object, e As MouseEventArgs) Handles trv_Cal.MouseClick
-        xxx = e.X
-        yyy = e.Y
+        menuX = e.X
+        menuY = e.Y
     End Sub
     ''' <summary>
     ''' Picks the right-click menu for the current row. The root gets no menu. A total row with both
@@ -377,7 +377,7 @@ ExitHere:
                     ToolStripMenuItem12.Visible = False
                     ToolStripMenuItem6.Visible = False
                 End If
-                Me.ContextMenuStrip3.Show(Me.trv_Cal, xxx, yyy)
+                Me.ContextMenuStrip3.Show(Me.trv_Cal, menuX, menuY)
             Else
                 If Cmb_SelectYear.SelectedIndex = 0 Then
                     ' Either year cell having a value is enough for the full menu.
@@ -431,7 +431,7 @@ ExitHere:
                         End If
 
                         ViewDetailsToolStripMenuItem.Visible = True
-                        Me.ContextMenuStrip1.Show(Me.trv_Cal, xxx, yyy)
+                        Me.ContextMenuStrip1.Show(Me.trv_Cal, menuX, menuY)
                     Else
                         ' For rows without values: a schedule offers removal, a row under a
                         ' schedule offers neither add nor remove, and any other row offers adding
@@ -460,7 +460,7 @@ ExitHere:
                             RemoveLinkedScheduleToolStripMenuItem1.Visible = False
                             GoToScheduleToolStripMenuItem1.Visible = False
                         End If
-                        Me.ContextMenuStrip4.Show(Me.trv_Cal, xxx, yyy)
+                        Me.ContextMenuStrip4.Show(Me.trv_Cal, menuX, menuY)
                     End If
                 Else
                     If trv_Cal.CurrentNode.Tag(4).Rows.Count > 0 Then
@@ -471,7 +471,7 @@ ExitHere:
                         End If
                         ' ContextMenuStrip1 opens with whatever item visibility and enabling were
                         ' last set on it.
-                        Me.ContextMenuStrip1.Show(Me.trv_Cal, xxx, yyy)
+                        Me.ContextMenuStrip1.Show(Me.trv_Cal, menuX, menuY)
                     Else
                         ' Only the add and remove items are adjusted here, so the navigation items
                         ' in ContextMenuStrip4 keep their previous visibility.
@@ -485,7 +485,7 @@ ExitHere:
                             cms4_AddSch.Visible = True
                             cms4_RemoveSch.Visible = False
                         End If
-                        Me.ContextMenuStrip4.Show(Me.trv_Cal, xxx, yyy)
+                        Me.ContextMenuStrip4.Show(Me.trv_Cal, menuX, menuY)
                     End If
                 End If
             End If

@@ -116,8 +116,8 @@ Partial Public Class frm_TagNotes
     Public footnte As String = ""
     Dim chk As Integer = 0
     Dim chkflg As Integer = 0
-    Dim xxx As Integer = 0
-    Dim yyy As Integer = 0
+    Dim menuX As Integer = 0
+    Dim menuY As Integer = 0
     Public chkflgforupdate As Boolean = False
 
 #End Region
