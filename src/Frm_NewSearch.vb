@@ -22,7 +22,7 @@ Public Class Frm_NewSearch
         mdl_Id = id
     End Sub
     ''' <summary>
-    ''' dt is the second source that FillListView1 searches, using the same Name, Path and Id
+    ''' dt is the second source that FillSearchResults searches, using the same Name, Path and Id
     ''' columns it reads from Tables(3).
     ''' </summary>
     Private Sub createdt()
@@ -67,7 +67,7 @@ Public Class Frm_NewSearch
     ''' adds dt rows containing the text anywhere, skipping names already keyed in the list. The
     ''' first item is selected so that Enter works without using the arrows.
     ''' </summary>
-    Private Sub FillListView1()
+    Private Sub FillSearchResults()
         Dim Row As DataRow
         Dim lst As ListViewItem
         Dim dr As DataRow
@@ -163,7 +163,7 @@ Public Class Frm_NewSearch
         ' Searches start at three characters. Shorter text only empties the list.
         If txt_Search.Text.Length >= 3 Then
             ListView1.Items.Clear()
-            FillListView1()
+            FillSearchResults()
         Else
             ListView1.Items.Clear()
         End If

@@ -149,7 +149,7 @@ Public Class Frm_NewSelectNode
     ''' table's default settings, and rows whose name holds "[abstract]" in any case are never
     ''' listed.
     ''' </summary>
-    Private Sub FillListView1()
+    Private Sub FillSearchResults()
         Try
             Dim dr As DataRow
             Dim SearchText As String = EscapeFilterText(Me.txt_Search.Text)
@@ -230,7 +230,7 @@ Public Class Frm_NewSelectNode
         ' Under three characters no search runs and the list is just emptied.
         If Me.txt_Search.Text.Length >= 3 Then
             ListView1.Items.Clear()
-            FillListView1()
+            FillSearchResults()
         Else
             ListView1.Items.Clear()
         End If
@@ -333,7 +333,7 @@ Public Class Frm_NewSelectNode
 
         If Me.txt_Search.Text.Length >= 3 Then
             ListView1.Items.Clear()
-            FillListView1()
+            FillSearchResults()
         Else
             ListView1.Items.Clear()
         End If

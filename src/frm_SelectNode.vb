@@ -9,7 +9,7 @@ Public Class Frm_SelectNode
     Dim DsTrv As DataSet
     ''' <summary>
     ''' FillTable reuses this field as its recursion cursor, so createdt must put the real root back
-    ''' for FillListView1's path trimming.
+    ''' for FillSearchResults's path trimming.
     ''' </summary>
     Dim mdlRootNode As TreeNode
     Dim dt As DataTable
@@ -63,7 +63,7 @@ Public Class Frm_SelectNode
         Next
         Return sb.ToString
     End Function
-    Private Sub FillListView1()
+    Private Sub FillSearchResults()
         Dim Dr() As DataRow = dt.Select("Name like '" & EscapeLike(txt_Search.Text) & "%'")
         For i = 0 To Dr.Length - 1
             Dim l As New ListViewItem(Dr(i).Item("Name").ToString)
@@ -165,7 +165,7 @@ Public Class Frm_SelectNode
         ' Every change clears the list, and only three or more characters search.
         If txt_Search.Text.Length >= 3 Then
             ListView1.Items.Clear()
-            FillListView1()
+            FillSearchResults()
         Else
             ListView1.Items.Clear()
         End If
