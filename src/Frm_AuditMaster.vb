@@ -332,41 +332,45 @@ Public Class Frm_AuditMaster
                 Dim ds As New DataSet
                 cmd.CommandText = "select count(*) as AuditLinking  from AuditLinking where compid=" & Global_CompId & " "
                 ds = con.GetDataSet(cmd)
+                Dim cmd1 As New OleDbCommand
+                ' In both branches below, the AuditMas fields are overwritten for the row selected by
+                ' double-click.
+                cmd1.CommandText = "update AuditMas set AuditFirm=@AuditFirm,AuditorReportName=@AuditorReportName,AddLine1=@AddLine1,AddLine2=@AddLine2,City=@City,StateCode=@StateCode,StateName=@StateName,CountryCode=@CountryCode,CountryName=@CountryName,PIN=@PIN,Email=@Email,Phone=@Phone,MembershipNum=@MembershipNum,AccountNumber=@AccountNumber where AuditID=@id"
+                cmd1.CommandTimeout = 120
+                cmd1.CommandType = CommandType.Text
+                con.AddParameter(cmd1, "AuditFirm", txt_Name.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                con.AddParameter(cmd1, "AuditorReportName", txt_report.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                con.AddParameter(cmd1, "AddLine1", txt_AddLine1.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                con.AddParameter(cmd1, "AddLine2", txt_AddLine2.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                con.AddParameter(cmd1, "City", txt_City.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                If cmb_country.Text = "INDIA" Then
+                    con.AddParameter(cmd1, "StateCode", cmb_state.ItemData(cmb_state.SelectedIndex), OleDb.OleDbType.Integer, ParameterDirection.Input)
+                Else
+                    con.AddParameter(cmd1, "StateCode", 111, OleDb.OleDbType.Integer, ParameterDirection.Input)
+                End If
+                con.AddParameter(cmd1, "StateName", cmb_state.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                con.AddParameter(cmd1, "CountryCode", cmb_country.ItemData(cmb_country.SelectedIndex), OleDb.OleDbType.Integer, ParameterDirection.Input)
+                con.AddParameter(cmd1, "CountryName", cmb_country.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                con.AddParameter(cmd1, "PIN", txt_PinCode.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                con.AddParameter(cmd1, "Email", txt_Email.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                con.AddParameter(cmd1, "Phone", txt_Phone.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                con.AddParameter(cmd1, "MembershipNum", txt_membership.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                con.AddParameter(cmd1, "AccountNumber", txt_account.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
+                ' Added last because parameters bind by position, so this value fills the @id
+                ' placeholder at the end of the WHERE clause.
+                con.AddParameter(cmd1, "AuditID", auditId, OleDb.OleDbType.Integer, ParameterDirection.Input)
                 ' With no link yet, the edited field values are written to the double-clicked
                 ' auditId and a link from this company to that row is added.
                 If ds.Tables(0).Rows(0).Item("AuditLinking") = 0 Then
 
                     Dim cmdInsrt As New OleDbCommand
-                    Dim cmdUpd As New OleDbCommand
-                    cmdUpd.CommandText = "update AuditMas set AuditFirm=@AuditFirm,AuditorReportName=@AuditorReportName,AddLine1=@AddLine1,AddLine2=@AddLine2,City=@City,StateCode=@StateCode,StateName=@StateName,CountryCode=@CountryCode,CountryName=@CountryName,PIN=@PIN,Email=@Email,Phone=@Phone,MembershipNum=@MembershipNum,AccountNumber=@AccountNumber where AuditID=@id"
-                    cmdUpd.CommandTimeout = 120
-                    cmdUpd.CommandType = CommandType.Text
-                    con.AddParameter(cmdUpd, "AuditFirm", txt_Name.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "AuditorReportName", txt_report.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "AddLine1", txt_AddLine1.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "AddLine2", txt_AddLine2.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "City", txt_City.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    If cmb_country.Text = "INDIA" Then
-                        con.AddParameter(cmdUpd, "StateCode", cmb_state.ItemData(cmb_state.SelectedIndex), OleDb.OleDbType.Integer, ParameterDirection.Input)
-                    Else
-                        con.AddParameter(cmdUpd, "StateCode", 111, OleDb.OleDbType.Integer, ParameterDirection.Input)
-                    End If
-                    con.AddParameter(cmdUpd, "StateName", cmb_state.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "CountryCode", cmb_country.ItemData(cmb_country.SelectedIndex), OleDb.OleDbType.Integer, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "CountryName", cmb_country.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "PIN", txt_PinCode.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "Email", txt_Email.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "Phone", txt_Phone.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "MembershipNum", txt_membership.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "AccountNumber", txt_account.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmdUpd, "AuditID", auditId, OleDb.OleDbType.Integer, ParameterDirection.Input)
 
 
                     Try
                         cmdInsrt.CommandText = "insert into AuditLinking(AuditID,compID)values(@AuditID,@compID)"
                         con.AddParameter(cmdInsrt, "AuditID", auditId, OleDb.OleDbType.Integer, ParameterDirection.Input)
                         con.AddParameter(cmdInsrt, "compID", Global_CompId, OleDb.OleDbType.Integer, ParameterDirection.Input)
-                        If con.ExecuteNonQuery(cmdUpd) > 0 And con.ExecuteNonQuery(cmdInsrt) Then
+                        If con.ExecuteNonQuery(cmd1) > 0 And con.ExecuteNonQuery(cmdInsrt) Then
                             result = True
                         End If
                         If result = True Then
@@ -379,33 +383,7 @@ Public Class Frm_AuditMaster
                     End Try
 
                 Else
-                    Dim cmd1 As New OleDbCommand
-                    ' The AuditMas fields are overwritten for the row selected by double-click,
-                    ' and the company's link is then pointed at that same row.
-                    cmd1.CommandText = "update AuditMas set AuditFirm=@AuditFirm,AuditorReportName=@AuditorReportName,AddLine1=@AddLine1,AddLine2=@AddLine2,City=@City,StateCode=@StateCode,StateName=@StateName,CountryCode=@CountryCode,CountryName=@CountryName,PIN=@PIN,Email=@Email,Phone=@Phone,MembershipNum=@MembershipNum,AccountNumber=@AccountNumber where AuditID=@id"
-                    cmd1.CommandTimeout = 120
-                    cmd1.CommandType = CommandType.Text
-                    con.AddParameter(cmd1, "AuditFirm", txt_Name.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmd1, "AuditorReportName", txt_report.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmd1, "AddLine1", txt_AddLine1.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmd1, "AddLine2", txt_AddLine2.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmd1, "City", txt_City.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    If cmb_country.Text = "INDIA" Then
-                        con.AddParameter(cmd1, "StateCode", cmb_state.ItemData(cmb_state.SelectedIndex), OleDb.OleDbType.Integer, ParameterDirection.Input)
-                    Else
-                        con.AddParameter(cmd1, "StateCode", 111, OleDb.OleDbType.Integer, ParameterDirection.Input)
-                    End If
-                    con.AddParameter(cmd1, "StateName", cmb_state.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmd1, "CountryCode", cmb_country.ItemData(cmb_country.SelectedIndex), OleDb.OleDbType.Integer, ParameterDirection.Input)
-                    con.AddParameter(cmd1, "CountryName", cmb_country.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmd1, "PIN", txt_PinCode.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmd1, "Email", txt_Email.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmd1, "Phone", txt_Phone.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmd1, "MembershipNum", txt_membership.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    con.AddParameter(cmd1, "AccountNumber", txt_account.Text.Trim, OleDb.OleDbType.VarChar, ParameterDirection.Input)
-                    ' Added last because parameters bind by position, so this value fills the @id
-                    ' placeholder at the end of the WHERE clause.
-                    con.AddParameter(cmd1, "AuditID", auditId, OleDb.OleDbType.Integer, ParameterDirection.Input)
+                    ' With a link already, the company's link is pointed at that same row.
                     Dim cmd2 As New OleDbCommand
                     cmd2.CommandText = "update AuditLinking set AuditID=@AuditID  where compID=@compID "
                     con.AddParameter(cmd2, "AuditID", auditId, OleDb.OleDbType.Integer, ParameterDirection.Input)
