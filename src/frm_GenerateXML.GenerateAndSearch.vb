@@ -247,11 +247,7 @@ Partial Public Class frm_GenerateXML
             obj_pop1.Location = New Point(SplitContainer1.Panel1.Width + WebTextBox1.Location.X, WebTextBox1.Location.Y)
             ' Converts the key code itself, so Keys.A (65) gives "A" whatever the shift state;
             ' number-pad keys give their digit, and other keys leave the search text empty.
-            If e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
-                obj_pop1.txt_Search.Text = ChrW(AscW("0"c) + CInt(e.KeyCode) - CInt(Keys.NumPad0))
-            ElseIf (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Then
-                obj_pop1.txt_Search.Text = Convert.ToChar(e.KeyCode).ToString()
-            End If
+            obj_pop1.txt_Search.Text = SearchKeyText(e.KeyCode)
             obj_pop1.ShowDialog()
             ' ShowDialog is modal, so focus returns to the tree only after the popup closes.
             Trv_cal.Focus()

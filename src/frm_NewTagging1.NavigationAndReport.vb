@@ -52,11 +52,7 @@ Partial Public Class frm_NewTagging1
                 Dim obj_Frm_SelectNode As New Frm_NewSelectNode
                 obj_Frm_SelectNode.SendOption(ds, trv_Cal.Nodes.Item(0), "NewTagging", trv_Cal)
                 obj_Frm_SelectNode.Location = New Point(SplitContainer1.Panel1.Width + WebTextBox1.Location.X, WebTextBox1.Location.Y)
-                If e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
-                    obj_Frm_SelectNode.txt_Search.Text = ChrW(AscW("0"c) + CInt(e.KeyCode) - CInt(Keys.NumPad0))
-                ElseIf (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Then
-                    obj_Frm_SelectNode.txt_Search.Text = Convert.ToChar(e.KeyCode)
-                End If
+                obj_Frm_SelectNode.txt_Search.Text = SearchKeyText(e.KeyCode)
                 obj_Frm_SelectNode.ShowDialog()
                 trv_Cal.Focus()
             End If

@@ -183,11 +183,7 @@ Partial Public Class frm_TagNotes
             ' The dialog's X is the width of the left split panel and its Y is the text box's top,
             ' placing it beside the tree.
             frm.Location = New Point(SplitContainer1.Panel1.Width, WebTextBox1.Location.Y)
-            If e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
-                frm.txt_Search.Text = ChrW(AscW("0"c) + CInt(e.KeyCode) - CInt(Keys.NumPad0))
-            ElseIf (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Then
-                frm.txt_Search.Text = Convert.ToChar(e.KeyCode).ToString
-            End If
+            frm.txt_Search.Text = SearchKeyText(e.KeyCode)
             frm.ShowDialog()
             ' ShowDialog blocks until the search closes. Focusing the tree afterwards moves focus
             ' off the text box, so its Leave handler restores the prompt.

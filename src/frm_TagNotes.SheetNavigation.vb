@@ -205,11 +205,7 @@ Partial Public Class frm_TagNotes
                 frm.Location = AxSpreadsheet1.Location
                 ' The key code becomes the first search character. For example, Keys.A (65) gives
                 ' "A", Keys.D5 (53) and Keys.NumPad5 give "5", and other keys leave it empty.
-                If e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
-                    frm.txt_Search.Text = ChrW(AscW("0"c) + CInt(e.KeyCode) - CInt(Keys.NumPad0))
-                ElseIf (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Then
-                    frm.txt_Search.Text = Convert.ToChar(e.KeyCode)
-                End If
+                frm.txt_Search.Text = SearchKeyText(e.KeyCode)
                 frm.ShowDialog()
                 If trv_Cal.Focused = False Then
                     trv_Cal.Focus()
@@ -225,11 +221,7 @@ Partial Public Class frm_TagNotes
                 Dim frm1 As New Frm_NewSelectNode
                 frm1.SendOption(ds, RootNode, "TagNotes", trv_Cal)
                 frm1.Location = AxSpreadsheet1.Location
-                If e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
-                    frm1.txt_Search.Text = ChrW(AscW("0"c) + CInt(e.KeyCode) - CInt(Keys.NumPad0))
-                ElseIf (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Then
-                    frm1.txt_Search.Text = Convert.ToChar(e.KeyCode)
-                End If
+                frm1.txt_Search.Text = SearchKeyText(e.KeyCode)
                 frm1.ShowDialog()
                 If trv_Cal.Focused = False Then
                     trv_Cal.Focus()

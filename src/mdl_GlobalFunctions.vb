@@ -17,6 +17,16 @@ Module mdl_GlobalFunctions
     End Function
 
     ''' <summary>
+    ''' The text a key seeds an element search with: letter and digit-row keys give their own
+    ''' character, so Keys.A (65) gives "A"; number-pad keys give their digit, and other keys "".
+    ''' </summary>
+    Public Function SearchKeyText(ByVal Key As Keys) As String
+        If Key >= Keys.NumPad0 And Key <= Keys.NumPad9 Then Return ChrW(AscW("0"c) + CInt(Key) - CInt(Keys.NumPad0))
+        If (Key >= Keys.A And Key <= Keys.Z) Or (Key >= Keys.D0 And Key <= Keys.D9) Then Return Convert.ToChar(Key).ToString
+        Return ""
+    End Function
+
+    ''' <summary>
     ''' Text placed between single quotes in SQL or in a DataTable filter: each quote is doubled.
     ''' </summary>
     Public Function AssignDatabasepChar(ByVal Value As String) As String
