@@ -347,7 +347,7 @@ Partial Public Class Frm_CompanyMas
             Catch ex As Exception
                 Con.RollBack()
                 OrgCon.RollBack()
-                File.Delete(Application.StartupPath & "\Database\" & "Comp" & CompId & ".mdb")
+                Throw
             Finally
                 OrgCon.Close()
                 Con.Close()
