@@ -365,6 +365,7 @@ Partial Public Class frm_FillTouple
                         ' filter as a number.
                         Dim dr() As DataRow = DS_Tuple.Tables(0).Select("GroupID=" & NoofEle & " and Flag1=" & yyyy)
                         Dim ColIndex As Integer
+                        Dim RowStarted As Boolean = False
                         For ColIndex = 1 To TotalCols Step 1
                             Dim cur_col As String
                             Dim ActualColoumn As Integer
@@ -380,9 +381,10 @@ Partial Public Class frm_FillTouple
                                 ' A row's Data goes to the column whose LinkID in row 2 equals the
                                 ' row's LinkID, and only the first match is used.
                                 If ExcelObj.ActiveSheet.Range(cur_col & 2).Value = dr(i).Item("LinkID") Then
-                                    ' A match in the first data column starts a new sheet row: its
-                                    ' serial goes to column A and mRec moves on.
-                                    If ColIndex = 1 Then
+                                    ' The group's first match, in whatever column, starts a new
+                                    ' sheet row: its serial goes to column A and mRec moves on.
+                                    If Not RowStarted Then
+                                        RowStarted = True
                                         ExcelObj.ActiveSheet.Range("A" & mRec + 4).Value = mRec
                                         mRec = mRec + 1
                                     End If

@@ -181,11 +181,15 @@ Public Class GenerateTests
         Assert.Equal(5000.0, total(162))
         Assert.Equal(15000.0, total(161))
         Assert.Equal(12000.0, total(153))
+        Dim sheet = f.ExcelObj.ActiveSheet
+        Sql("insert into NotesToAccount (ParentTupleID, LinkId, GroupId, TagName, Data, Flag1) values (174, " & sheet.Range("C2").Text & ", 3, '" & sheet.Range("C3").Text & "', 'Shares of Rs 5', 2011)")
         f.Close()
         obj_frm_main.DetailsOfEveryClassOfShareCapitalToolStripMenuItem.PerformClick()
         Pump()
-        Assert.Equal("Preference", obj_Filltouple.ExcelObj.ActiveSheet.Range("B6").Text)
-        Assert.Equal("4000", obj_Filltouple.ExcelObj.ActiveSheet.Range("O6").Text)
+        sheet = obj_Filltouple.ExcelObj.ActiveSheet
+        Assert.Equal("Preference", sheet.Range("B6").Text)
+        Assert.Equal("4000", sheet.Range("O6").Text)
+        Assert.Equal({"Shares of Rs 100", "3", "Shares of Rs 5"}, {sheet.Range("C6").Text, sheet.Range("A7").Text, sheet.Range("C7").Text})
     End Sub
 
     <Fact>
