@@ -166,8 +166,8 @@ Partial Public Class frm_TagNotes
         Select Case Name.ToLower
             Case "PaidupShareCapital".ToLower : Return "PaidupShareCapitalAbstract".ToLower
             Case "ReservesSurplus".ToLower : Return "ScheduleReservesAndSurplus".ToLower
-            Case "SecuredLoans".ToLower : Return "ScheduleSecuredDebt".ToLower
-            Case "UnSecuredLoans".ToLower : Return "ScheduleUnSecuredDebt".ToLower
+            Case "SecuredLoans".ToLower : Return "ScheduleSecuredLoans".ToLower
+            Case "UnSecuredLoans".ToLower : Return "ScheduleUnSecuredLoans".ToLower
             Case "FixedAssetsAbstract".ToLower : Return "ScheduleFixedAssets".ToLower
             Case "InvestmentsNet".ToLower : Return "ScheduleInvestments".ToLower
             Case "SundryDebtors".ToLower : Return "ScheduleSundryDebtors".ToLower

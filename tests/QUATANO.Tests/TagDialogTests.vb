@@ -38,6 +38,13 @@ Public Class TagDialogTests
         Pump()
         Assert.Contains(Taken, Messages)
         Assert.Equal("", Flag("MasterTreeCalNew", other.Tag(0)))
+        no = "6"
+        Dim loans = f.GetNodeByName("SecuredLoans")
+        f.FocusNode(loans.Tag(0))
+        f.AddScheduleToolStripMenuItem.PerformClick()
+        Pump()
+        Dim schedule As Integer = CInt(f.ds.Tables(0).Select("Id = " & loans.Tag(0))(0)("ScheduleOf"))
+        Assert.Equal("ScheduleSecuredLoans", CStr(f.ds.Tables(0).Select("Id = " & schedule)(0)("Name")))
         Dim fa = f.GetNodeByName("FixedAssets")
         f.FocusNode(fa.Tag(0))
         f.AddScheduleToolStripMenuItem.PerformClick()
