@@ -47,7 +47,7 @@ Partial Public Class frm_TagNotes
 
                         ' The schedule row is looked up by the item's original name first, and
                         ' CheckIfScheduleCanAdd is the fallback; if no row matches, indexing (0)
-                        ' throws and the Catch ends the step before any update runs.
+                        ' throws and the Catch shows the error before any update runs.
                         If ScheduleAvailable(GetOriginalName(Val(nd.Tag(0)))) = "" Then
                             dr = ds.Tables("MasterTreeCalNew").Select("Name = '" & CheckIfScheduleCanAdd(nd) & "'")(0)
                         Else
@@ -88,7 +88,7 @@ Partial Public Class frm_TagNotes
                         Conn.Close()
 
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message, "Web-XBRL", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
             Else
@@ -195,7 +195,7 @@ Partial Public Class frm_TagNotes
                         Conn.Close()
 
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message, "Web-XBRL", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
             End If

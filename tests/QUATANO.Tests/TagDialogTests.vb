@@ -45,6 +45,18 @@ Public Class TagDialogTests
         Pump()
         Dim schedule As Integer = CInt(f.ds.Tables(0).Select("Id = " & loans.Tag(0))(0)("ScheduleOf"))
         Assert.Equal("ScheduleSecuredLoans", CStr(f.ds.Tables(0).Select("Id = " & schedule)(0)("Name")))
+        no = "9"
+        Dim net = f.GetNodeByName("NetBlockAbstract")
+        f.FocusNode(net.Tag(0))
+        f.cms4_AddSch.PerformClick()
+        Pump()
+        Assert.Equal("9", Flag("MasterTreeCalNew", net.Tag(0)))
+        Messages.Clear()
+        no = "10"
+        f.FocusNode(net.Tag(0))
+        f.cms4_AddSch.PerformClick()
+        Pump()
+        Assert.Equal({"Index was outside the bounds of the array."}, Messages)
         Dim fa = f.GetNodeByName("FixedAssets")
         f.FocusNode(fa.Tag(0))
         f.AddScheduleToolStripMenuItem.PerformClick()
