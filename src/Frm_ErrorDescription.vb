@@ -902,13 +902,14 @@ Public Class Frm_ErrorDescription
 
         Catch Ex As Exception
             ' The transaction is rolled back, so none of this Apply's deletes or updates persist,
-            ' the spreadsheet is not recoloured and no message is shown. RelatHT keeps whatever
+            ' the spreadsheet is not recoloured and the error is shown. RelatHT keeps whatever
             ' was recorded before the failure, which still makes FormClosing write the backup.
             If cnInfo.State = ConnectionState.Open Then
                 trn.Rollback()
                 cnInfo.Close()
                 cnInfo = Nothing
             End If
+            MessageBox.Show(Ex.Message, "XBRL", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
