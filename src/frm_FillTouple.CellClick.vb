@@ -139,7 +139,7 @@ updateEnd:
                 TT_Sheet.ToolTipIcon = ToolTipIcon.Info
                 TT_Sheet.ToolTipTitle = CType(ExcelObj.ActiveSheet.Range(TooltipTitle & "4").Value, String)
                 TT_Sheet.SetToolTip(ExcelObj, TooltipMessage)
-                TT_Sheet.Show("", Nothing, TooltipLocation)
+                TT_Sheet.Show(TooltipMessage, ExcelObj, ExcelObj.PointToClient(TooltipLocation))
             End If
         Catch ex As Exception
 

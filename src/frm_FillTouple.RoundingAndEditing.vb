@@ -288,7 +288,7 @@ Partial Public Class frm_FillTouple
                         ' is shown at the mouse position read above.
                         TT_Sheet.ToolTipTitle = ExcelObj.ActiveSheet.Range(cur_col & 4).Value
                         TT_Sheet.SetToolTip(CType(ExcelObj, Control), ActiveCellText)
-                        TT_Sheet.Show("", Nothing, pnt)
+                        TT_Sheet.Show(ActiveCellText, ExcelObj, ExcelObj.PointToClient(pnt))
                     End If
                 Catch ex As Exception
 

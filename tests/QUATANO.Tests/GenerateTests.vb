@@ -190,6 +190,11 @@ Public Class GenerateTests
         Assert.Equal("Preference", sheet.Range("B6").Text)
         Assert.Equal("4000", sheet.Range("O6").Text)
         Assert.Equal({"Shares of Rs 100", "3", "Shares of Rs 5"}, {sheet.Range("C6").Text, sheet.Range("A7").Text, sheet.Range("C7").Text})
+        sheet.Range("C5").Select()
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(obj_Filltouple.ExcelObj.Controls.OfType(Of DataGridView).First, {New KeyEventArgs(Keys.Down)})
+        Dim tip As Control = GetType(ToolTip).GetField("tooltip_window", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(obj_Filltouple.TT_Sheet)
+        Assert.True(tip.Visible)
+        Assert.Equal(sheet.Range("C1").Text, tip.Text)
     End Sub
 
     <Fact>
