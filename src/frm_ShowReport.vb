@@ -1,5 +1,5 @@
 ''' <summary>
-''' Displays report HTML in the embedded browser and opens the print dialog at once. It keeps the
+''' Displays report HTML in the embedded browser and opens the print dialog once it has loaded. It keeps the
 ''' last HTML passed in, so the Print button can write that text to Backup\Report.html under the
 ''' startup folder before printing the page.
 ''' </summary>
@@ -19,13 +19,17 @@ Public Class frm_ShowReport
 
         strHtml = str
         WebBrowser1.DocumentText = str
+
+
+    End Sub
+
+    ' The print dialog waits for the page, so it prints the report just assigned.
+    Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
         Try
             WebBrowser1.ShowPrintDialog()
         Catch ex As NotImplementedException
             ' Mono's WebBrowser has no print dialog; the form still keeps the report for its Print button.
         End Try
-
-
     End Sub
 
     Private Sub btn_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Print.Click
