@@ -602,7 +602,7 @@ Public Class Frm_Splash
                 Dim Ouput_XML As New Text.StringBuilder
                 Dim myStreamWriter As IO.StreamWriter
                 Ouput_XML.Append("<XBRLConfig>" & vbNewLine)
-                Ouput_XML.Append("<ServerName>" & ServerName & "</ServerName>" & vbNewLine)
+                Ouput_XML.Append("<ServerName>" & System.Security.SecurityElement.Escape(ServerName) & "</ServerName>" & vbNewLine)
                 Ouput_XML.Append("</XBRLConfig>")
                 myStreamWriter = New IO.StreamWriter(Application.StartupPath & "\Settings\Config.xml")
                 myStreamWriter.Write(Ouput_XML.ToString)
