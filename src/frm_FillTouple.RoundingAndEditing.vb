@@ -227,9 +227,8 @@ Partial Public Class frm_FillTouple
             ' Only data cells are handled: column A holds serials, and rows 1 to 4 hold the
             ' header, the LinkIDs and the type labels.
             If (ExcelObj.ActiveCell.Column() > 1) And (ExcelObj.ActiveCell.Row() > 4) Then
-                ' Strips "$AB$12" down to "AB", so two-letter columns read their own type label.
-                Dim cur_col As String = ExcelObj.ActiveCell.Address.Substring(1)
-                cur_col = cur_col.Substring(0, cur_col.IndexOf("$"))
+                ' The cell's column letters, two of them past Z, pick its own type label.
+                Dim cur_col As String = ColumnLetter(ExcelObj.ActiveCell.Column())
                 If ExcelObj.ActiveSheet.Range(cur_col & 4).Text = "monetary" Then
                     If LvlOfRounding = 0 Or LvlOfRounding = 1 Then
                         ExcelObj.ActiveCell.NumberFormat = "0"
