@@ -10,7 +10,6 @@ Partial Public Class Frm_CompanyMas
     Inherits System.Windows.Forms.Form
 
     Private Function UpdateCompanyData() As Boolean
-        Dim CompId As Double
         Dim comptype As Integer
         Dim HoldingType As Integer
         Dim SubsidiaryHold As Integer
